@@ -110,3 +110,39 @@ Public Class clsAppPart
       End Set
   End Property
 End Class 'clsAppPart
+
+''' <summary>
+''' The editor that opened the symbols palette; frmScaleAssistant.FormThatCallForMathematicalFormulas
+''' holds one of these values.
+''' </summary>
+Public Enum FormThatAsksForAMathematicalExpression
+    SelectOptionsScale = 1
+    SelectCreateNewItem = 2
+    SelectOptionType = 9
+    CreateANewMultiItemScale = frmScaleAssistant.IdMultipleItems
+End Enum
+
+''' <summary>
+''' The field of that editor that was clicked last; frmScaleAssistant.PartOfTheFormThatGetFocus
+''' holds one of these values.
+''' </summary>
+Public Enum SelectedObjectOnWhichTheUserClicks
+    txtItemPrompt = 0
+    txtScaleOrQuestionnaireLongName = 2
+    txtScaleOrQuestionnaireDescription = 3
+    txtOption1 = 7
+    txtOption2 = 8
+    txtOption3 = 9
+    txtOption4 = frmScaleAssistant.IdNewValueCorrespondenceOption4
+    txtOption5 = frmScaleAssistant.IdNewValueCorrespondenceOption5
+    txtOption6 = frmScaleAssistant.IdNewValueCorrespondenceOption6
+    txtOption7 = frmScaleAssistant.IdNewValueCorrespondenceOption7
+    txtOption8 = frmScaleAssistant.IdNewValueCorrespondenceOption8
+    txtOption9 = frmScaleAssistant.IdNewValueCorrespondenceOption9
+    txtOption10 = 16
+    txtSolutionOfTheExercise = frmScaleAssistant.IdNewItemSolution
+    txtNewItemShortName = frmScaleAssistant.IdNewItemShortName
+    txtValCorrShortName = frmScaleAssistant.IdNewValueCorrespondenceShortName
+    txtNameOfMultipleItemsScales = frmScaleAssistant.IdMultipleItemsName
+    dgrMultipleItems = frmScaleAssistant.IdMultipleItemsDataGrid
+End Enum

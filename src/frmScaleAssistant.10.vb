@@ -652,7 +652,7 @@ Partial Public Class frmScaleAssistant
                                 ByVal MessageTitle As String, _
                                 ByVal MybtnOKText As String, _
                                 ByVal MybtnAbortText As String, _
-                                ByVal Size As Single, _
+                                Optional ByVal Size As Single = 1.0F, _
                                 Optional ByVal MyLetterSize As Integer = 0, _
                                 Optional ByVal Position As Integer = 0) _
     As Integer '+1 the font size of the confirmation message box, 0 the standard size, and -1 smaller size

@@ -14,6 +14,9 @@ Partial Public Class frmScaleAssistant
     Public Const IdNewItemShortName As Integer = 19
     Public Const IdNewValueCorrespondenceShortName As Integer = 20
     Public Const IdNewValueCorrespondenceOption7 As Integer = 13
+    Public Const IdNewValueCorrespondenceOption8 As Integer = 14
+    Public Const IdNewValueCorrespondenceOption9 As Integer = 15
+    Public Const IdNewItemSolution As Integer = 18
 
     Friend WithEvents lstValueCorrespondence As System.Windows.Forms.ListView
     Friend WithEvents lblAvailableScales As System.Windows.Forms.Label

@@ -1,7 +1,6 @@
 Partial Public Class frmScaleAssistant
     Inherits System.Windows.Forms.Form
 
-    Public Const IdNewValueCorrespondenceOption4 As Integer = 10
 
     ''' <summary>
     ''' Turns each answer into its position in the answer list, from 1 to 10, written back into the

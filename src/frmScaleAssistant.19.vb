@@ -318,10 +318,10 @@ Partial Public Class frmScaleAssistant
         End If
 
     End Sub
-    Private Sub btnAbort_Click(sender As System.Object, e As System.EventArgs) Handles btnAbortModifyValueCorrespondence.Click, btnAbortNewValueCorrespondence.Click, btnAbortDefineScale.Click
+    Private Sub btnAbort_Click(sender As System.Object, e As System.EventArgs) Handles btnModifyVCAbort.Click
         ShowManagePanel(Me.pnlShowAll)
     End Sub
-    Private Sub btnDelete_Click(sender As System.Object, e As System.EventArgs) Handles btnDeleteItem.Click
+    Private Sub btnDelete_Click(sender As System.Object, e As System.EventArgs)
         btnModifyVCDelete_Click(sender, e)
     End Sub
     Private Sub btnModifyVCModify_Click(sender As System.Object, e As System.EventArgs) Handles btnModifyVCModify.Click
@@ -388,7 +388,7 @@ Partial Public Class frmScaleAssistant
         Me.tbMainControl.SelectedTab = Me.tbManage
         ShowManagePanel(Me.pnlShowAll)
     End Sub
-    Private Sub ΜετάβασηΣτηΒάσηΘεμάτωνToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ΜετάβασηΣτηΒάσηΘεμάτωνToolStripMenuItem.Click
+    Private Sub ΜετάβασηΣτηΒάσηΘεμάτωνToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoToDBToolStripMenuItem.Click
         Dim TargetDBWebSite As String
         CloseAll("frmPopUpWindow")
         TargetDBWebSite = "http://thematografos.example/download_files/download_files.htm"
@@ -537,7 +537,7 @@ Partial Public Class frmScaleAssistant
         SetCounters()
     End Sub
 
-    Private Sub ΥποβολήΘεμάτωνΣτηΒάσηToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ΥποβολήΘεμάτωνΣτηΒάσηToolStripMenuItem.Click
+    Private Sub ΥποβολήΘεμάτωνΣτηΒάσηToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSubmitToDB.Click
         Dim TargetDBWebSite As String
         CloseAll("frmPopUpWindow")
         TargetDBWebSite = "http://thematografos.example/upload_files/upload_page.html"

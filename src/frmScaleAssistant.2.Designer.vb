@@ -57,4 +57,47 @@ Partial Class frmScaleAssistant
     Friend WithEvents btnMinimizelstValueCorrespondence As System.Windows.Forms.Button
     Friend WithEvents btnMaximizelstValueCorrespondence As System.Windows.Forms.Button
     Friend WithEvents lblAvailableValueCorrespondence As System.Windows.Forms.Label
+    Friend WithEvents ColumnHeader15 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader16 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader17 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader18 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader19 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader20 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader21 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader22 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader37 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader38 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents LangScale As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ShortNameScale As System.Windows.Forms.ColumnHeader
+    Friend WithEvents FullNameScale As System.Windows.Forms.ColumnHeader
+    Friend WithEvents TotalItemsScale As System.Windows.Forms.ColumnHeader
+    Friend WithEvents DescriptionScale As System.Windows.Forms.ColumnHeader
+    Friend WithEvents SubmitterScale As System.Windows.Forms.ColumnHeader
+    Friend WithEvents DateScale As System.Windows.Forms.ColumnHeader
+    Friend WithEvents LockedScale As System.Windows.Forms.ColumnHeader
+    Friend WithEvents OuterScale As System.Windows.Forms.ColumnHeader
+    Friend WithEvents InnerScale As System.Windows.Forms.ColumnHeader
+    Friend WithEvents LangItem As System.Windows.Forms.ColumnHeader
+    Friend WithEvents PromptItem As System.Windows.Forms.ColumnHeader
+    Friend WithEvents NoOfChoicesItem As System.Windows.Forms.ColumnHeader
+    Friend WithEvents TypeItem As System.Windows.Forms.ColumnHeader
+    Friend WithEvents SubmittedbyItem As System.Windows.Forms.ColumnHeader
+    Friend WithEvents DateItem As System.Windows.Forms.ColumnHeader
+    Friend WithEvents LockedItem As System.Windows.Forms.ColumnHeader
+    Friend WithEvents OuterCodeItem As System.Windows.Forms.ColumnHeader
+    Friend WithEvents InnerCodeItem As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ValCorrInnerCode As System.Windows.Forms.ColumnHeader
+    Friend WithEvents btnMinimizelstItems As System.Windows.Forms.Button
+    Friend WithEvents ColumnHeader55 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader56 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader57 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader58 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader59 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader60 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader61 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader62 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader63 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader64 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader65 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader66 As System.Windows.Forms.ColumnHeader
 End Class

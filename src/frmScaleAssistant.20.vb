@@ -60,7 +60,7 @@ Partial Public Class frmScaleAssistant
         MyOriginalMessageBox.TextBox6.TextAlign = HorizontalAlignment.Center
         MyOriginalMessageBox.TextBox6.Text = StringsRepository.txtThematografosTheSecondHandOfATeacher
         MyOriginalMessageBox.TextBox1.Text = StringsRepository.txtAboutThematografos
-        MyOriginalMessageBox.TextBox2.Text = StringsRepository.txtTalneToMathematician
+        MyOriginalMessageBox.TextBox2.Text = StringsRepository.txtPelbebexLorvidexMathematician
         MyOriginalMessageBox.TextBox5.Text = StringsRepository.txtForCommentsDoNotHesitateToContactMe
         MyOriginalMessageBox.TextBox3.Text = StringsRepository.txtMonthAndBuildOfThematografos
         MyOriginalMessageBox.TextBox4.Text = StringsRepository.txtThematografosIsFreeSoftware

@@ -31,8 +31,6 @@ Partial Public Class frmScaleAssistant
     '"Όλες οι μεταβλητές-ρυθμίσεις επικυρώνονται από άλλο module ως default και αποθηκεύονται στο registry"
 
     Public WorkingDirectory As String
-    'This is also a user setting but constant. It is the id for answering "Λ. " in the new value correspondence are option for clearing fields. 
-    Public Const IdNewValueCorrespondenceOption4 As Integer = 10
     '-------------------------------------
 
     Public TypeOfAnswersToAppear As Integer

@@ -2,7 +2,6 @@ Option Explicit On
 Partial Public Class frmScaleAssistant
     Inherits System.Windows.Forms.Form
 
-    Public Const IdNewValueCorrespondenceOption4 As Integer = 10, IdNewValueCorrespondenceOption5 As Integer = 11
 
     Private Sub LoadLetters()
         SmallLetters(0) = "a"

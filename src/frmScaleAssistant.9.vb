@@ -8,7 +8,6 @@ Partial Public Class frmScaleAssistant
     Public FormLetterSize As Integer 'The size of the font that is left by default in the form
 
     '---Declaration of the constants---
-    Public Const IdNewValueCorrespondenceOption4 As Integer = 10
 
     Friend WithEvents pnlModifyValueCorrespondence As System.Windows.Forms.Panel
     Friend WithEvents btnModifyValCorrShowAllorLess As System.Windows.Forms.Button

@@ -50,7 +50,6 @@ Partial Public Class frmScaleAssistant
     Private BigLatin(10) As String
 
 
-    Public Const IdNewValueCorrespondenceOption4 = 10
     Public IdTypeValCorr As Integer = 1
     Public IdTypeVerticalValCorr As Integer = 6
     Public IdTypeItem As Integer = 2
@@ -98,6 +97,26 @@ Partial Public Class frmScaleAssistant
     Private ListOfValueCorrespondences As New List(Of clsValueCorrespondence)
     Public RandomCopyIsDone As Boolean = False
     Public RandomCopyNumber As Integer = 0
+
+    Private m_SortingColumn As ColumnHeader
+    Public ItemIndex As Integer = 0
+    Public ValCorrIndex As Integer = 0
+    Public ScaleIndex As Integer = 0
+    Public ValueCorrespondenceToRemember As Integer = -1
+    Public TheFreeChoiceIsTheDefault As Boolean = False
+    Public ModifiedItemInnerCode As Integer
+    Public ValueCorrespondenceToModifyInnerCode As Integer
+    Public MessageBoxIsDone As Boolean = False
+    Public MessageBoxResult As Integer
+    Public IdPosition As Integer = 0
+    Public AboutWindowIsDone As Boolean = False
+    Public LowerLimitOfLists As Integer
+    Public TotalValueCorrespondencesInTheFile As Integer
+    Public TotalItemsInTheFile As Integer
+    Public TotalScalesInTheFile As Integer
+    Public LinesWithGeneralProblem As Integer
+    Public txtVBScriptToExecuteForOnlyItemDocumentOption As String
+    Public txtVBScriptToExecuteForHierarhicalDocumentOption As String
 
     ''' <summary>
     ''' InitializeComponent must run before any control on the form is touched.

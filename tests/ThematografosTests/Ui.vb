@@ -1,0 +1,78 @@
+Imports System.Collections.Concurrent
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the tests' form work on one thread, as the program runs on one: the default instances
+''' (My.Forms) that the program's code reaches belong to the thread that made them.
+''' </summary>
+Public Module Ui
+
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private ReadOnly Worker As Thread = StartWorker()
+
+    Private Function StartWorker() As Thread
+        Dim NewWorker As New Thread(Sub()
+                                        For Each Job In Work.GetConsumingEnumerable()
+                                            Job()
+                                        Next
+                                    End Sub)
+        NewWorker.IsBackground = True
+        NewWorker.SetApartmentState(ApartmentState.STA)
+        NewWorker.Start()
+        Return NewWorker
+    End Function
+
+    Public Sub Run(ByVal Body As Action)
+        Dim Failure As ExceptionDispatchInfo = Nothing
+        Using Done As New ManualResetEventSlim
+            Work.Add(Sub()
+                         Try
+                             Body()
+                         Catch ex As Exception
+                             Failure = ExceptionDispatchInfo.Capture(ex)
+                         End Try
+                         Done.Set()
+                     End Sub)
+            Done.Wait()
+        End Using
+        If Failure IsNot Nothing Then Failure.Throw()
+    End Sub
+
+    ''' <summary>
+    ''' A new main window made and shown as the program's start makes it, so its Load has run; the
+    ''' one of an earlier test is let go first.
+    ''' </summary>
+    Public Function NewMainForm() As frmScaleAssistant
+        For Each OpenForm As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
+            If OpenForm IsNot Global.Θεματογράφος.My.MyProject.Forms.frmScaleAssistant Then OpenForm.Dispose()
+        Next
+        Global.Θεματογράφος.My.MyProject.Forms.frmScaleAssistant.CanCloseApplication = True
+        Global.Θεματογράφος.My.MyProject.Forms.frmScaleAssistant = Nothing
+        Dim MainForm = Global.Θεματογράφος.My.MyProject.Forms.frmScaleAssistant
+        MainForm.Show()
+        Application.DoEvents()
+        Return MainForm
+    End Function
+
+    ''' <summary>
+    ''' Clicks, as a user does, the named button of the next form of that type to open: for the
+    ''' windows that the program shows and then waits on.
+    ''' </summary>
+    Public Sub Answer(Of T As Form)(ByVal ButtonName As String)
+        Dim Clicker As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler Clicker.Tick, Sub()
+                                     For Each OpenForm As Form In Application.OpenForms
+                                         If TypeOf OpenForm Is T AndAlso OpenForm.Visible Then
+                                             Clicker.Stop()
+                                             CType(OpenForm.Controls.Find(ButtonName, True)(0), Button).PerformClick()
+                                             Exit For
+                                         End If
+                                     Next
+                                 End Sub
+        Clicker.Start()
+    End Sub
+
+End Module

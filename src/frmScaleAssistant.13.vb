@@ -542,7 +542,7 @@ Partial Public Class frmScaleAssistant
         btnSubmitToHTML.Visible = True
     End Sub
 
-    Private Sub btnMaximizelstItems_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnMaximizelstItems_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnMaximizelstItems.Click
         CloseAll("frmPopUpWindow")
 
         lblAvailableScales.Hide()
@@ -575,7 +575,7 @@ Partial Public Class frmScaleAssistant
         btnSubmitToHTML.Visible = False
     End Sub
 
-    Private Sub btnMinimizelstItems_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnMinimizelstItems_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnMinimizelstItems.Click
         CloseAll("frmPopUpWindow")
 
         lblAvailableScales.Show()
@@ -604,7 +604,7 @@ Partial Public Class frmScaleAssistant
 
     End Sub
 
-    Private Sub btnMaximizelstScales_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnMaximizelstScales_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnMaximizelstScales.Click
         CloseAll("frmPopUpWindow")
 
         lblAvailableItems.Hide()

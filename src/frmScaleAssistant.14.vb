@@ -27,7 +27,7 @@ Partial Public Class frmScaleAssistant
 
     '----------------------------- Action Handlers------------------------------
 
-    Private Sub btnMinimizelstScales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMinimizelstScales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMinimizelstScales.Click
 
         CloseAll("frmPopUpWindow")
         lblAvailableItems.Show()

@@ -337,7 +337,7 @@ Partial Public Class frmScaleAssistant
         End If
     End Sub
 
-    Private Sub btnShowLessOrAll_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnShowLessOrAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnShowLessOrAllpnlShowAll.Click
         Select Case btnShowLessOrAllpnlShowAll.Text
             Case StringsRepository.txtShowLess
                 btnShowLessOrAllpnlShowAll.Text = StringsRepository.txtShowAll

@@ -114,7 +114,7 @@ Partial Public Class frmScaleAssistant
         InitValueCorrespondenceListView(lstValueCorrespondence)
         FillAllListView()
     End Sub
-    Private Sub tbMainControl_Selected(sender As Object, e As System.Windows.Forms.TabControlEventArgs)
+    Private Sub tbMainControl_Selected(sender As Object, e As System.Windows.Forms.TabControlEventArgs) Handles tbMainControl.Selected
         FillAllListView()
     End Sub
     ''' <summary>

@@ -76,7 +76,7 @@ Partial Public Class frmScaleAssistant
             ExitLoop = AboutWindowIsDone
         End While
     End Sub
-    Private Sub lstValueCorrespondence_RightClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lstValueCorrespondence_RightClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles lstValueCorrespondence.MouseUp
 
         Dim lsvi As New ListViewItem
         Dim CodeForContextMenu_Code As String
@@ -106,7 +106,7 @@ Partial Public Class frmScaleAssistant
     ''' click in one list therefore strips the marker from whichever header was sorted last, even if
     ''' it belongs to another list.
     ''' </summary>
-    Private Sub lstValueCorrespondence_ColumnClick(sender As System.Object, e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub lstValueCorrespondence_ColumnClick(sender As System.Object, e As System.Windows.Forms.ColumnClickEventArgs) Handles lstValueCorrespondence.ColumnClick
         Dim ClickedColumn As ColumnHeader = lstValueCorrespondence.Columns(e.Column)
         Dim Sort_Order As SortOrder
 
@@ -152,7 +152,7 @@ Partial Public Class frmScaleAssistant
         ' Sort.
         lstValueCorrespondence.Sort()
     End Sub
-    Private Sub lstValueCorrespondence_DoubleClick(sender As System.Object, e As System.EventArgs)
+    Private Sub lstValueCorrespondence_DoubleClick(sender As System.Object, e As System.EventArgs) Handles lstValueCorrespondence.DoubleClick
         'Pernei ton kwdiko tou value correspondence kai tou dinei ton kwdiko pou pernei o elenxths
         If IsNothing(lstValueCorrespondence.FocusedItem) Then
             Exit Sub
@@ -165,7 +165,7 @@ Partial Public Class frmScaleAssistant
         ShowCreatePanel(Me.pnlNewValueCorrespondence)
         PrepareFormToModifyValueCorrespondence(ValueCorrespondenceToModifyInnerCode)
     End Sub
-    Private Sub lstValueCorrespondence_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lstValueCorrespondence_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles lstValueCorrespondence.MouseClick
         Dim lsvi As New ListViewItem
         Dim PositionOfTheValueCorrespondenceToSummarize As Integer
         Dim InnerCodeOfCorrespondence As Integer
@@ -217,7 +217,7 @@ Partial Public Class frmScaleAssistant
         ShowManagePanel(Me.pnlModifyValueCorrespondence)
         InitpnlModifyValueCorrespondence()
     End Sub
-    Private Sub lstItems_RightClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lstItems_RightClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles lstItems.MouseUp
         Dim lsvi As New ListViewItem
 
         lsvi = lstItems.FocusedItem
@@ -239,7 +239,7 @@ Partial Public Class frmScaleAssistant
             End If
         End With
     End Sub
-    Private Sub lstItems_ColumnClick(sender As System.Object, e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub lstItems_ColumnClick(sender As System.Object, e As System.Windows.Forms.ColumnClickEventArgs) Handles lstItems.ColumnClick
         Dim ClickedColumn As ColumnHeader = lstItems.Columns(e.Column)
         Dim Sort_Order As SortOrder
 
@@ -282,10 +282,10 @@ Partial Public Class frmScaleAssistant
         ' Sort.
         lstItems.Sort()
     End Sub
-    Private Sub lstItems_DoubleClick(sender As System.Object, e As System.EventArgs)
+    Private Sub lstItems_DoubleClick(sender As System.Object, e As System.EventArgs) Handles lstItems.DoubleClick
         lstItems_ModifyItem()
     End Sub
-    Private Sub lstItems_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lstItems_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles lstItems.MouseClick
         Dim lsvi As New ListViewItem
         Dim PositionOfTheItemToSummarize As Integer
         Dim InnerCodeOfItem As Integer
@@ -495,7 +495,7 @@ Partial Public Class frmScaleAssistant
         End If
 
     End Sub
-    Private Sub lstScales_RightClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lstScales_RightClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles lstScales.MouseUp
         Dim lsvi As New ListViewItem
         lsvi = lstScales.FocusedItem
 
@@ -524,7 +524,7 @@ Partial Public Class frmScaleAssistant
 
         End With
     End Sub
-    Private Sub lstScales_ColumnClick(sender As System.Object, e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub lstScales_ColumnClick(sender As System.Object, e As System.Windows.Forms.ColumnClickEventArgs) Handles lstScales.ColumnClick
         Dim ClickedColumn As ColumnHeader = lstScales.Columns(e.Column)
         Dim Sort_Order As SortOrder
 
@@ -567,10 +567,10 @@ Partial Public Class frmScaleAssistant
         ' Sort.
         lstScales.Sort()
     End Sub
-    Private Sub lstScale_DoubleClick(sender As System.Object, e As System.EventArgs)
+    Private Sub lstScale_DoubleClick(sender As System.Object, e As System.EventArgs) Handles lstScales.DoubleClick
         lstScales_ModifyScale()
     End Sub
-    Private Sub lstScales_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lstScales_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles lstScales.MouseClick
         Dim ScalePosition As Integer
         CloseAll("frmPopUpWindow")
         ' With no collection focused, all three export buttons are disabled.

@@ -83,7 +83,7 @@ Partial Public Class frmScaleAssistant
         Next
         oText.insertControlCharacter(oCursor, 0, False)
     End Sub
-    Private Sub ΕξετάσειςΜεΤυχαίαΣειράToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ΕξετάσειςΜεΤυχαίαΣειράToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRandomCopy.Click
         If IsNothing(lstScales.FocusedItem) Then Exit Sub
         Dim SelectedScalePosition As Integer
         Dim QuestionnairePosition As Integer

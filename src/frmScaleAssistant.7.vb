@@ -458,7 +458,7 @@ Partial Public Class frmScaleAssistant
         If A < B Then Return B Else Return A
     End Function
 
-    Private Sub listView1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub listView1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lstItems.KeyUp
         'Select item, in order to show information at InfoLabel.
         Dim FocusItem = lstItems.FocusedItem
         If IsNothing(FocusItem) Then Exit Sub
@@ -470,7 +470,7 @@ Partial Public Class frmScaleAssistant
         ' The KeyEventArgs is passed on as the click handler's EventArgs.
         If (e.KeyCode = Keys.Delete) Then DeleteToolStripMenuItem_Click(sender, e)
     End Sub
-    Private Sub listView2_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub listView2_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lstScales.KeyUp
         Dim FocusItem = lstScales.FocusedItem
         ' This is the same early return as in the item list, and no info label is set here.
         If IsNothing(FocusItem) Then Exit Sub

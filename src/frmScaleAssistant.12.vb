@@ -122,7 +122,7 @@ Partial Public Class frmScaleAssistant
         InitializeNewValueCorrespondenceForm()
 
     End Sub
-    Private Sub listView3_DrawColumnHeader(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawListViewColumnHeaderEventArgs) Handles lstSelectedItemsOrScales.DrawColumnHeader, lstAvailableItemsOrScales.DrawColumnHeader, lstSelectedVerticalValCorr.DrawColumnHeader, lstAvailableValCorr.DrawColumnHeader
+    Private Sub listView3_DrawColumnHeader(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawListViewColumnHeaderEventArgs) Handles lstSelectedItemsOrScales.DrawColumnHeader, lstAvailableItemsOrScales.DrawColumnHeader, lstSelectedVerticalValCorr.DrawColumnHeader, lstAvailableValCorr.DrawColumnHeader, lstValueCorrespondence.DrawColumnHeader, lstItems.DrawColumnHeader, lstScales.DrawColumnHeader, lstModifyVCValCorr.DrawColumnHeader, lstModifyVCItems.DrawColumnHeader
         With e
             Using sf As New StringFormat()
                 sf.Alignment = StringAlignment.Center
@@ -145,21 +145,22 @@ Partial Public Class frmScaleAssistant
         End With
 
     End Sub
-    Private Sub listView3_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawListViewItemEventArgs) Handles lstSelectedItemsOrScales.DrawItem, lstAvailableItemsOrScales.DrawItem, lstSelectedVerticalValCorr.DrawItem, lstAvailableValCorr.DrawItem
+    Private Sub listView3_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawListViewItemEventArgs) Handles lstSelectedItemsOrScales.DrawItem, lstAvailableItemsOrScales.DrawItem, lstSelectedVerticalValCorr.DrawItem, lstAvailableValCorr.DrawItem, lstValueCorrespondence.DrawItem, lstItems.DrawItem, lstScales.DrawItem, lstModifyVCValCorr.DrawItem, lstModifyVCItems.DrawItem
         With e
             .DrawDefault = True
             ' Even rows use the background colour and odd rows the list colour. DrawDefault then
-            ' paints each row with its own BackColor.
+            ' paints each row with its own BackColor. Setting BackColor repaints the row, so it is
+            ' set only when it changes; otherwise every paint would ask for the next one.
             Select Case .ItemIndex Mod 2
                 Case 0
-                    .Item.BackColor = ColorOfTheBackground
+                    If .Item.BackColor <> ColorOfTheBackground Then .Item.BackColor = ColorOfTheBackground
                 Case 1
-                    .Item.BackColor = ColorofTheListBackground
+                    If .Item.BackColor <> ColorofTheListBackground Then .Item.BackColor = ColorofTheListBackground
             End Select
         End With
 
     End Sub
-    Private Sub listView3_DrawSubItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawListViewSubItemEventArgs) Handles lstSelectedItemsOrScales.DrawSubItem, lstAvailableItemsOrScales.DrawSubItem, lstSelectedVerticalValCorr.DrawSubItem, lstAvailableValCorr.DrawSubItem
+    Private Sub listView3_DrawSubItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawListViewSubItemEventArgs) Handles lstSelectedItemsOrScales.DrawSubItem, lstAvailableItemsOrScales.DrawSubItem, lstSelectedVerticalValCorr.DrawSubItem, lstAvailableValCorr.DrawSubItem, lstValueCorrespondence.DrawSubItem, lstItems.DrawSubItem, lstScales.DrawSubItem, lstModifyVCValCorr.DrawSubItem, lstModifyVCItems.DrawSubItem
 
         e.DrawDefault = True
 

@@ -1,0 +1,135 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>
+''' Export of a scale to Writer, and random-order copies, through the LibreOffice stand-in
+''' (stubs/), whose documents are written to the folder LIBREOFFICE_STANDIN_FOLDER names.
+''' </summary>
+Public Class Issue5Tests
+
+    Private Const LibreOfficeKey As String = "Software\LibreOffice"
+
+    <Fact>
+    Public Sub TheWriterButtonWritesTheScaleIntoADocument()
+        Dim Folder = NewDocumentsFolder()
+        Ui.Run(Sub()
+                   Microsoft.Win32.Registry.CurrentUser.CreateSubKey(LibreOfficeKey).Close()
+                   Dim MainForm = Ui.NewMainForm()
+                   Make.ValueCorrespondence(MainForm, "Συμφωνία", "Ναι", "Όχι")
+                   Make.ValueCorrespondence(MainForm, "Βαθμός", "Λίγο", "Πολύ")
+                   Make.Item(MainForm, "Ε1", "Είναι θετικό το $$a over b$$ για a, b > 0;", 0)
+                   Make.Item(MainForm, "Ε2", "Πόσο σας αρέσει η άλγεβρα;", 1)
+                   Make.Item(MainForm, "Ε3", "Λύστε την x + 1 = 3.", -1, "Αφαιρέστε 1.")
+                   Make.Scale(MainForm, "Τεστ", 0, 1, 2)
+                   ClickTheScale(MainForm)
+                   MainForm.btnSubmitToWriter.PerformClick()
+                   With Global.Θεματογράφος.My.MyProject.Forms.frmCreateWriter
+                       .rbtLatinPlusDot.Checked = True
+                       .btnNext.PerformClick()
+                   End With
+               End Sub)
+        Dim Written = File.ReadAllText(Directory.GetFiles(Folder).Single())
+        Dim Place = 0
+        For Each Part In {"Καταγραφή αποκρίσεων για την ενότητα Τεστ" & vbLf, "Ονοματεπώνυμο :", "Ημερομηνία : ", Now.Year.ToString & vbLf,
+                          "Άσκηση 1η . Είναι θετικό το", "a over b", " για a, b > 0;i. Ναι ii. Όχι ",
+                          "Άσκηση 2η . Πόσο σας αρέσει η άλγεβρα;i. Λίγο ii. Πολύ ",
+                          "Ερώτηση 3η . Λύστε την x + 1 = 3.", "Υπόδειξη/λύση : Αφαιρέστε 1." & vbLf, "Καλή Επιτυχία!"}
+            Place = Written.IndexOf(Part, Place)
+            Assert.True(Place >= 0, "Missing in order: " & Part & vbLf & Written)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TwoRandomCopiesGiveTwoDocumentsOfTheScalesQuestions()
+        Dim Folder = NewDocumentsFolder()
+        Ui.Run(Sub()
+                   Dim MainForm = Make.SmallScale()
+                   ClickTheScale(MainForm)
+                   ' The copy dialog asks for the count; each message box on the way is answered OK.
+                   Using Answerer = Answering(Sub(Window)
+                                                  If TypeOf Window Is frmRandomCopy Then
+                                                      CType(Window, frmRandomCopy).NumericUpDown1.Value = 2
+                                                      CType(Window, frmRandomCopy).Button1.PerformClick()
+                                                  ElseIf Window.GetType().Name = "MessageBoxForm" Then
+                                                      Window.Controls.OfType(Of Button)().First().PerformClick()
+                                                  End If
+                                              End Sub)
+                       ' The button is hidden, and a hidden button takes no PerformClick: its Click is raised.
+                       Raise(MainForm.btnRandomCopy, "OnClick", EventArgs.Empty)
+                   End Using
+               End Sub)
+        Dim Documents = Directory.GetFiles(Folder)
+        Assert.Equal(2, Documents.Length)
+        For Each Document In Documents
+            Dim Written = File.ReadAllText(Document)
+            For Each Prompt In {"Πρώτη ερώτηση", "Δεύτερη ερώτηση", "Τρίτη ερώτηση"}
+                Assert.Contains(Prompt, Written)
+            Next
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub WithoutLibreOfficeInTheRegistryTheProgramSaysSoAndWritesNothing()
+        Dim Folder = NewDocumentsFolder()
+        Dim Said = ""
+        Ui.Run(Sub()
+                   Dim WasThere = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(LibreOfficeKey) IsNot Nothing
+                   Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(LibreOfficeKey, False)
+                   Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\OpenOffice.org", False)
+                   Try
+                       Dim MainForm = Make.SmallScale()
+                       ClickTheScale(MainForm)
+                       MainForm.btnSubmitToWriter.PerformClick()
+                       Using Answerer = Answering(Sub(Window)
+                                                      If TypeOf Window Is frmMyMessageBox Then
+                                                          Said = CType(Window, frmMyMessageBox).TextBox1.Text
+                                                          CType(Window, frmMyMessageBox).btnOK.PerformClick()
+                                                      End If
+                                                  End Sub)
+                           Global.Θεματογράφος.My.MyProject.Forms.frmCreateWriter.btnNext.PerformClick()
+                       End Using
+                   Finally
+                       If WasThere Then Microsoft.Win32.Registry.CurrentUser.CreateSubKey(LibreOfficeKey).Close()
+                   End Try
+               End Sub)
+        Assert.Equal(StringsRepository.txtWhatToSayIfLibreOfficeIsNotPresent, Said)
+        Assert.Empty(Directory.GetFiles(Folder))
+    End Sub
+
+    ''' <summary>Focuses the first scale of the Manage tab's list and clicks it, as a user does.</summary>
+    Private Sub ClickTheScale(ByVal MainForm As frmScaleAssistant)
+        MainForm.tbMainControl.SelectedTab = MainForm.tbManage
+        MainForm.lstScales.Items(0).Focused = True
+        MainForm.lstScales.Items(0).Selected = True
+        Raise(MainForm.lstScales, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+    End Sub
+
+    ''' <summary>Raises a control's event through its protected On... method, as the control does.</summary>
+    Private Sub Raise(ByVal Target As Control, ByVal OnEvent As String, ByVal Args As EventArgs)
+        GetType(Control).GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {Args})
+    End Sub
+
+    ''' <summary>
+    ''' Like Ui.Answer, for the windows the program waits on, but for every one that opens until the
+    ''' returned timer is disposed: Reply answers each window as a user does.
+    ''' </summary>
+    Private Function Answering(ByVal Reply As Action(Of Form)) As Timer
+        Dim Answerer As New Timer With {.Interval = 50}
+        AddHandler Answerer.Tick, Sub()
+                                      For Each Window In Application.OpenForms.Cast(Of Form)().Where(Function(F) F.Visible).ToList()
+                                          Reply(Window)
+                                      Next
+                                  End Sub
+        Answerer.Start()
+        Return Answerer
+    End Function
+
+    ''' <summary>A new empty folder for the stand-in's documents.</summary>
+    Private Function NewDocumentsFolder() As String
+        Dim Folder = Path.Combine(Path.GetTempPath(), "issue5-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Environment.SetEnvironmentVariable("LIBREOFFICE_STANDIN_FOLDER", Folder)
+        Return Folder
+    End Function
+
+End Class

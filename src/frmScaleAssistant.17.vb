@@ -44,8 +44,9 @@ Partial Public Class frmScaleAssistant
         End If
 
         ' Positions are 1-based. For "ab $$x$$ c" the first "$$" is at 4, so StartingPosition is 6
-        ' and StartOfEndMath is 7.
-        BeforeMath = Mid(StringToAnalyze, 1, StartingPosition - 4)
+        ' and StartOfEndMath is 7. BeforeMath is "ab ", all that stands before the "$$", and is
+        ' empty when the text begins with "$$".
+        BeforeMath = Mid(StringToAnalyze, 1, StartingPosition - 3)
         ' In the same example the length is 7 - 6 = 1, so Math is "x". Two adjacent pairs, "$$$$",
         ' give an empty formula.
         Math = Mid(StringToAnalyze, StartingPosition, StartOfEndMath - StartingPosition)

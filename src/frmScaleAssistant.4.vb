@@ -48,7 +48,8 @@ Partial Public Class frmScaleAssistant
             ' An opening "$$" with no closing "$$" returns here, so nothing of that line is
             ' printed.
             If Δz = 0 Then Exit Sub
-            GoBack = Mid(StringToAnalyze, 1, Δx - 4)
+            ' The text before the first "$$": for "ab$$x$$c" Δx is 5 and GoBack is "ab".
+            GoBack = Mid(StringToAnalyze, 1, Δx - 3)
             objText.insertString(objCursor, GoBack, False)
             ' Text between the markers becomes the formula; for "ab$$x$$c", Δx is 5, Δz is 6 and
             ' the formula is Mid(s, 5, 1) = "x".

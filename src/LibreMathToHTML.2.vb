@@ -51,12 +51,13 @@ Partial Module LibreMathToHTML
         AddFormulaToReplace("{", " { ")
         AddFormulaToReplace("}", " } ")
         ' These outputs must stay identical to the "... from" keys in LoadLibreMathObjects, which
-        ' look for this exact text.
+        ' look for this exact text. The split there ignores case, so ∯ and ∬ are written as
+        ' characters: the entities &Conint; and &Int; would also match &conint; and &int;.
         AddFormulaToReplace(" lllint ", " <mo>&Cconint;</mo> ")
-        AddFormulaToReplace(" llint ", " <mo>&Conint;</mo> ")
+        AddFormulaToReplace(" llint ", " <mo>∯</mo> ")
         AddFormulaToReplace(" lint ", " <mo>&conint;</mo> ")
         AddFormulaToReplace(" iiint ", " <mo>&int; &int; &int;</mo> ")
-        AddFormulaToReplace(" iint ", " <mo>&Int;</mo> ")
+        AddFormulaToReplace(" iint ", " <mo>∬</mo> ")
         AddFormulaToReplace(" int ", " <mo>&int;</mo> ")
         ' Maps to the "inside" row of the split table, which renders ∈.
         AddFormulaToReplace(" in ", " inside ")
@@ -157,10 +158,10 @@ Partial Module LibreMathToHTML
         ' These keys match the integral, product and sum replacements followed by "from". The
         ' IdIntegralLike branch decides which parts are consumed.
         AddBasicFormula("<mo>&Cconint;</mo> from", IdIntegralLike, " <mrow> <munderover> <mo stretchy=""false"">∰</mo> <mrow>", "</mrow><mrow>", "</mrow></munderover>")
-        AddBasicFormula("<mo>&Conint;</mo> from", IdIntegralLike, " <mrow> <munderover> <mo stretchy=""false"">∯</mo> <mrow>", "</mrow><mrow>", "</mrow></munderover>")
+        AddBasicFormula("<mo>∯</mo> from", IdIntegralLike, " <mrow> <munderover> <mo stretchy=""false"">∯</mo> <mrow>", "</mrow><mrow>", "</mrow></munderover>")
         AddBasicFormula("<mo>&conint;</mo> from", IdIntegralLike, " <mrow> <munderover> <mo stretchy=""false"">∮</mo> <mrow>", "</mrow><mrow>", "</mrow></munderover>")
         AddBasicFormula("<mo>&int; &int; &int;</mo> from", IdIntegralLike, " <mrow> <munderover> <mo stretchy=""false"">∭</mo> <mrow>", "</mrow><mrow>", "</mrow></munderover>")
-        AddBasicFormula("<mo>&Int;</mo> from", IdIntegralLike, " <mrow> <munderover> <mo stretchy=""false"">∬</mo> <mrow>", "</mrow><mrow>", "</mrow></munderover>")
+        AddBasicFormula("<mo>∬</mo> from", IdIntegralLike, " <mrow> <munderover> <mo stretchy=""false"">∬</mo> <mrow>", "</mrow><mrow>", "</mrow></munderover>")
         AddBasicFormula("<mo>&int;</mo> from", IdIntegralLike, " <mrow> <munderover> <mo stretchy=""false"">∫</mo> <mrow>", "</mrow><mrow>", "</mrow></munderover>")
         AddBasicFormula("<mo>&coprod;</mo> from", IdIntegralLike, " <mrow> <munderover> <mo stretchy=""false"">&coprod;</mo> <mrow>", "</mrow><mrow>", "</mrow></munderover>")
         AddBasicFormula("<mo>&Product;</mo> from", IdIntegralLike, " <mrow> <munderover> <mo stretchy=""false"">&Product;</mo> <mrow>", "</mrow><mrow>", "</mrow></munderover>")
@@ -423,19 +424,25 @@ Partial Module LibreMathToHTML
                         If LibreMathObjectFound.Formula = Operation Then
                             Select Case LibreMathObjectFound.KindOfAction
                                 Case IdBeforeAfter
-                                    ' Everything before j was copied unchanged, so the last added
-                                    ' part is Parts(j - 1), the left operand.
-                                    FinalPart.RemoveAt(FinalPart.Count - 1)
                                     Try
+                                        ' Everything before j was copied unchanged, so the last
+                                        ' added part is Parts(j - 1), the left operand. An
+                                        ' operator at the start has none, and RemoveAt throws.
+                                        FinalPart.RemoveAt(FinalPart.Count - 1)
                                         ' Parts(j + 1) past the end throws
                                         ' ArgumentOutOfRangeException. The catch then uses an
-                                        ' empty mrow as the right operand and consumes only the
-                                        ' operator. ToAdd counts the parts consumed from j on.
+                                        ' empty mrow for the missing operand. ToAdd counts the
+                                        ' parts consumed from j on.
                                         CurrentPart.SmallFormula = LibreMathObjectFound.MathMLToPutBefore + Trim(Parts(j - 1).SmallFormula) + LibreMathObjectFound.MathMLToPutMiddle + Trim(Parts(j + 1).SmallFormula) + LibreMathObjectFound.MathMLToPutAfter
                                         ToAdd = 2
                                     Catch ex As Exception
-                                        CurrentPart.SmallFormula = LibreMathObjectFound.MathMLToPutBefore + Trim(Parts(j - 1).SmallFormula) + LibreMathObjectFound.MathMLToPutMiddle + "<mrow> </mrow>" + LibreMathObjectFound.MathMLToPutAfter
-                                        ToAdd = 1
+                                        Try
+                                            CurrentPart.SmallFormula = LibreMathObjectFound.MathMLToPutBefore + Trim(Parts(j - 1).SmallFormula) + LibreMathObjectFound.MathMLToPutMiddle + "<mrow> </mrow>" + LibreMathObjectFound.MathMLToPutAfter
+                                            ToAdd = 1
+                                        Catch e As Exception
+                                            CurrentPart.SmallFormula = LibreMathObjectFound.MathMLToPutBefore + "<mrow> </mrow>" + LibreMathObjectFound.MathMLToPutMiddle + Trim(Parts(j + 1).SmallFormula) + LibreMathObjectFound.MathMLToPutAfter
+                                            ToAdd = 2
+                                        End Try
                                     End Try
 
                                     CurrentPart.Kind = IdFactor
@@ -532,21 +539,23 @@ Partial Module LibreMathToHTML
                                         ' A separate "to" part means both limits are given: "int
                                         ' from {a} to {b} {f}" consumes the operator, a, to, b and
                                         ' f, five parts. Otherwise only a lower limit and a body
-                                        ' are taken, three parts.
+                                        ' are taken, three parts, under an empty upper limit. The
+                                        ' row's MathMLToPutBefore opens an mrow round the operator
+                                        ' and its body, closed after the body.
                                         If Trim(Parts(j + 2).SmallFormula) = "to" Then
-                                            CurrentPart.SmallFormula = "<munderover> <mo stretchy=""false"">∫</mo> <mrow>" + Trim(Parts(j + 1).SmallFormula) + "</mrow><mrow>" + Trim(Parts(j + 3).SmallFormula) + "</mrow></munderover>" + Trim(Parts(j + 4).SmallFormula)
+                                            CurrentPart.SmallFormula = LibreMathObjectFound.MathMLToPutBefore + Trim(Parts(j + 1).SmallFormula) + LibreMathObjectFound.MathMLToPutMiddle + Trim(Parts(j + 3).SmallFormula) + LibreMathObjectFound.MathMLToPutAfter + Trim(Parts(j + 4).SmallFormula) + "</mrow>"
                                             ToAdd = 5
                                         Else
-                                            CurrentPart.SmallFormula = "<msub> <mo stretchy=""false"">∫</mo> <mrow>" + Trim(Parts(j + 1).SmallFormula) + "</mrow></msub>" + Trim(Parts(j + 2).SmallFormula)
+                                            CurrentPart.SmallFormula = LibreMathObjectFound.MathMLToPutBefore + Trim(Parts(j + 1).SmallFormula) + LibreMathObjectFound.MathMLToPutMiddle + " " + LibreMathObjectFound.MathMLToPutAfter + Trim(Parts(j + 2).SmallFormula) + "</mrow>"
                                             ToAdd = 3
                                         End If
 
                                     Catch ex As Exception
                                         Try
-                                            CurrentPart.SmallFormula = "<munderover> <mo stretchy=""false"">∫</mo> <mrow>" + Trim(Parts(j + 1).SmallFormula) + "</mrow><mrow> </mrow></munderover>" + Trim(Parts(j + 3).SmallFormula)
+                                            CurrentPart.SmallFormula = LibreMathObjectFound.MathMLToPutBefore + Trim(Parts(j + 1).SmallFormula) + LibreMathObjectFound.MathMLToPutMiddle + " " + LibreMathObjectFound.MathMLToPutAfter + Trim(Parts(j + 3).SmallFormula) + "</mrow>"
                                             ToAdd = 4
                                         Catch e As Exception
-                                            CurrentPart.SmallFormula = "<munderover> <mo stretchy=""false"">∫</mo> <mrow>" + Trim(Parts(j + 1).SmallFormula) + "</mrow><mrow> </mrow></munderover>"
+                                            CurrentPart.SmallFormula = LibreMathObjectFound.MathMLToPutBefore + Trim(Parts(j + 1).SmallFormula) + LibreMathObjectFound.MathMLToPutMiddle + " " + LibreMathObjectFound.MathMLToPutAfter + "</mrow>"
                                             ToAdd = 3
                                         End Try
 
@@ -630,7 +639,8 @@ Partial Module LibreMathToHTML
         Dim i As Integer
         Dim MathMLObject As LibreMathObject = Nothing
         Dim FormulaInParties = New List(Of PartOfFormula)()
-        FormulaToChange = ReplaceIndependentOperations(FormulaToChange)
+        ' The padding lets a space-delimited keyword match at either end of the formula too.
+        FormulaToChange = ReplaceIndependentOperations(" " + FormulaToChange + " ")
         ' Padding both braces puts a space between "}" and "{". Two adjacent groups then become
         ' separate parts rather than one run, and the characters dropped at depth changes are
         ' spaces.
@@ -642,6 +652,7 @@ Partial Module LibreMathToHTML
         ' The trailing space lets a keyword at the very end match the keyword-plus-space pattern
         ' below.
         FormulaToChange = FormulaToChange + " "
+        ListOfLibreMathObjects.Clear()
         LoadLibreMathObjects()
         For Each MathMLObject In ListOfLibreMathObjects
             ' Puts a space before every keyword that is followed by a space.

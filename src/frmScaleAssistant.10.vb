@@ -280,11 +280,14 @@ Partial Public Class frmScaleAssistant
         Dim i As Integer
         Dim irVarCorr As Integer
 
-        ' Only FileItems is changed here. Items already in ActiveItems keep their codes.
+        ' Only FileItems are concerned here. Items already in ActiveItems keep their codes. As for
+        ' the scales below, matches are only recorded, against the codes as read from the file,
+        ' and PasteNewStuffIntoTheApplication applies them once.
         For i = 0 To FileItems.Count - 1
             irVarCorr = FileItems(i).ValueCorrespondence   'returns one of the items'
             If irVarCorr = InnerCodeToFind Then    'value correspondence InnerCodeToPut.
-                FileItems(i).ValueCorrespondence = InnerCodeToPut
+                ItemWithAValueCorrespondenceToChange.Add(i)
+                NewValueCorrespondenceInnerCodeToPutInstead.Add(InnerCodeToPut)
             End If
         Next
 
@@ -364,10 +367,12 @@ Partial Public Class frmScaleAssistant
                 FindAllTheItemsToBeChanged(OldItemInnerCode, NewItemInnerCode)
             End If
         Next
-        ' The recorded scale changes are applied only after every item has been matched, so each
-        ' match above was made against the codes as read from the file.
-        For irScale = 0 To ScaleWithAnItemToChange.Count - 1  'regarding other scales (not active scales in file) having item to be changed.
-            FileScales(ScaleWithAnItemToChange(irScale)).ItemOrderOfAppearance(PositionOfTheItemToChangeInThatScale(irScale)) = NewItemInnerCodeToPutInstead(irScale)
+        ' A file scale of the same name and description as an active one is marked like the
+        ' value correspondences and items above, so it is not added again.
+        For irScale = 0 To FileScales.Count - 1
+            If FileScales(irScale).AlreadyExistInActiveScaleList(irVarCorrOfTheActiveModules, False) = True Then
+                FileScales(irScale).AllReadyInApplication = True
+            End If
         Next
     End Sub
 
@@ -381,9 +386,6 @@ Partial Public Class frmScaleAssistant
         Dim OldItemInnerCode As Integer
         Dim NewItemInnerCode As Integer
         Dim PhraseCodeAtTheFile As Integer
-
-        ClearBuffersUsedWhenFileInsert()
-
 
         ' Only entries not already in the application get a new inner code. Items that refer to
         ' the old code are updated to match before anything is added to the active lists.
@@ -404,6 +406,11 @@ Partial Public Class frmScaleAssistant
                 NewItemInnerCode = FileItems(irItem).InnerCode
                 FindAllTheItemsToBeChanged(OldItemInnerCode, NewItemInnerCode)
             End If
+        Next
+        ' The changes recorded here and in NormalizeIndexesBetweenTheModulesFromTheFileAndTheActiveModules
+        ' are applied only now, once each, so every match was made against the codes as read from the file.
+        For irItem = 0 To ItemWithAValueCorrespondenceToChange.Count - 1
+            FileItems(ItemWithAValueCorrespondenceToChange(irItem)).ValueCorrespondence = NewValueCorrespondenceInnerCodeToPutInstead(irItem)
         Next
         For irScale = 0 To ScaleWithAnItemToChange.Count - 1  'regarding other scales (not active scales in file) having item to be changed.
             FileScales(ScaleWithAnItemToChange(irScale)).ItemOrderOfAppearance( _

@@ -349,10 +349,12 @@ Partial Public Class frmScaleAssistant
         Dim tmpString1 As String
         Dim tmpString2 As String
 
-        ' IndexOf is 0-based while Mid is 1-based, and the character before the Lf is assumed to
-        ' be a Cr. For "ab" & vbCrLf & "cd", Lf is at 3, so the parts are "ab" and "cd".
-        tmpString1 = Mid(MultiLineString, 1, Location - 1)
-        tmpString2 = Mid(MultiLineString, Location + 2, Len(MultiLineString) - Location - 1)
+        ' IndexOf is 0-based while Mid is 1-based, so Location characters come before the Lf. The
+        ' RichTextBoxes end a line with a bare Lf; a Cr before it (Cr+Lf) goes with it. For "ab" &
+        ' vbLf & "cd", Lf is at 2, so the parts are "ab" and "cd".
+        tmpString1 = Mid(MultiLineString, 1, Location)
+        If tmpString1.EndsWith(ControlChars.Cr) Then tmpString1 = Mid(tmpString1, 1, Location - 1)
+        tmpString2 = Mid(MultiLineString, Location + 2)
 
         ' Each call handles one line break and recurses on the rest.
         MultiLineStringToOneLine = tmpString1 & txtChangeLine & MultiLineStringToOneLine(tmpString2)
@@ -372,10 +374,11 @@ Partial Public Class frmScaleAssistant
         Dim tmpString1 As String
         Dim tmpString2 As String
 
-        tmpString1 = Mid(OneLineString, 1, Location)
+        ' The marker's first character (a space) is not part of the text.
+        tmpString1 = Mid(OneLineString, 1, Location - 1)
 
         tmpString2 = Mid(OneLineString, Location + 8, Len(OneLineString) - Location - 8 + 1)
-        OneLineString = tmpString1 & vbCrLf & tmpString2
+        OneLineString = tmpString1 & vbLf & tmpString2
 
         ' Recurses until no marker is left.
         Return OneLineStringToMultipleLine(OneLineString)

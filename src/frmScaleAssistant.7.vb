@@ -273,11 +273,13 @@ Partial Public Class frmScaleAssistant
 
     'Some procedures we want to perform from time to time: initializations. (see hierarchy)
     Private Sub ClearBuffersUsedWhenFileInsert()
-        ' These three buffers are cleared together. InitializeIOCounters calls this, so a full
-        ' reset empties them too.
+        ' These buffers are cleared together. InitializeIOCounters calls this, so a full reset
+        ' empties them too.
         ScaleWithAnItemToChange.Clear()
         PositionOfTheItemToChangeInThatScale.Clear()
         NewItemInnerCodeToPutInstead.Clear()
+        ItemWithAValueCorrespondenceToChange.Clear()
+        NewValueCorrespondenceInnerCodeToPutInstead.Clear()
     End Sub
     ''' <summary>
     ''' This puts the file counters back to zero and empties the per-file lists, error reports and

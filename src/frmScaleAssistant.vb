@@ -75,6 +75,8 @@ Partial Public Class frmScaleAssistant
     Private ScaleWithAnItemToChange As New List(Of Integer)
     Private PositionOfTheItemToChangeInThatScale As New List(Of Integer)
     Private NewItemInnerCodeToPutInstead As New List(Of Integer)
+    Private ItemWithAValueCorrespondenceToChange As New List(Of Integer)
+    Private NewValueCorrespondenceInnerCodeToPutInstead As New List(Of Integer)
     Private DeletedValCor As New List(Of clsValueCorrespondence)
     Private DeletedItems As New List(Of clsItem)
     Private DeletedScales As New List(Of clsScale)

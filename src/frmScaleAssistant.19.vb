@@ -345,11 +345,6 @@ Partial Public Class frmScaleAssistant
         NumOfNewLine = 0
         CloseAll("frmPopUpWindow")
         InitializeIOCounters()
-        ' Opening into a non-empty session leaves mixed, unsaved data, so closing will prompt.
-        ' Opening into an empty session keeps the flag as it was.
-        If Not ApplicationIsEmpty() Then
-            CanCloseApplication = False
-        End If
         If Not My.Computer.FileSystem.DirectoryExists(WorkingDirectory) Then
             OpenFileDialog1.InitialDirectory = Directory.GetCurrentDirectory()
             WorkingDirectory = Directory.GetCurrentDirectory()
@@ -360,6 +355,11 @@ Partial Public Class frmScaleAssistant
         OpenFileDialog1.Filter = CStr(txtDefaultFileTypes)
         OpenFileDialog1.FilterIndex = 1
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        ' Opening into a non-empty session leaves mixed, unsaved data, so closing will prompt.
+        ' Opening into an empty session keeps the flag as it was.
+        If Not ApplicationIsEmpty() Then
+            CanCloseApplication = False
+        End If
         TempFileName = OpenFileDialog1.FileName
         ' Only the first opened file becomes the save target. After that, later opens keep the old
         ' target and mark the title as changed, so mnuSave writes the merged data to the first
@@ -439,7 +439,7 @@ Partial Public Class frmScaleAssistant
         Dim RESULT As String
         If Not KeepBackupFiles Then Exit Sub
         If My.Computer.FileSystem.FileExists(SavedFileName) Then
-            TempFileName = Mid$(SavedFileName, InStrRev(SavedFileName, "\") + 1, Len(SavedFileName) - InStrRev(SavedFileName, "\"))
+            TempFileName = Path.GetFileName(SavedFileName)
             BackUpFileName = "backup_" & TempFileName
             FullBackUpFileName = WorkingDirectory + "\" & Mid$(BackUpFileName, 1, Len(BackUpFileName) - 4)
             RESULT = "_" & Now.Day & "_" & Now.Month & "_" & Now.Year & "_" & Now.Hour & "_" & Now.Minute & "_" & Now.Second

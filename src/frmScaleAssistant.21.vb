@@ -209,6 +209,7 @@ Public Class clsHistoryItem
             .Text = BackupText
             .CanCloseApplication = BackupCanCloseApplication
             ' Redrawn so the lists show the restored state.
+            .RefreshValueCorrespondenceListView(.lstValueCorrespondence)
             .RefreshItemsListView(.lstItems)
             .RefreshScalesListView(.lstScales)
         End With

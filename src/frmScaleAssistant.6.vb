@@ -264,9 +264,7 @@ Partial Public Class frmScaleAssistant
     End Sub
 
     Public Sub RefreshItemsListView(AListView As ListView)
-        For Each itm As ListViewItem In AListView.Items
-            itm.Remove()
-        Next
+        AListView.Items.Clear()
         For i As Integer = 0 To ActiveItems.Count - 1
             ActiveItems(i).PutTheItemIntoTheListView(AListView, -1)
         Next
@@ -274,9 +272,7 @@ Partial Public Class frmScaleAssistant
     End Sub
 
     Public Sub RefreshScalesListView(AListView As ListView)
-        For Each itm As ListViewItem In AListView.Items
-            itm.Remove()
-        Next
+        AListView.Items.Clear()
         For i As Integer = 0 To ActiveScales.Count - 1
             ActiveScales(i).PutTheScaleIntoTheListView(AListView, -1)
         Next

@@ -226,6 +226,7 @@ Partial Public Class frmScaleAssistant
                 ' like the others.
                 .SetValue("HKEY_CURRENT_USER\Software\ScaleAssistant\", "ShowPopUpWindows", Int(UserWishToSeeMessagesAtPopUpWindow))
                 .SetValue("HKEY_CURRENT_USER\Software\ScaleAssistant\", "KindOfQuestionChoice", TypeOfAnswersToAppear)
+                .SetValue("HKEY_CURRENT_USER\Software\ScaleAssistant\", "SaveAlsoPreferencesWithSaveFile", SaveAlsoPreferencesWithSaveFile)
             End With
 
         Catch

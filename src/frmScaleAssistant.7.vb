@@ -332,6 +332,7 @@ Partial Public Class frmScaleAssistant
             MaxHistoryMemory = TryToReadRegistry("MaxHistoryMemory", IdNewValueCorrespondenceShortName)
             LetterSize = TryToReadRegistry("LetterSize", 9)
             TypeOfAnswersToAppear = TryToReadRegistry("KindOfQuestionChoice", 1)
+            SaveAlsoPreferencesWithSaveFile = TryToReadRegistry("SaveAlsoPreferencesWithSaveFile", True)
             ' These five values pass through Decipher after reading, and so does the default when
             ' the value is absent.
             EmailHost = Decipher(TryToReadRegistry("EmailHost", ""))

@@ -93,7 +93,7 @@ Public Class Issue9Tests
     Public Sub A_SaveAsAndTheToolStripSaveWriteEveryModuleKeepABackupAndClearTheUnsavedMark()
         Ui.Run(Sub()
                    Dim MainForm = Make.SmallScale()
-                   MainForm.SaveAlsoPreferencesWithSaveFile = False
+                   MainForm.SaveAlsoPreferencesWithSaveFile = False ' or the tool-strip Save writes the shared registry
                    MainForm.KeepBackupFiles = True
                    MainForm.WorkingDirectory = Folder
                    Dim FileName = Path.Combine(Folder, "test.sca")
@@ -115,7 +115,6 @@ Public Class Issue9Tests
     Public Sub B_OpenAfterARestartBringsBackTheSessionAndReportsAMalformedLine()
         Ui.Run(Sub()
                    Dim MainForm = Ui.NewMainForm()
-                   MainForm.SaveAlsoPreferencesWithSaveFile = False
                    Make.ValueCorrespondence(MainForm, "Συμφωνία", "Ναι", "Όχι")
                    Make.ValueCorrespondence(MainForm, "Βαθμός", "Λίγο", "Πολύ", "Πάρα πολύ")
                    Make.Item(MainForm, "Ε1", "Πρώτη γραμμή" & vbLf & "δεύτερη γραμμή", 1)
@@ -184,7 +183,6 @@ Public Class Issue9Tests
     Public Sub E_ExitAndClosingAskWhileThereIsUnsavedWorkAndNotAfterSave()
         Ui.Run(Sub()
                    Dim MainForm = Make.SmallScale()
-                   MainForm.SaveAlsoPreferencesWithSaveFile = False
                    Ui.Answer(Of frmMyMessageBox)("btnAbort")
                    MainForm.mnuExit.PerformClick()
                    Assert.True(MainForm.Visible)
@@ -205,7 +203,6 @@ Public Class Issue9Tests
     Public Sub Fault1_LineBreaksInAPromptSurviveSaveThenOpen()
         Ui.Run(Sub()
                    Dim MainForm = Ui.NewMainForm()
-                   MainForm.SaveAlsoPreferencesWithSaveFile = False
                    Dim Prompt = vbLf & "Α" & vbLf & "Β"
                    Make.Item(MainForm, "Ε1", Prompt, -1, "Υπόδειξη")
                    Dim FileName = Path.Combine(Folder, "test.sca")
@@ -220,7 +217,6 @@ Public Class Issue9Tests
     Public Sub Fault2_OpenedBesideOtherModulesEachItemKeepsItsSetAndEachScaleItsItems()
         Ui.Run(Sub()
                    Dim MainForm = Ui.NewMainForm()
-                   MainForm.SaveAlsoPreferencesWithSaveFile = False
                    Make.ValueCorrespondence(MainForm, "Α", "Ναι", "Όχι")
                    Make.ValueCorrespondence(MainForm, "Β", "Λίγο", "Πολύ")
                    Make.Item(MainForm, "Ε1", "Πρώτη ερώτηση", 0)
@@ -246,7 +242,6 @@ Public Class Issue9Tests
     Public Sub Fault3_OpeningTheSameFileAgainAddsNothing()
         Ui.Run(Sub()
                    Dim MainForm = Make.SmallScale()
-                   MainForm.SaveAlsoPreferencesWithSaveFile = False
                    Dim FileName = Path.Combine(Folder, "test.sca")
                    SaveAs(MainForm, FileName)
                    Dim Saved = Describe(MainForm)
@@ -272,7 +267,6 @@ Public Class Issue9Tests
     Public Sub Fault5_CancellingOpenLeavesNoUnsavedMark()
         Ui.Run(Sub()
                    Dim MainForm = Ui.NewMainForm()
-                   MainForm.SaveAlsoPreferencesWithSaveFile = False
                    Make.ValueCorrespondence(MainForm, "Α", "Ναι", "Όχι")
                    SaveAs(MainForm, Path.Combine(Folder, "test.sca"))
                    AnswerFileDialog(False)

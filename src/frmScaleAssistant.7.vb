@@ -273,11 +273,13 @@ Partial Public Class frmScaleAssistant
 
     'Some procedures we want to perform from time to time: initializations. (see hierarchy)
     Private Sub ClearBuffersUsedWhenFileInsert()
-        ' These three buffers are cleared together. InitializeIOCounters calls this, so a full
-        ' reset empties them too.
+        ' These buffers are cleared together. InitializeIOCounters calls this, so a full reset
+        ' empties them too.
         ScaleWithAnItemToChange.Clear()
         PositionOfTheItemToChangeInThatScale.Clear()
         NewItemInnerCodeToPutInstead.Clear()
+        ItemWithAValueCorrespondenceToChange.Clear()
+        NewValueCorrespondenceInnerCodeToPutInstead.Clear()
     End Sub
     ''' <summary>
     ''' This puts the file counters back to zero and empties the per-file lists, error reports and
@@ -330,6 +332,7 @@ Partial Public Class frmScaleAssistant
             MaxHistoryMemory = TryToReadRegistry("MaxHistoryMemory", IdNewValueCorrespondenceShortName)
             LetterSize = TryToReadRegistry("LetterSize", 9)
             TypeOfAnswersToAppear = TryToReadRegistry("KindOfQuestionChoice", 1)
+            SaveAlsoPreferencesWithSaveFile = TryToReadRegistry("SaveAlsoPreferencesWithSaveFile", True)
             ' These five values pass through Decipher after reading, and so does the default when
             ' the value is absent.
             EmailHost = Decipher(TryToReadRegistry("EmailHost", ""))

@@ -197,6 +197,7 @@ Partial Public Class frmScaleAssistant
 
         txtScaleOrQuestionnaireDescription.Text = Nothing
         txtScaleOrQuestionnaireLongName.Text = Nothing
+        btnNewScaleOrQuestionnaireSubmit.Text = StringsRepository.txtSubmitScale
 
         PrepareListOfAvailableModules()
 
@@ -333,11 +334,11 @@ Partial Public Class frmScaleAssistant
                             InitpnlNewScaleOrQuestionnaire()
                             StStrfrmScaleAssistant.Text = StringsRepository.txtThisScaleModifiedSuccesfully
                         Case StringsRepository.txtSubmitScale
-                            ' On a match, tmpstring is used as a row index into lstScales to
-                            ' report the existing scale.
+                            ' On a match, tmpstring is the position of the existing scale in
+                            ' ActiveScales, whose date is reported.
                             If newScale.AlreadyExistInActiveScaleList(tmpstring, False) Then
                                 StStrfrmScaleAssistant.Text = StringsRepository.txtScaleExist _
-                                & lstScales.Items.Item(tmpstring).SubItems(6).Text
+                                & ActiveScales(tmpstring).DateSubmitted
                                 Exit Sub
                             End If
                             If _
@@ -530,7 +531,7 @@ Partial Public Class frmScaleAssistant
         SetListViewSize(lstValueCorrespondence, 4)
 
         lblAvailableValueCorrespondence.Top = lstValueCorrespondence.Top - Me.Height / 35
-        lblAvailableItems.Left = lstItems.Left + lstItems.Width / 2 - (lblAvailableValueCorrespondence.Width / 2)
+        lblAvailableValueCorrespondence.Left = lstItems.Left + lstItems.Width / 2 - (lblAvailableValueCorrespondence.Width / 2)
 
         btnMinimizelstValueCorrespondence.Hide()
         btnMaximizelstValueCorrespondence.Show()

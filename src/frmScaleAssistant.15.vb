@@ -124,7 +124,7 @@ Partial Public Class frmScaleAssistant
         DataGridCharacter = 2
         Dim Scale As clsScale
         Try
-            InnerCodeOfScale = CInt(lstScales.FocusedItem.SubItems(0).Text)
+            ' InnerCodeOfScale was set when the scale was clicked: the tab change above refills lstScales.
             Scale = ActiveScales(FindScalePositionInActiveListFromInnerCode(InnerCodeOfScale))
         Catch ex As Exception
             Return

@@ -31,6 +31,8 @@ Partial Public Class frmScaleAssistant
         ShowCreatePanel(Me.pnlMultipleItems) 'Emfanizei to keno panel create item kai kleinei ola ta ypolipa
 
         PreparepnlMultipleItems()
+        InitMultipleItemDataGrid()
+        DataGridCharacter = 1
 
     End Sub
     Private Sub lblSummary_MouseHover(sender As System.Object, e As System.EventArgs) Handles lblSummary.MouseHover
@@ -726,8 +728,8 @@ Partial Public Class frmScaleAssistant
     End Sub
     Private Sub ΜεταβολήΜεΧρήσηΚαταλόγωνToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ΜεταβολήΜεΧρήσηΚαταλόγωνToolStripMenuItem.Click
         Dim myScale As clsScale
-        ' The collection comes from ModifiedScaleInnerCode, not from the focused row. So this
-        ' edits the collection last opened by lstScales_ModifyScale.
+        ' Edits the focused collection. SubmitScale reads its code back from ModifiedScaleInnerCode.
+        ModifiedScaleInnerCode = lstScales.FocusedItem.SubItems(0).Text
         myScale = ActiveScales(FindScalePositionInActiveListFromInnerCode(ModifiedScaleInnerCode))
 
         ShowCreatePanel(Me.pnlNewScaleOrQuestionnaire)

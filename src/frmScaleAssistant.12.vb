@@ -490,9 +490,10 @@ Partial Public Class frmScaleAssistant
 
                     plistOfItems = True
 
-                    ' In modify mode, a match found here throws the edit away without a message.
-                    ' The panel is reinitialised and nothing is saved.
-                    If newItem.AlreadyExistInActiveItemList(position, plistOfItems) = True Then
+                    ' In modify mode, a match with another item (not the one being modified)
+                    ' throws the edit away without a message. The panel is reinitialised and
+                    ' nothing is saved.
+                    If newItem.AlreadyExistInActiveItemList(position, plistOfItems) = True AndAlso .ActiveItems(position).InnerCode <> .ModifiedItemInnerCode Then
 
                         InitpnlNewItem()
                         Exit Sub

@@ -273,10 +273,10 @@ Partial Public Class frmScaleAssistant
             Next
         End If
     End Sub
-    Private Sub FillItemListView2()
+    Private Sub FillItemListView2() Handles lstModifyVCValCorr.SelectedIndexChanged
         FillItemListView()
     End Sub
-    Private Sub ModifyValueCorrespondence()
+    Private Sub ModifyValueCorrespondence() Handles lstModifyVCValCorr.DoubleClick
         Dim ActualListViewItemInstance As New ListViewItem
         If lstModifyVCValCorr.Items.Count = 0 Then
             Exit Sub
@@ -312,7 +312,8 @@ Partial Public Class frmScaleAssistant
                 Next
                 ActiveValueCorrespondences.Remove(ActualVCInstance)
                 RefreshValueCorrespondenceListView(lstModifyVCValCorr)
-                RefreshItemsListView(lstModifyVCItems)
+                FillItemListView()
+                FillAllListView()
                 SetCounters()
             End If
         End If

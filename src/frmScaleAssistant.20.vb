@@ -339,6 +339,7 @@ Partial Public Class frmScaleAssistant
             lstAvailableValCorr.Enabled = False
         Else
             'The item has a ValueCorrespondence
+            rbtMultipleChoice.Checked = True
 
             'First find the ValueCorrespondence through the item's variable ValueCorrespondence.
             Dim PositionOfValueCorrespondence As Integer
@@ -366,6 +367,7 @@ Partial Public Class frmScaleAssistant
     End Sub
     Private Sub ΝέαΕρώτησηΆσκησηToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles NewItemToolStripMenuItem.Click
         ShowCreatePanel(Me.pnlNewItem)
+        InitpnlNewItem()
     End Sub
     Public Sub ShowItemAbstractActivity(ByVal PositionOftheItemToSummarize As Integer)
         Dim mySummary As New clsItem

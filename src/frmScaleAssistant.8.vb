@@ -518,7 +518,7 @@ Partial Public Class frmScaleAssistant
         btnAbortNewValueCorrespondence.Top = grboxOption10.Bottom + (pnlNewValueCorrespondence.Height - grboxOption10.Bottom) / 2 - btnAbortNewValueCorrespondence.Height / 2
         btnAbortNewValueCorrespondence.Width = 0.45 * pnlNewValueCorrespondence.Width
         btnAbortNewValueCorrespondence.Left = grboxOption1.Left
-        btnSubmitNewValueCorrespondence.Text = StringsRepository.txtSubmitItem
+        btnSubmitNewValueCorrespondence.Text = StringsRepository.txtSubmitValueCorrespondence
         btnSubmitNewValueCorrespondence.Height = btnCreateItem.Height
         btnSubmitNewValueCorrespondence.Top = btnAbortNewValueCorrespondence.Top
         btnSubmitNewValueCorrespondence.Width = 0.45 * pnlNewValueCorrespondence.Width

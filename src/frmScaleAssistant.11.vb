@@ -136,7 +136,8 @@ Partial Public Class frmScaleAssistant
 
     ''' <summary>
     ''' The checks run in order, so if more than one panel is visible, the value-correspondence
-    ''' panel (9) wins over the item panel (2) and the scale panel (1). 0 means no known panel.
+    ''' panel (9) wins over the item panel (2), the scale panel (1) and the grid panel
+    ''' (IdMultipleItems). 0 means no known panel.
     ''' </summary>
     Private Sub imgMathematicalSymbols_Click(sender As Object, e As EventArgs) Handles imgMathematicalSymbols.Click
         ' First let frmMathematicalFormulas know which panel called for mathematical formulas.
@@ -146,6 +147,8 @@ Partial Public Class frmScaleAssistant
             FormThatCallForMathematicalFormulas = 2
         ElseIf pnlNewScaleOrQuestionnaire.Visible Then
             FormThatCallForMathematicalFormulas = 1
+        ElseIf pnlMultipleItems.Visible Then
+            FormThatCallForMathematicalFormulas = IdMultipleItems
         Else
             FormThatCallForMathematicalFormulas = 0
         End If

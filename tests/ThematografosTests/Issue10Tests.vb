@@ -2,11 +2,6 @@ Imports System.Reflection
 
 Public Class Issue10Tests
 
-    ''' <summary>Raises the control's Click as a mouse click does, so the handler the program joined to it runs.</summary>
-    Private Shared Sub ClickOn(ByVal Target As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>The texts of every field of the four editors that the palette can write into.</summary>
     Private Shared Function EditorFields(ByVal MainForm As frmScaleAssistant) As List(Of String)
         With MainForm
@@ -52,7 +47,7 @@ Public Class Issue10Tests
                            MainForm.dgrMultipleitems.CurrentCell = MainForm.dgrMultipleitems(0, 0)
                    End Select
                    Dim Before = EditorFields(MainForm)
-                   ClickOn(Field)
+                   Ui.Raise(Field, "OnClick", EventArgs.Empty)
                    MainForm.imgMathematicalSymbols.PerformClick()
                    Dim Palette = Application.OpenForms.OfType(Of frmMathematicalFormulas).Single()
                    Palette.btnxovery.PerformClick()
@@ -107,8 +102,7 @@ Public Class Issue10Tests
                    Make.ValueCorrespondence(MainForm, "Συμφωνία", "Ναι", "Όχι")
                    Make.Item(MainForm, "Ε1", "Ερώτηση", 0)
                    For Each List In {MainForm.lstValueCorrespondence, MainForm.lstItems}
-                       List.Items(0).Focused = True
-                       GetType(Control).GetMethod("OnMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(List, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                       Ui.ClickRow(List, 0)
                    Next
                    MainForm.lblInformation.PerformClick()
 
@@ -129,7 +123,7 @@ Public Class Issue10Tests
                    Dim PopUp = Application.OpenForms.OfType(Of frmPopUpWindow).Single()
                    Assert.True(PopUp.Visible)
                    Assert.Contains(StringsRepository.txtValueCorrespondences & StringsRepository.txtDoubleDots & "1", PopUp.txtPopUpMessage.Text)
-                   ClickOn(MainForm)
+                   Ui.Raise(MainForm, "OnClick", EventArgs.Empty)
                    Assert.Empty(Application.OpenForms.OfType(Of frmPopUpWindow)())
                End Sub)
     End Sub

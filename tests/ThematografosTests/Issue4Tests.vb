@@ -1,15 +1,8 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The list, tab and button handlers of the main window, reached through the events that the
 ''' program joins them to.
 ''' </summary>
 Public Class Issue4Tests
-
-    ''' <summary>Raises a control's event as Windows Forms does, through its protected On… method.</summary>
-    Private Shared Sub Raise(ByVal Target As Control, ByVal OnMethod As String, ByVal Args As EventArgs)
-        Target.GetType().GetMethod(OnMethod, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {Args.GetType()}, Nothing).Invoke(Target, New Object() {Args})
-    End Sub
 
     Private Shared Function Click(ByVal Button As MouseButtons) As MouseEventArgs
         Return New MouseEventArgs(Button, 1, 5, 5, 0)
@@ -41,8 +34,7 @@ Public Class Issue4Tests
         Ui.Run(Sub()
                    Dim MainForm = ManageTab(Make.SmallScale())
                    Assert.False(MainForm.btnSubmitToWriter.Enabled)
-                   MainForm.lstScales.Items(0).Focused = True
-                   Raise(MainForm.lstScales, "OnMouseClick", Click(MouseButtons.Left))
+                   Ui.ClickRow(MainForm.lstScales, 0)
                    Assert.True(MainForm.btnSubmitToWriter.Enabled)
                    Assert.True(MainForm.btnSubmitToHTML.Enabled)
                    ' The scale has an open question, so it cannot be scored.
@@ -55,16 +47,16 @@ Public Class Issue4Tests
         Ui.Run(Sub()
                    Dim MainForm = ManageTab(Make.SmallScale())
                    MainForm.lstValueCorrespondence.Items(0).Focused = True
-                   Raise(MainForm.lstValueCorrespondence, "OnDoubleClick", EventArgs.Empty)
+                   Ui.Raise(MainForm.lstValueCorrespondence, "OnDoubleClick", EventArgs.Empty)
                    Assert.Equal(StringsRepository.txtModifyValueCorrespondence, MainForm.btnSubmitNewValueCorrespondence.Text)
                    Assert.Equal("Συμφωνία", MainForm.txtValCorrShortName.Text)
 
                    ManageTab(MainForm).lstItems.Items(1).Focused = True
-                   Raise(MainForm.lstItems, "OnDoubleClick", EventArgs.Empty)
+                   Ui.Raise(MainForm.lstItems, "OnDoubleClick", EventArgs.Empty)
                    Assert.Equal(StringsRepository.txtModifyItem, MainForm.btnSubmitNewItem.Text)
 
                    ManageTab(MainForm).lstScales.Items(0).Focused = True
-                   Raise(MainForm.lstScales, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+                   Ui.Raise(MainForm.lstScales, "OnKeyUp", New KeyEventArgs(Keys.Enter))
                    Assert.Equal(StringsRepository.txtModifyScale, MainForm.btnSubmitMultipleItems.Text)
                    Assert.Equal("Τεστ", MainForm.txtNameOfMultipleItemsScales.Text)
                End Sub)
@@ -76,11 +68,11 @@ Public Class Issue4Tests
                    Dim MainForm = ManageTab(Make.SmallScale())
                    MainForm.lstScales.Items(0).Focused = True
                    Ui.Answer(Of frmMyMessageBox)("btnAbort")
-                   Raise(MainForm.lstScales, "OnKeyUp", New KeyEventArgs(Keys.Delete))
+                   Ui.Raise(MainForm.lstScales, "OnKeyUp", New KeyEventArgs(Keys.Delete))
                    Assert.Equal(1, MainForm.ActiveScales.Count)
                    MainForm.lstScales.Items(0).Focused = True
                    Ui.Answer(Of frmMyMessageBox)("btnOK")
-                   Raise(MainForm.lstScales, "OnKeyUp", New KeyEventArgs(Keys.Delete))
+                   Ui.Raise(MainForm.lstScales, "OnKeyUp", New KeyEventArgs(Keys.Delete))
                    Assert.Equal(0, MainForm.ActiveScales.Count)
                    Assert.Equal(3, MainForm.ActiveItems.Count)
                End Sub)
@@ -95,7 +87,7 @@ Public Class Issue4Tests
                                      Tuple.Create(MainForm.lstScales, MainForm.cmsForScales)}
                        Pair.Item2.Items(1).Enabled = False
                        Pair.Item1.Items(0).Focused = True
-                       Raise(Pair.Item1, "OnMouseUp", Click(MouseButtons.Right))
+                       Ui.Raise(Pair.Item1, "OnMouseUp", Click(MouseButtons.Right))
                        Assert.True(Pair.Item2.Items(1).Enabled)
                    Next
                End Sub)
@@ -108,8 +100,8 @@ Public Class Issue4Tests
                    ' The scale list starts enlarged over the others; the user restores it first.
                    MainForm.btnMinimizelstScales.PerformClick()
                    Dim Column = MainForm.lstItems.Columns(0)
-                   Raise(MainForm.lstItems, "OnColumnClick", New ColumnClickEventArgs(0))
-                   Raise(MainForm.lstItems, "OnColumnClick", New ColumnClickEventArgs(0))
+                   Ui.Raise(MainForm.lstItems, "OnColumnClick", New ColumnClickEventArgs(0))
+                   Ui.Raise(MainForm.lstItems, "OnColumnClick", New ColumnClickEventArgs(0))
                    Assert.StartsWith("< ", Column.Text)
                    Dim Codes = MainForm.lstItems.Items.Cast(Of ListViewItem).Select(Function(Row) CInt(Row.SubItems(0).Text)).ToList()
                    Assert.Equal(New List(Of Integer) From {2, 1, 0}, Codes)

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 
 ''' <summary>
 ''' Export of a scale to Writer, and random-order copies, through the LibreOffice stand-in
@@ -21,7 +20,8 @@ Public Class Issue5Tests
                    Make.Item(MainForm, "Ε2", "Πόσο σας αρέσει η άλγεβρα;", 1)
                    Make.Item(MainForm, "Ε3", "Λύστε την x + 1 = 3.", -1, "Αφαιρέστε 1.")
                    Make.Scale(MainForm, "Τεστ", 0, 1, 2)
-                   ClickTheScale(MainForm)
+                   MainForm.tbMainControl.SelectedTab = MainForm.tbManage
+                   Ui.ClickRow(MainForm.lstScales, 0)
                    MainForm.btnSubmitToWriter.PerformClick()
                    With Global.Θεματογράφος.My.MyProject.Forms.frmCreateWriter
                        .rbtLatinPlusDot.Checked = True
@@ -44,7 +44,8 @@ Public Class Issue5Tests
         Dim Folder = NewDocumentsFolder()
         Ui.Run(Sub()
                    Dim MainForm = Make.SmallScale()
-                   ClickTheScale(MainForm)
+                   MainForm.tbMainControl.SelectedTab = MainForm.tbManage
+                   Ui.ClickRow(MainForm.lstScales, 0)
                    ' The copy dialog asks for the count; each message box on the way is answered OK.
                    Using Answerer = Answering(Sub(Window)
                                                   If TypeOf Window Is frmRandomCopy Then
@@ -55,7 +56,7 @@ Public Class Issue5Tests
                                                   End If
                                               End Sub)
                        ' The button is hidden, and a hidden button takes no PerformClick: its Click is raised.
-                       Raise(MainForm.btnRandomCopy, "OnClick", EventArgs.Empty)
+                       Ui.Raise(MainForm.btnRandomCopy, "OnClick", EventArgs.Empty)
                    End Using
                End Sub)
         Dim Documents = Directory.GetFiles(Folder)
@@ -78,7 +79,8 @@ Public Class Issue5Tests
                    Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\OpenOffice.org", False)
                    Try
                        Dim MainForm = Make.SmallScale()
-                       ClickTheScale(MainForm)
+                       MainForm.tbMainControl.SelectedTab = MainForm.tbManage
+                   Ui.ClickRow(MainForm.lstScales, 0)
                        MainForm.btnSubmitToWriter.PerformClick()
                        Using Answerer = Answering(Sub(Window)
                                                       If TypeOf Window Is frmMyMessageBox Then
@@ -94,19 +96,6 @@ Public Class Issue5Tests
                End Sub)
         Assert.Equal(StringsRepository.txtWhatToSayIfLibreOfficeIsNotPresent, Said)
         Assert.Empty(Directory.GetFiles(Folder))
-    End Sub
-
-    ''' <summary>Focuses the first scale of the Manage tab's list and clicks it, as a user does.</summary>
-    Private Sub ClickTheScale(ByVal MainForm As frmScaleAssistant)
-        MainForm.tbMainControl.SelectedTab = MainForm.tbManage
-        MainForm.lstScales.Items(0).Focused = True
-        MainForm.lstScales.Items(0).Selected = True
-        Raise(MainForm.lstScales, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
-    End Sub
-
-    ''' <summary>Raises a control's event through its protected On... method, as the control does.</summary>
-    Private Sub Raise(ByVal Target As Control, ByVal OnEvent As String, ByVal Args As EventArgs)
-        GetType(Control).GetMethod(OnEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {Args})
     End Sub
 
     ''' <summary>

@@ -20,9 +20,7 @@ Public Class Issue6Tests
                    Make.Scale(MainForm, "Τεστ", 0, 1, 2)
                    ' A click on the scale's row, as the user selects it: the list's MouseClick
                    ' handler enables the export buttons.
-                   MainForm.lstScales.Items(0).Focused = True
-                   MainForm.lstScales.Items(0).Selected = True
-                   GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(MainForm.lstScales, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                   Ui.ClickRow(MainForm.lstScales, 0)
                    MainForm.btnSubmitToHTML.PerformClick()
                    Dim Dialog = Application.OpenForms.OfType(Of frmCreateHTML)().Single()
                    Dialog.txtWorkingDirectory.Text = Folder

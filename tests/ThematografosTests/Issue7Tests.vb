@@ -1,5 +1,4 @@
 Imports System.Linq
-Imports System.Reflection
 
 ''' <summary>Value correspondences and items: create, modify, relations, delete (issue 7).</summary>
 Public Class Issue7Tests
@@ -8,11 +7,6 @@ Public Class Issue7Tests
     Private Shared Sub Pick(ByVal List As ListView, ByVal Row As Integer)
         List.Items(Row).Focused = True
         List.Items(Row).Selected = True
-    End Sub
-
-    ''' <summary>Raises the control's DoubleClick, as a double click on its focused row does.</summary>
-    Private Shared Sub DoubleClick(ByVal List As ListView)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(List, New Object() {EventArgs.Empty})
     End Sub
 
     Private Shared Function PopUpTexts() As List(Of String)
@@ -109,7 +103,7 @@ Public Class Issue7Tests
                    Pick(MainForm.lstModifyVCValCorr, 0)
                    Dim UsersOfA = {MainForm.ActiveItems(0).InnerCode, MainForm.ActiveItems(2).InnerCode}.Select(Function(Code) CStr(Code))
                    Assert.Equal(UsersOfA, Codes(MainForm.lstModifyVCItems))
-                   DoubleClick(MainForm.lstModifyVCValCorr)
+                   Ui.Raise(MainForm.lstModifyVCValCorr, "OnDoubleClick", EventArgs.Empty)
                    Assert.Equal("Α", MainForm.txtValCorrShortName.Text)
                    Assert.Equal(StringsRepository.txtModifyValueCorrespondence, MainForm.btnSubmitNewValueCorrespondence.Text)
                End Sub)
@@ -212,7 +206,7 @@ Public Class Issue7Tests
                    Make.ValueCorrespondence(MainForm, "Α", "Ναι", "Όχι")
                    Make.Item(MainForm, "Ε1", "Πρώτη", 0)
                    Pick(MainForm.lstItems, 0)
-                   DoubleClick(MainForm.lstItems)
+                   Ui.Raise(MainForm.lstItems, "OnDoubleClick", EventArgs.Empty)
                    MainForm.txtNewItemShortName.Text = "Νέο όνομα"
                    MainForm.btnSubmitNewItem.PerformClick()
                    Assert.Equal("Νέο όνομα", MainForm.ActiveItems.Single().Name)

@@ -1,20 +1,11 @@
 ''' <summary>Scales: create, modify, delete, the item grid, and scoring answers (issue 8).</summary>
 Public Class Issue8Tests
 
-    ''' <summary>Raises a protected event of a control the way a mouse does (a click on a list row).</summary>
-    Private Shared Sub Raise(ByVal Target As Control, ByVal OnEvent As String, ByVal Args As EventArgs)
-        GetType(Control).GetMethod(OnEvent, System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).Invoke(Target, New Object() {Args})
-    End Sub
-
     ''' <summary>Clicks the row of lstScales that shows the scale at the given position of ActiveScales.</summary>
     Private Shared Sub ClickScale(ByVal MainForm As frmScaleAssistant, ByVal Position As Integer)
         For Each Row As ListViewItem In MainForm.lstScales.Items
-            If Row.SubItems(0).Text = CStr(MainForm.ActiveScales(Position).InnerCode) Then
-                Row.Focused = True
-                Row.Selected = True
-            End If
+            If Row.SubItems(0).Text = CStr(MainForm.ActiveScales(Position).InnerCode) Then Ui.ClickRow(MainForm.lstScales, Row.Index)
         Next
-        Raise(MainForm.lstScales, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
     End Sub
 
     ''' <summary>Types one question per row (prompt, then option / points pairs) into the grid and submits it.</summary>

@@ -1,4 +1,5 @@
 Imports System.Collections.Concurrent
+Imports System.Reflection
 Imports System.Runtime.ExceptionServices
 Imports System.Threading
 
@@ -56,6 +57,21 @@ Public Module Ui
         Application.DoEvents()
         Return MainForm
     End Function
+
+    ''' <summary>
+    ''' Raises a control's event as the control does, through its protected On… method, so the
+    ''' handler that the program joins to that event runs.
+    ''' </summary>
+    Public Sub Raise(ByVal Target As Control, ByVal OnMethod As String, ByVal Args As EventArgs)
+        Target.GetType().GetMethod(OnMethod, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {Args.GetType()}, Nothing).Invoke(Target, New Object() {Args})
+    End Sub
+
+    ''' <summary>A left click on a row of a list: the row is focused and selected, then the list's MouseClick is raised.</summary>
+    Public Sub ClickRow(ByVal List As ListView, ByVal Row As Integer)
+        List.Items(Row).Focused = True
+        List.Items(Row).Selected = True
+        Raise(List, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+    End Sub
 
     ''' <summary>
     ''' Clicks, as a user does, the named button of the next form of that type to open: for the

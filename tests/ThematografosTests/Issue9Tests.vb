@@ -18,17 +18,10 @@ Public Class Issue9Tests
 
     ''' <summary>Presses the Save / Open button (or Cancel) of the next file dialog that opens.</summary>
     Private Shared Sub AnswerFileDialog(ByVal Accept As Boolean)
-        Dim Clicker As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler Clicker.Tick, Sub()
-                                     For Each OpenForm As Form In Application.OpenForms
-                                         If OpenForm.Visible AndAlso OpenForm.GetType().Name = "DialogForm" Then
-                                             Clicker.Stop()
-                                             If Accept Then OpenForm.AcceptButton.PerformClick() Else OpenForm.CancelButton.PerformClick()
-                                             Exit For
-                                         End If
-                                     Next
-                                 End Sub
-        Clicker.Start()
+        Ui.WhenOpen(Function(Window) Window.GetType().Name = "DialogForm",
+                    Sub(Window)
+                        If Accept Then Window.AcceptButton.PerformClick() Else Window.CancelButton.PerformClick()
+                    End Sub)
     End Sub
 
     Private Shared Sub SaveAs(ByVal MainForm As frmScaleAssistant, ByVal FileName As String)

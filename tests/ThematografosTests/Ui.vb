@@ -78,12 +78,18 @@ Public Module Ui
     ''' windows that the program shows and then waits on.
     ''' </summary>
     Public Sub Answer(Of T As Form)(ByVal ButtonName As String)
+        WhenOpen(Function(Window) TypeOf Window Is T,
+                 Sub(Window) CType(Window.Controls.Find(ButtonName, True)(0), Button).PerformClick())
+    End Sub
+
+    ''' <summary>Once a window that Matches is open and visible, Reply answers it, once.</summary>
+    Public Sub WhenOpen(ByVal Matches As Func(Of Form, Boolean), ByVal Reply As Action(Of Form))
         Dim Clicker As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Clicker.Tick, Sub()
                                      For Each OpenForm As Form In Application.OpenForms
-                                         If TypeOf OpenForm Is T AndAlso OpenForm.Visible Then
+                                         If OpenForm.Visible AndAlso Matches(OpenForm) Then
                                              Clicker.Stop()
-                                             CType(OpenForm.Controls.Find(ButtonName, True)(0), Button).PerformClick()
+                                             Reply(OpenForm)
                                              Exit For
                                          End If
                                      Next

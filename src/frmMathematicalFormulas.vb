@@ -35,8 +35,9 @@ Partial Public Class frmMathematicalFormulas
         ' Only SelectionStart is used and the selection length is ignored. Selected text is not
         ' replaced: the symbol goes in front of it and the selected text stays after it. Assigning
         ' Text replaces the whole content as plain text, so any formatting already in the box is
-        ' not kept.
+        ' not kept. The caret is then put back after the inserted symbol.
         BufferTextBox.Text = StrPartBefore + FormulaToAdd + StrPartAfter
+        BufferTextBox.SelectionStart = IntIsertPointer + Len(FormulaToAdd)
 
     End Sub
 

@@ -671,7 +671,7 @@ Partial Public Class frmScaleAssistant
         isMessageBoxDone = False
         ' IdPosition is a shared value, so the last call sets the position for the next box shown.
         IdPosition = Position  ' allows the function outside to change the position.
-        CloseAll("MyPopUpMessage")
+        CloseAll("frmPopUpWindow")
         ' Every message shown this way is also stored in ListOfMessages through KeepLogFile.
         KeepLogFile(MessageText)
         With frmMyMessageboxObj

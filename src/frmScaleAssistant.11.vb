@@ -161,7 +161,19 @@ Partial Public Class frmScaleAssistant
         CloseAll("frmPopUpWindow")
 
         Dim datapath As String = "http://el.libreoffice.org/download/?lang=el"
-        System.Diagnostics.Process.Start(datapath)
+        OpenWebPage(datapath)
+    End Sub
+
+    ''' <summary>
+    ''' Where the runtime cannot hand a URL to the desktop itself (Mono throws Win32Exception), the
+    ''' URL goes to xdg-open.
+    ''' </summary>
+    Private Sub OpenWebPage(ByVal Url As String)
+        Try
+            System.Diagnostics.Process.Start(Url)
+        Catch ex As System.ComponentModel.Win32Exception
+            System.Diagnostics.Process.Start("xdg-open", Url)
+        End Try
     End Sub
 
     ''' <summary>

@@ -399,7 +399,8 @@ Partial Public Class frmScaleAssistant
     End Sub
 
     Private Sub InitMultipleItemDataGrid()
-        ' Columns are cleared first so that opening the grid again does not add a second set.
+        ' Rows and columns are cleared first so that opening the grid again does not add a second set.
+        dgrMultipleitems.Rows.Clear()
         dgrMultipleitems.Columns.Clear()
 
         ' One prompt column, then ten choice and value pairs, 21 columns in all. The names promt,

@@ -539,6 +539,7 @@ Partial Public Class frmScaleAssistant
         txtMultipleItemScaleDescription.Text = ""
         txtNameOfMultipleItemsScales.Text = ""
 
+        dgrMultipleitems.Rows.Clear()
         dgrMultipleitems.Columns.Clear()
         ' Builds 52 columns: "aa", the prompt, and then columns "1" to "50".
         InsertColumnToDataGrid("aa", "αα", 40, True, Windows.Forms.DataGridViewContentAlignment.MiddleCenter, False)

@@ -315,6 +315,9 @@ Partial Public Class frmScaleAssistant
                 FillItemListView()
                 FillAllListView()
                 SetCounters()
+                CanCloseApplication = False
+                ChangeTextOfTheMainWindow()
+                SaveEnviroment()
             End If
         End If
 
@@ -393,7 +396,7 @@ Partial Public Class frmScaleAssistant
         Dim TargetDBWebSite As String
         CloseAll("frmPopUpWindow")
         TargetDBWebSite = "http://thematografos.example/download_files/download_files.htm"
-        Process.Start(TargetDBWebSite)
+        OpenWebPage(TargetDBWebSite)
     End Sub
     ''' <summary>
     ''' Modules are written in a fixed order: value correspondences, then items, then scales. A
@@ -542,7 +545,7 @@ Partial Public Class frmScaleAssistant
         Dim TargetDBWebSite As String
         CloseAll("frmPopUpWindow")
         TargetDBWebSite = "http://thematografos.example/upload_files/upload_page.html"
-        Process.Start(TargetDBWebSite)
+        OpenWebPage(TargetDBWebSite)
     End Sub
     Private Sub mnuOptions_Click(sender As System.Object, e As System.EventArgs) Handles mnuOptions.Click
         CloseAll("frmPopUpWindow")
@@ -553,6 +556,7 @@ Partial Public Class frmScaleAssistant
         If CanCloseApplication Then
             Me.Close()
         ElseIf MyMessageBox(txtThereAreModulesThatHasNotBeenSavedProceedToExit, txtWarning, btnOKText, btnAbortText, 1.0F, 0, 0) = MsgBoxResult.Yes Then
+            CanCloseApplication = True
             Me.Close()
         Else
         End If

@@ -42,7 +42,7 @@ Partial Public Class frmScaleAssistant
     Private Sub AboutToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         Dim MyOriginalMessageBox As New frmMyAboutBox
         Dim ExitLoop As Boolean = False
-        CloseAll("MyPopUpMessage")
+        CloseAll("frmPopUpWindow")
 
         MyOriginalMessageBox.Font = New Font(Me.Font.FontFamily, FormLetterSize, FontStyle.Regular)
 
@@ -711,16 +711,17 @@ Partial Public Class frmScaleAssistant
         mySummary = GetFromTheListView(lstScales.FocusedItem, 2)
 
         If MyMessageBox(StringsRepository.txtConfirmDeletionOfScale & mySummary.Name & StringsRepository.txtSubmitedIn & mySummary.DateSubmitted & StringsRepository.txtQuestionmark, StringsRepository.txtWarning, StringsRepository.btnOKText, StringsRepository.btnAbortText, 1, 0, 0) = MsgBoxResult.Yes Then
-            SaveEnviroment()
             Try
-                ' A failed removal shows an error. The list is still refreshed and the counters
+                ' A failed removal shows an error. The lists are still refreshed and the counters
                 ' are still updated.
                 ActiveScales.RemoveAt(FindScalePositionInActiveListFromInnerCode(InnerCodeOfScaleToDelete))
                 CanCloseApplication = False
+                SaveEnviroment()
             Catch ex As Exception
                 MyMessageBox("Σφάλμα κατά τη διαγραφή της ενότητας!. Διαδικασία : DeleteToolStripMenuItem1_Click", StringsRepository.txtRunTimeError, StringsRepository.btnOKText, StringsRepository.btnAbortText, 1, 0, 0)
             End Try
 
+            RefreshItemsListView(lstItems)
             RefreshScalesListView(lstScales)
             SetCounters()
         End If

@@ -667,6 +667,7 @@ Partial Class frmScaleAssistant
         Me.StStrfrmScaleAssistant.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.lblInformation, Me.lblSummary})
         Me.StStrfrmScaleAssistant.Location = New System.Drawing.Point(0, 724)
         Me.StStrfrmScaleAssistant.Name = "StStrfrmScaleAssistant"
+        Me.StStrfrmScaleAssistant.ShowItemToolTips = True
         Me.StStrfrmScaleAssistant.Size = New System.Drawing.Size(1317, 22)
         Me.StStrfrmScaleAssistant.TabIndex = 41
         Me.StStrfrmScaleAssistant.Text = "Click here and you will find useful c"

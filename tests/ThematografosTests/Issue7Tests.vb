@@ -118,6 +118,7 @@ Public Class Issue7Tests
                    Make.Item(MainForm, "Ε1", "Πρώτη", 0)
                    Make.Item(MainForm, "Ε2", "Δεύτερη", 1)
                    Dim CodeOfB = MainForm.ActiveValueCorrespondences(1).InnerCode
+                   MainForm.CanCloseApplication = True
                    MainForm.mnuModifyValueCorrespondence.PerformClick()
                    Pick(MainForm.lstModifyVCValCorr, 0)
                    Ui.Answer(Of frmMyMessageBox)("btnOK")
@@ -127,6 +128,11 @@ Public Class Issue7Tests
                    Assert.Empty(MainForm.lstModifyVCItems.Items)
                    Assert.Equal(MainForm.NullValueCorrespondenceInnerCode, MainForm.ActiveItems(0).ValueCorrespondence)
                    Assert.Equal(CodeOfB, MainForm.ActiveItems(1).ValueCorrespondence)
+                   ' Issue 13 (2): the deletion is a change, and Undo brings the set back.
+                   Assert.False(MainForm.CanCloseApplication)
+                   Assert.EndsWith(StringsRepository.txtHasChanged, MainForm.Text)
+                   MainForm.imgUndo.PerformClick()
+                   Assert.Equal(2, MainForm.ActiveValueCorrespondences.Count)
                End Sub)
     End Sub
 

@@ -1,13 +1,6 @@
 ''' <summary>Scales: create, modify, delete, the item grid, and scoring answers (issue 8).</summary>
 Public Class Issue8Tests
 
-    ''' <summary>Clicks the row of lstScales that shows the scale at the given position of ActiveScales.</summary>
-    Private Shared Sub ClickScale(ByVal MainForm As frmScaleAssistant, ByVal Position As Integer)
-        For Each Row As ListViewItem In MainForm.lstScales.Items
-            If Row.SubItems(0).Text = CStr(MainForm.ActiveScales(Position).InnerCode) Then Ui.ClickRow(MainForm.lstScales, Row.Index)
-        Next
-    End Sub
-
     ''' <summary>Types one question per row (prompt, then option / points pairs) into the grid and submits it.</summary>
     Private Shared Sub SubmitGrid(ByVal MainForm As frmScaleAssistant, ByVal Name As String, ParamArray Rows As String()())
         MainForm.txtNameOfMultipleItemsScales.Text = Name
@@ -69,7 +62,7 @@ Public Class Issue8Tests
     Public Sub ModifyingAScaleInTheGridReplacesTheEditedItem()
         Ui.Run(Sub()
                    Dim MainForm = Make.SmallScale()
-                   ClickScale(MainForm, 0)
+                   Ui.ClickScale(MainForm, 0)
                    MainForm.ΜεταβολήΣεΠλέγμαΔεδομένωνToolStripMenuItem.PerformClick()
                    Assert.Equal("Τεστ", MainForm.txtNameOfMultipleItemsScales.Text)
                    Assert.Equal("Ίσως", CStr(MainForm.dgrMultipleitems.Item(3, 1).Value))
@@ -81,17 +74,25 @@ Public Class Issue8Tests
                End Sub)
     End Sub
 
-    ' (d) context menu "delete", confirmed: the scale goes, its items stay.
+    ' (d) context menu "delete", confirmed: the scale goes, its items stay and no longer name it;
+    ' Undo brings it back and Redo deletes it again (issue 13 (3)).
     <Fact>
-    Public Sub DeletingAScaleKeepsItsItems()
+    Public Sub DeletingAScaleKeepsItsItemsAndIsUndoneAndRedone()
         Ui.Run(Sub()
                    Dim MainForm = Make.SmallScale()
-                   ClickScale(MainForm, 0)
+                   Ui.ClickScale(MainForm, 0)
                    Ui.Answer(Of frmMyMessageBox)("btnOK")
                    MainForm.DeleteToolStripMenuItem1.PerformClick()
                    Assert.Empty(MainForm.ActiveScales)
                    Assert.Equal(0, MainForm.lstScales.Items.Count)
                    Assert.Equal(3, MainForm.ActiveItems.Count)
+                   For Each Row As ListViewItem In MainForm.lstItems.Items
+                       Assert.DoesNotContain(Row.SubItems.Cast(Of ListViewItem.ListViewSubItem), Function(Cell) Cell.Text.Contains("Τεστ"))
+                   Next
+                   MainForm.imgUndo.PerformClick()
+                   Assert.Single(MainForm.ActiveScales)
+                   MainForm.imgRedo.PerformClick()
+                   Assert.Empty(MainForm.ActiveScales)
                End Sub)
     End Sub
 
@@ -104,7 +105,7 @@ Public Class Issue8Tests
                    Make.Item(MainForm, "Ε1", "Πρώτη", 0)
                    Make.Item(MainForm, "Ε2", "Δεύτερη", 0)
                    Make.Scale(MainForm, "Βαθμοί", 0, 1)
-                   ClickScale(MainForm, 0)
+                   Ui.ClickScale(MainForm, 0)
                    MainForm.btnSubmitToCalc.PerformClick()
                    Dim Grid = MainForm.dgrMultipleitems
                    Dim Answers(,) As String = {{"a", "c", "b"}, {"b", "", "z"}}
@@ -139,7 +140,7 @@ Public Class Issue8Tests
     Public Sub ANewScaleAfterAModificationWithTheListsIsAdded()
         Ui.Run(Sub()
                    Dim MainForm = Make.SmallScale()
-                   ClickScale(MainForm, 0)
+                   Ui.ClickScale(MainForm, 0)
                    MainForm.ΜεταβολήΜεΧρήσηΚαταλόγωνToolStripMenuItem.PerformClick()
                    MainForm.txtScaleOrQuestionnaireLongName.Text = "Αλλαγμένο"
                    MainForm.btnNewScaleOrQuestionnaireSubmit.PerformClick()
@@ -160,7 +161,7 @@ Public Class Issue8Tests
                    Dim MainForm = Make.SmallScale()
                    MainForm.tbMainControl.SelectedTab = MainForm.tbCreate
                    Make.Scale(MainForm, "Δεύτερο", 1, 0)
-                   ClickScale(MainForm, 1)
+                   Ui.ClickScale(MainForm, 1)
                    MainForm.ΜεταβολήΜεΧρήσηΚαταλόγωνToolStripMenuItem.PerformClick()
                    Assert.Equal("Δεύτερο", MainForm.txtScaleOrQuestionnaireLongName.Text)
                    Assert.Equal(2, MainForm.lstSelectedItemsOrScales.Items.Count)

@@ -73,6 +73,13 @@ Public Module Ui
         Raise(List, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
     End Sub
 
+    ''' <summary>Clicks the row of lstScales that shows the scale at the given position of ActiveScales.</summary>
+    Public Sub ClickScale(ByVal MainForm As frmScaleAssistant, ByVal Position As Integer)
+        For Each Row As ListViewItem In MainForm.lstScales.Items
+            If Row.SubItems(0).Text = CStr(MainForm.ActiveScales(Position).InnerCode) Then ClickRow(MainForm.lstScales, Row.Index)
+        Next
+    End Sub
+
     ''' <summary>
     ''' Clicks, as a user does, the named button of the next form of that type to open: for the
     ''' windows that the program shows and then waits on.

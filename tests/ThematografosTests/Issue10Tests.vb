@@ -73,16 +73,12 @@ Public Class Issue10Tests
         Ui.Run(Sub()
                    Dim MainForm = Ui.NewMainForm()
                    Dim Shown As New List(Of String)
-                   Dim Clicker As New System.Windows.Forms.Timer With {.Interval = 50}
-                   AddHandler Clicker.Tick, Sub()
-                                                For Each Box In Application.OpenForms.OfType(Of frmMyAboutBox)().Where(Function(f) f.Visible)
-                                                    Clicker.Stop()
-                                                    Shown.AddRange({Box.TextBox6.Text, Box.TextBox1.Text, Box.TextBox2.Text, Box.TextBox5.Text, Box.TextBox3.Text, Box.TextBox4.Text})
-                                                    Box.Button1.PerformClick()
-                                                    Exit For
-                                                Next
-                                            End Sub
-                   Clicker.Start()
+                   Ui.WhenOpen(Function(Window) TypeOf Window Is frmMyAboutBox,
+                               Sub(Window)
+                                   Dim Box = CType(Window, frmMyAboutBox)
+                                   Shown.AddRange({Box.TextBox6.Text, Box.TextBox1.Text, Box.TextBox2.Text, Box.TextBox5.Text, Box.TextBox3.Text, Box.TextBox4.Text})
+                                   Box.Button1.PerformClick()
+                               End Sub)
                    MainForm.AboutToolStripMenuItem.PerformClick()
 
                    Assert.Equal({StringsRepository.txtThematografosTheSecondHandOfATeacher, StringsRepository.txtAboutThematografos,

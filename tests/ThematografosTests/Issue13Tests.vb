@@ -8,22 +8,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class Issue13Tests
 
-    ''' <summary>Answers every message box with OK until Body ends, and returns how many it answered.</summary>
-    Private Shared Function MessageBoxesAnsweredDuring(ByVal Body As Action) As Integer
-        Dim Answered As Integer = 0
-        Dim Clicker As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler Clicker.Tick, Sub()
-                                     For Each Box In Application.OpenForms.OfType(Of frmMyMessageBox)().Where(Function(f) f.Visible).ToList()
-                                         Answered += 1
-                                         Box.btnOK.PerformClick()
-                                     Next
-                                 End Sub
-        Clicker.Start()
-        Body()
-        Clicker.Stop()
-        Return Answered
-    End Function
-
     ' 1. A grid-made scale of 3 items, submitted with the current cell on the new row, opens for
     ' modification with 3 rows and is saved with 3; then the new grid has its new row and the scoring
     ' sheet has its total row.
@@ -67,7 +51,16 @@ Public Class Issue13Tests
     Public Sub ExitAnsweredOkAsksOnce()
         Ui.Run(Sub()
                    Dim MainForm = Make.SmallScale()
-                   Assert.Equal(1, MessageBoxesAnsweredDuring(Sub() MainForm.mnuExit.PerformClick()))
+                   Dim Asked As Integer = 0
+                   Using Answerer = Ui.Answering(Sub(Window)
+                                                     If TypeOf Window Is frmMyMessageBox Then
+                                                         Asked += 1
+                                                         CType(Window, frmMyMessageBox).btnOK.PerformClick()
+                                                     End If
+                                                 End Sub)
+                       MainForm.mnuExit.PerformClick()
+                   End Using
+                   Assert.Equal(1, Asked)
                    Assert.True(MainForm.IsDisposed)
                End Sub)
     End Sub

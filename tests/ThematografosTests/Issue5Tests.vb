@@ -47,7 +47,7 @@ Public Class Issue5Tests
                    MainForm.tbMainControl.SelectedTab = MainForm.tbManage
                    Ui.ClickRow(MainForm.lstScales, 0)
                    ' The copy dialog asks for the count; each message box on the way is answered OK.
-                   Using Answerer = Answering(Sub(Window)
+                   Using Answerer = Ui.Answering(Sub(Window)
                                                   If TypeOf Window Is frmRandomCopy Then
                                                       CType(Window, frmRandomCopy).NumericUpDown1.Value = 2
                                                       CType(Window, frmRandomCopy).Button1.PerformClick()
@@ -82,7 +82,7 @@ Public Class Issue5Tests
                        MainForm.tbMainControl.SelectedTab = MainForm.tbManage
                    Ui.ClickRow(MainForm.lstScales, 0)
                        MainForm.btnSubmitToWriter.PerformClick()
-                       Using Answerer = Answering(Sub(Window)
+                       Using Answerer = Ui.Answering(Sub(Window)
                                                       If TypeOf Window Is frmMyMessageBox Then
                                                           Said = CType(Window, frmMyMessageBox).TextBox1.Text
                                                           CType(Window, frmMyMessageBox).btnOK.PerformClick()
@@ -97,21 +97,6 @@ Public Class Issue5Tests
         Assert.Equal(StringsRepository.txtWhatToSayIfLibreOfficeIsNotPresent, Said)
         Assert.Empty(Directory.GetFiles(Folder))
     End Sub
-
-    ''' <summary>
-    ''' Like Ui.Answer, for the windows the program waits on, but for every one that opens until the
-    ''' returned timer is disposed: Reply answers each window as a user does.
-    ''' </summary>
-    Private Function Answering(ByVal Reply As Action(Of Form)) As Timer
-        Dim Answerer As New Timer With {.Interval = 50}
-        AddHandler Answerer.Tick, Sub()
-                                      For Each Window In Application.OpenForms.Cast(Of Form)().Where(Function(F) F.Visible).ToList()
-                                          Reply(Window)
-                                      Next
-                                  End Sub
-        Answerer.Start()
-        Return Answerer
-    End Function
 
     ''' <summary>A new empty folder for the stand-in's documents.</summary>
     Private Function NewDocumentsFolder() As String

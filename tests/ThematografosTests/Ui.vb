@@ -89,6 +89,21 @@ Public Module Ui
                  Sub(Window) CType(Window.Controls.Find(ButtonName, True)(0), Button).PerformClick())
     End Sub
 
+    ''' <summary>
+    ''' Like Answer, for the windows the program waits on, but for every one that opens until the
+    ''' returned timer is disposed: Reply answers each window as a user does.
+    ''' </summary>
+    Public Function Answering(ByVal Reply As Action(Of Form)) As System.Windows.Forms.Timer
+        Dim Answerer As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler Answerer.Tick, Sub()
+                                      For Each Window In Application.OpenForms.Cast(Of Form)().Where(Function(F) F.Visible).ToList()
+                                          Reply(Window)
+                                      Next
+                                  End Sub
+        Answerer.Start()
+        Return Answerer
+    End Function
+
     ''' <summary>Once a window that Matches is open and visible, Reply answers it, once.</summary>
     Public Sub WhenOpen(ByVal Matches As Func(Of Form, Boolean), ByVal Reply As Action(Of Form))
         Dim Clicker As New System.Windows.Forms.Timer With {.Interval = 50}

@@ -49,7 +49,7 @@ Public Class clsListviewSorter
             ' Both values must be numeric to compare as numbers, so "9" sorts before "12" rather
             ' than after. A mixed pair falls through to date or text comparison.
             If IsNumeric(string_x) And IsNumeric(string_y) Then
-                Return Val(string_x).CompareTo(Val(string_y))
+                Return CDbl(string_x).CompareTo(CDbl(string_y))
             ElseIf IsDate(string_x) And IsDate(string_y) Then
                 Return Date.Parse(string_x).CompareTo(Date.Parse(string_y))
             Else
@@ -60,7 +60,7 @@ Public Class clsListviewSorter
             If IsNumeric(string_x) And IsNumeric(string_y) Then
                 ' Descending swaps the operands instead of negating the result, so the same three
                 ' value kinds apply in reverse.
-                Return Val(string_y).CompareTo(Val(string_x))
+                Return CDbl(string_y).CompareTo(CDbl(string_x))
             ElseIf IsDate(string_x) And IsDate(string_y) Then
                 Return Date.Parse(string_y).CompareTo(Date.Parse(string_x))
             Else

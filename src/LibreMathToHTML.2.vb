@@ -655,8 +655,9 @@ Partial Module LibreMathToHTML
         ListOfLibreMathObjects.Clear()
         LoadLibreMathObjects()
         For Each MathMLObject In ListOfLibreMathObjects
-            ' Puts a space before every keyword that is followed by a space.
-            FormulaToChange = FormulaToChange.Replace(MathMLObject.Formula + " ", " " + MathMLObject.Formula + " ")
+            ' Puts a space before every keyword that is followed by a space. A keyword that begins
+            ' with a letter must not follow one, so "dot" inside "ddot" stays where it is.
+            FormulaToChange = System.Text.RegularExpressions.Regex.Replace(FormulaToChange, If(Char.IsLetter(MathMLObject.Formula, 0), "(?<![A-Za-z])", "") + System.Text.RegularExpressions.Regex.Escape(MathMLObject.Formula + " "), " " + MathMLObject.Formula + " ")
         Next
         FormulaInParties = FormulaInParts(FormulaToChange)
         ' The deepest brace level present.

@@ -201,7 +201,7 @@ Module StringsRepository
   ''' "x" η οποία υποβλήθηκε στις &lt;date&gt; ; .
   ''' </summary>
   Public txtPleaseConfirmDeletionOfTheItemWithPromptdd As String = "Είστε σίγουρος/η πως θέλετε τη διαγραφή της ερώτηση/άσκηση με εκφώνηση """
-  Public txtSubmitedIn As String = """ η οποία υποβλήθηκε στις"
+  Public txtSubmitedIn As String = """ η οποία υποβλήθηκε στις "
   ''' <summary>
   ''' In Greek the ";" is the question mark, so this ends the confirmation question.
   ''' </summary>

@@ -16,13 +16,12 @@ Public Class frmCreateWriter
                 .TypeOfAnswersToAppear = 6
             End If
         End With
-        ' Any failure while creating the document is swallowed, so the success message appears
-        ' only when creation returns normally.
+        ' The success message appears only when creation returns normally; a failure is shown.
         Try
             frmScaleAssistant.CreateUniqueWriterDocumentFromScale(frmScaleAssistant.InnerCodeOfScale)
             frmScaleAssistant.MyPopUpMessage("Το έγγραφο δημιουργήθηκε επιτυχώς!", frmScaleAssistant.Width, frmScaleAssistant.Height, False, -1)
         Catch ex As Exception
-
+            frmScaleAssistant.MyMessageBox(ex.Message, StringsRepository.txtRunTimeError, StringsRepository.btnOKText, StringsRepository.btnAbortText)
         End Try
         ' The dialog closes whether or not the export succeeded.
         Me.Close()

@@ -98,20 +98,15 @@ Partial Public Class frmMathematicalFormulas
                         PutFormulaAtCaret(frmScaleAssistant.txtNewItemShortName,
                                                FormulaToAdd)
                         ' This stores the position just after the inserted symbol so the caret can
-                        ' be put back there. It adds the symbol length to SelectionStart as read
-                        ' after the text was replaced. For example, 4 plus a 3-character symbol
-                        ' gives 7. Len(Nothing) is 0, so an empty symbol leaves the stored value
-                        ' equal to SelectionStart.
-                        IdNewItemShortNameCaretPosition = frmScaleAssistant.txtNewItemShortName.SelectionStart +
-                                                     Len(FormulaToAdd)
+                        ' be put back there: PutFormulaAtCaret left SelectionStart there. For
+                        ' example, a caret at 4 and a 3-character symbol give 7.
+                        IdNewItemShortNameCaretPosition = frmScaleAssistant.txtNewItemShortName.SelectionStart
                     Case SelectedObjectOnWhichTheUserClicks.txtItemPrompt
                         PutFormulaAtCaret(frmScaleAssistant.txtItemPrompt, FormulaToAdd)
-                        IdNewItemPromptCaretPosition = frmScaleAssistant.txtItemPrompt.SelectionStart +
-                                                     Len(FormulaToAdd)
+                        IdNewItemPromptCaretPosition = frmScaleAssistant.txtItemPrompt.SelectionStart
                     Case SelectedObjectOnWhichTheUserClicks.txtSolutionOfTheExercise
                         PutFormulaAtCaret(frmScaleAssistant.txtSolutionOfTheExercise, FormulaToAdd)
-                        IdNewItemSolutionCaretPosition = frmScaleAssistant.txtSolutionOfTheExercise.SelectionStart +
-                            Len(FormulaToAdd)
+                        IdNewItemSolutionCaretPosition = frmScaleAssistant.txtSolutionOfTheExercise.SelectionStart
                 End Select
 
             ' The scale options editor accepts symbols only in the long name and the description.

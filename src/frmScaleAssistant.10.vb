@@ -590,6 +590,9 @@ Partial Public Class frmScaleAssistant
                     Scale.ItemOrderOfAppearance.RemoveAt(arrayOfMissingItem(irItem))
                 End If
             Next
+            If arrayOfMissingItem.Count > 0 And InCaseOfNotCorrectReadingThenDelete = True Then
+                DeletedScales.Add(Scale) 'the first pass has removed them, so the second finds none
+            End If
             arrayOfMissingItem.Clear()
 
             IdItemInFile = 0

@@ -309,6 +309,8 @@ Partial Public Class frmScaleAssistant
 
             .RefreshValueCorrespondenceListView(lstAvailableValCorr)
             lstSelectedVerticalValCorr.Items.Clear()
+            ' The list is rebuilt before a remembered row is checked below, so the check stays.
+            PrepareListOfpnlNewItem()
 
             ' Free answer is forced when no value correspondences exist, since multiple choice
             ' would have nothing to offer.
@@ -338,8 +340,6 @@ Partial Public Class frmScaleAssistant
         txtSolutionOfTheExercise.Text = Nothing
 
         txtItemPrompt.Focus()
-
-        PrepareListOfpnlNewItem()
 
     End Sub
     Private Sub btnAbortNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbortNewItem.Click
@@ -422,10 +422,10 @@ Partial Public Class frmScaleAssistant
                 Else
                     .TheFreeChoiceIsTheDefault = False
                     ' The loop does not stop at the first match, so if several rows are checked,
-                    ' the last one wins.
+                    ' the last one wins. Its inner code, in column 0, is remembered.
                     For i = 0 To lstAvailableValCorr.Items.Count - 1
                         If lstAvailableValCorr.Items(i).Checked = True Then
-                            .ValueCorrespondenceToRemember = i
+                            .ValueCorrespondenceToRemember = lstAvailableValCorr.Items(i).Text
                         End If
                     Next
                 End If

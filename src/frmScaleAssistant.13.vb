@@ -160,14 +160,16 @@ Partial Public Class frmScaleAssistant
     End Sub
 
     Private Sub btnDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDown.Click
-        ' The early exit guarantees at least one row, so Items(0) is valid on the first pass.
+        ' The early exit guarantees at least one row, so the last row is valid on the first pass.
         If lstSelectedItemsOrScales.SelectedItems.Count = 0 Then
             Exit Sub
         End If
 
-        Dim i As Integer = 0
+        ' Scanning from the bottom moves a block of selected rows down together, as btnUp's scan
+        ' from the top moves it up.
+        Dim i As Integer = lstSelectedItemsOrScales.Items.Count - 1
         Do
-            ' The last row cannot move down. The loop condition also stops before it.
+            ' The last row cannot move down.
             If lstSelectedItemsOrScales.Items(i).Selected = True And i < lstSelectedItemsOrScales.Items.Count - 1 Then
 
                 Dim ItemX As New clsItem
@@ -181,14 +183,9 @@ Partial Public Class frmScaleAssistant
 
                 lstSelectedItemsOrScales.Items(i + 1).Selected = True
                 lstSelectedItemsOrScales.Items(i).Selected = False
-
-                ' The extra step skips the row just moved down, so it is not picked up again and
-                ' pushed further. For example, a selected row at index 2 goes to 3, and scanning
-                ' resumes at 4.
-                i += 1
             End If
-            i += 1
-        Loop While i < lstSelectedItemsOrScales.Items.Count - 1
+            i -= 1
+        Loop While i >= 0
     End Sub
 
     Private Sub InitpnlNewScaleOrQuestionnaire()
@@ -504,7 +501,7 @@ Partial Public Class frmScaleAssistant
 
         ' The caption sits above the list, one thirty-fifth of the form height higher.
         lblAvailableValueCorrespondence.Top = lstValueCorrespondence.Top - Me.Height / 35
-        lblAvailableValueCorrespondence.Left = lstItems.Left + lstItems.Width / 2 - (lblAvailableValueCorrespondence.Width / 2)
+        lblAvailableValueCorrespondence.Left = lstValueCorrespondence.Left + lstValueCorrespondence.Width / 2 - (lblAvailableValueCorrespondence.Width / 2)
 
         btnMaximizelstValueCorrespondence.Hide()
         btnMinimizelstValueCorrespondence.Show()
@@ -532,7 +529,7 @@ Partial Public Class frmScaleAssistant
         SetListViewSize(lstValueCorrespondence, 4)
 
         lblAvailableValueCorrespondence.Top = lstValueCorrespondence.Top - Me.Height / 35
-        lblAvailableValueCorrespondence.Left = lstItems.Left + lstItems.Width / 2 - (lblAvailableValueCorrespondence.Width / 2)
+        lblAvailableValueCorrespondence.Left = lstValueCorrespondence.Left + lstValueCorrespondence.Width / 2 - (lblAvailableValueCorrespondence.Width / 2)
 
         btnMinimizelstValueCorrespondence.Hide()
         btnMaximizelstValueCorrespondence.Show()

@@ -68,9 +68,10 @@ Partial Public Class frmScaleAssistant
 
     Public Function RowIsEmpty(ByVal Row As Integer) As Boolean
         RowIsEmpty = True
-        For i As Integer = 0 To IdMultipleItemsName
-            ' Only Nothing counts as empty here: a cell holding "" makes the row count as filled.
-            If Not (IsNothing(dgrMultipleitems.Item(Row, i).FormattedValue)) Then
+        ' Columns 0 to 20: the prompt and the ten option / points pairs. A cell is empty when it
+        ' shows no text.
+        For i As Integer = 0 To IdMultipleItemsName - 1
+            If Len(dgrMultipleitems.Item(i, Row).FormattedValue) > 0 Then
                 Return False
             End If
         Next
@@ -139,7 +140,8 @@ Partial Public Class frmScaleAssistant
                 stValueLine = CType(dgrMultipleitems.Item(MultipleItemsLines - 1, Row - 1).FormattedValue, String)
                 For i = 0 To stValueLine.Length - 1
                     char1 = stValueLine.Chars(i)
-                    If (char1 <> "-" And char1 <> "0" And char1 <> "1" And char1 <> "2" And char1 <> "3" And char1 <> "4" _
+                    ' A minus is a sign only in front of digits.
+                    If ((char1 <> "-" Or i > 0 Or stValueLine.Length = 1) And char1 <> "0" And char1 <> "1" And char1 <> "2" And char1 <> "3" And char1 <> "4" _
                 And char1 <> "5" And char1 <> "6" And char1 <> "7" And char1 <> "8" And char1 <> "9") Then
                         dgrMultipleitems.Item(MultipleItemsLines - 1, Row - 1).Style.BackColor = Color.YellowGreen
                         RowsToCheck.Add("Ο " & CStr(Math.Truncate(MultipleItemsLines / 2)) & "ος βαθμός της " & CType(Row, String) & "ης ερώτησης πρέπει να είναι αριθμός!" & vbCrLf)
@@ -554,8 +556,8 @@ Partial Public Class frmScaleAssistant
         Dim Column As Integer
         Column = 0
         ' Counts consecutive used columns from column 2 onward. For example, if columns 2 and 3
-        ' have text and 4 is empty in every row, the result is 2.
-        While Not AllCellsEmpty(Column + 2, Row_finish)
+        ' have text and 4 is empty in every row, the result is 2. It stops at the last column.
+        While Column + 2 < dgrMultipleitems.ColumnCount AndAlso Not AllCellsEmpty(Column + 2, Row_finish)
             Column = Column + 1
         End While
         Return Column

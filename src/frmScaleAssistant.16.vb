@@ -105,7 +105,7 @@ Partial Public Class frmScaleAssistant
 
                 ' Resets the checked columns to near-white before each pass, so corrected cells
                 ' lose their earlier highlight.
-                For j As Integer = 1 To IdMultipleItemsName
+                For j As Integer = 0 To IdMultipleItemsName
                     For i As Integer = 1 To NumOfRows
                         oCell = objSheetPraw.getCellByPosition(ItemPromptColumn + j - 3, ItemPromptRow + i - 1)
                         oCell.CellBackColor = RGB(250, 250, 250)
@@ -302,9 +302,9 @@ Partial Public Class frmScaleAssistant
 
             Dim FileToSaveThisDocumentAs As String
 
-            ' Hour, day, month and year are joined with no separators, so runs within the same
-            ' hour give the same file name.
-            FileToSaveThisDocumentAs = WorkingDirectory & "\Calc" & Now.Hour & Now.Day & Now.Month & Now.Year & ".ods"
+            ' Hour, day, month and year are joined with separators, so runs within the same hour
+            ' give the same file name, and only those.
+            FileToSaveThisDocumentAs = WorkingDirectory & "\Calc" & Now.Hour & "_" & Now.Day & "_" & Now.Month & "_" & Now.Year & ".ods"
 
             Dim ChangedFileNameIfNecessary As String
             ChangedFileNameIfNecessary = FileToSaveThisDocumentAs
@@ -316,12 +316,12 @@ Partial Public Class frmScaleAssistant
             Try
                 ' storeToURL writes a copy, and the document is closed right after.
                 objDocumentPraw.storeToURL(ChangedFileNameIfNecessary, objArgs)
+                KeepLogFile(StringsRepository.txtFinalCalcHTMLMessage & FileToSaveThisDocumentAs & StringsRepository.txtDot & StringsRepository.txtYouMayLaterChange)
+                SetInfoLabelText(StringsRepository.txtFinalCalcHTMLMessageShort, False)
             Catch ex As Exception
                 MyMessageBox("Φαίνεται πως το αρχείο " & FileToSaveThisDocumentAs & " είναι ανοικτό. Κλείστε το και επαναλάβετε τη διαδικασία!", StringsRepository.txtRunTimeError, StringsRepository.btnOKText, StringsRepository.btnAbortText, 1.0F, 0, 0)
             End Try
 
-            KeepLogFile(StringsRepository.txtFinalCalcHTMLMessage & FileToSaveThisDocumentAs & StringsRepository.txtDot & StringsRepository.txtYouMayLaterChange)
-            SetInfoLabelText(StringsRepository.txtFinalCalcHTMLMessageShort, False)
             objDocumentPraw.Close(True)
         Else
             objDocumentPraw.Close(True)

@@ -65,12 +65,12 @@ Partial Public Class frmScaleAssistant
                 & LibreMathToHTML.ChangeFormulaToMathML(Math) & " </math> " & TransformLibreOfficeMathToMathML(AfterMath, PrepareForPHP, Translate)
             End If
         Else
-            ' PHP requires the closing EOQ of a heredoc at the start of its own line, which is why
-            ' vbNewLine comes before it. The raw formula text is also passed as the third argument
-            ' of the mathml call.
-            MathMLOutput = "<?php " & vbNewLine & "$math=<<<EOQ" & vbNewLine & "<math xmlns=""http://www.w3.org/1998/Math/MathML"">" & vbNewLine _
-            & LibreMathToHTML.ChangeFormulaToMathML(Math) & vbNewLine & "</math>" & vbNewLine & "EOQ;" & vbNewLine & "mathml(""thematografos_equation"",$math,""" & Math _
-            & """);" & vbNewLine & "?>"
+            ' PHP requires the closing EOQ of a nowdoc at the start of its own line, which is why
+            ' vbNewLine comes before it; a nowdoc, unlike a heredoc, keeps a $ as it is. The raw
+            ' formula text is also passed, single-quoted, as the third argument of the mathml call.
+            MathMLOutput = "<?php " & vbNewLine & "$math=<<<'EOQ'" & vbNewLine & "<math xmlns=""http://www.w3.org/1998/Math/MathML"">" & vbNewLine _
+            & LibreMathToHTML.ChangeFormulaToMathML(Math) & vbNewLine & "</math>" & vbNewLine & "EOQ;" & vbNewLine & "mathml(""thematografos_equation"",$math," & PHPSingleQuotedString(Math) _
+            & ");" & vbNewLine & "?>"
 
             ' In PHP mode Translate is always passed on as False, so no segment is given Greek
             ' entities.
@@ -323,7 +323,7 @@ Partial Public Class frmScaleAssistant
                 Case "ο"
                     HTMLTranslation = HTMLTranslation & "&omicron;"
                 Case "ό"
-                    HTMLTranslation = HTMLTranslation & "&oacute;"
+                    HTMLTranslation = HTMLTranslation & "&omicron;"
                 Case "Π"
                     HTMLTranslation = HTMLTranslation & "&Pi;"
                 Case "π"
@@ -406,6 +406,11 @@ Partial Public Class frmScaleAssistant
             End If
         Next
         Return StringForGreekVersionWithOutSlash
+    End Function
+
+    ' The text as a single-quoted PHP string: only \ and ' are escaped in one, so $ and " stay as typed.
+    Private Function PHPSingleQuotedString(ByVal AString As String) As String
+        Return "'" & Replace(Replace(AString, "\", "\\"), "'", "\'") & "'"
     End Function
 
 End Class

@@ -488,8 +488,8 @@ Partial Public Class frmScaleAssistant
         Try
             SaveAllDataToFile(FileNameToSave)
             ' This is reached even when single modules failed, because SaveAllDataToFile catches
-            ' those itself. Only a failure outside its per-module Try blocks skips this line.
-            CanCloseApplication = True
+            ' those itself; the work counts as saved only when none failed.
+            CanCloseApplication = (SaveProcedureErrorReport.Count = 0)
             ChangeTextOfTheMainWindow()
         Catch Er
             SaveProcedureErrorReport.Add(txtErrorWhileSaving)
@@ -517,6 +517,7 @@ Partial Public Class frmScaleAssistant
     Private Sub mnuSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAs.Click
         Dim fileNameToSave As String
         CloseAll("frmPopUpWindow")
+        SaveProcedureErrorReport.Clear()
         If Not My.Computer.FileSystem.DirectoryExists(WorkingDirectory) Then
             SaveFileDialog1.InitialDirectory = Directory.GetCurrentDirectory()
             WorkingDirectory = Directory.GetCurrentDirectory()
@@ -533,8 +534,10 @@ Partial Public Class frmScaleAssistant
         Try
             SaveAllDataToFile(fileNameToSave)
             CurrentlyOpenFile = fileNameToSave
-            CanCloseApplication = True
+            CanCloseApplication = (SaveProcedureErrorReport.Count = 0)
             ChangeTextOfTheMainWindow()
+            ' Modules that failed on their own are reported as Save reports them.
+            If SaveProcedureErrorReport.Count > 0 Then MyMessageBox(String.Concat(SaveProcedureErrorReport), txtErrorWhileSaving, btnOKText, btnAbortText, 1.0F, 0, 0)
         Catch er As Exception
             MyMessageBox(txtCriticalErrorWhileSavingData, txtRunTimeError, btnOKText, btnAbortText, 1.0F, 0, 0)
         End Try

@@ -4,6 +4,9 @@ Partial Public Class frmScaleAssistant
     'Values for situations.
 
     'Διαδικασίες για την "Δημιουργία Τυχαίων Αντιγράφων Εξέτασης/Ερωτηματολογίου".
+    ' One generator for every draw: a new one per draw, seeded by the clock, repeats its numbers
+    ' within one tick, and the copies are all made at once.
+    Private myrandom As New Random
     Private Function CreateRandomCopyOfTheList(ByVal OriginalList As List(Of Integer)) As List(Of Integer)
         Dim RandomList As New List(Of Integer)
         Dim TemporaryList As New List(Of Integer)
@@ -11,7 +14,6 @@ Partial Public Class frmScaleAssistant
         ' ItemOrderOfAppearance.
         TemporaryList = New List(Of Integer)(OriginalList)
         For i = 0 To OriginalList.Count - 1
-            Dim myrandom As New Random
             Dim BReplace As Boolean
             Dim y As Integer
             BReplace = False
@@ -20,19 +22,19 @@ Partial Public Class frmScaleAssistant
                 ' TemporaryList; each accepted value is removed, so the result is a permutation,
                 ' e.g. [5,8,9] with y=1 gives 8, leaving [5,9].
                 y = myrandom.Next(0, TemporaryList.Count)
-                MsgBox("RandomNumber = " & CStr(y))
+                Diagnostics.Debug.Print("RandomNumber = " & CStr(y))
                 ' A value already placed is never added a second time; the Do loop repeats until a
                 ' fresh value is drawn.
                 If RandomList.Contains(TemporaryList.Item(y)) Then
                 Else
                     RandomList.Add(TemporaryList.Item(y))
-                    MsgBox("topotheto : " & CStr(TemporaryList.Item(y)))
+                    Diagnostics.Debug.Print("topotheto : " & CStr(TemporaryList.Item(y)))
                     BReplace = True
                     TemporaryList.RemoveAt(y)
                 End If
             Loop Until BReplace = True
         Next
-        MsgBox("teliose")
+        Diagnostics.Debug.Print("teliose")
         Return RandomList
     End Function
     Private Sub MakeRandomWriterDocumentFromQuestionnaire(ByVal BufferQuestionnaire As clsScale, ByVal Rank As Integer, ByVal RandomItemPosition As List(Of Integer))

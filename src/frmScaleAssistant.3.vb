@@ -79,7 +79,8 @@ Partial Public Class frmScaleAssistant
         ' InStr is 1-based and uses a text compare, so matching the separator ignores case.
         tmpPosition = InStr(tmpSringToSplit, StringToUse, CompareMethod.Text)
 
-        Do
+        ' A text without the separator gives no parts.
+        Do While tmpPosition <> 0
 
             MySplit.Add(Trim(Mid(tmpSringToSplit, 1, tmpPosition - 1)))
 
@@ -90,7 +91,7 @@ Partial Public Class frmScaleAssistant
 
             tmpPosition = InStr(tmpSringToSplit, StringToUse, CompareMethod.Text)
 
-        Loop While tmpPosition <> 0
+        Loop
 
         Return MySplit
 

@@ -57,9 +57,9 @@ Partial Public Class frmScaleAssistant
             Call CreateFormula(FormulaText, objCoreReflection, myDoc, objText, objCursor, dummyArray)
             Rest = Mid(StringToAnalyze, Δz + 2, Len(StringToAnalyze) - Δz)
             ' The text after the formula goes through the same procedure, so a line may hold
-            ' several formulas. The remainder is passed DoNotChangeLine, so the original NewLine
-            ' value never reaches it.
-            PrintLineToFile(Rest, DoNotChangeLine, objCoreReflection, myDoc, objText, objCursor, dummyArray, FontWeight, Align)
+            ' several formulas. The remainder keeps NewLine, so the line feed asked for follows
+            ' the last piece of the line.
+            PrintLineToFile(Rest, NewLine, objCoreReflection, myDoc, objText, objCursor, dummyArray, FontWeight, Align)
 
 
         End If
@@ -220,13 +220,17 @@ Partial Public Class frmScaleAssistant
 
     Private Function LibreOfficeIsNotPresent() As Boolean
 
-        Return IsNothing(My.Computer.Registry.CurrentUser.OpenSubKey("Software\LibreOffice", False))
+        Using LibreOfficeKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\LibreOffice", False)
+            Return IsNothing(LibreOfficeKey)
+        End Using
 
     End Function
 
     Private Function OpenOfficeIsNotPresent() As Boolean
 
-        Return IsNothing(My.Computer.Registry.CurrentUser.OpenSubKey("Software\OpenOffice.org", False))
+        Using OpenOfficeKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\OpenOffice.org", False)
+            Return IsNothing(OpenOfficeKey)
+        End Using
 
     End Function
 

@@ -170,12 +170,13 @@ Partial Public Class frmScaleAssistant
             BufferValueCorrespondenceInnerCode = BufferItem.ValueCorrespondence
             ValueCor_no = FindValueCorrespondencePositionInActiveListFromInnerCode(BufferValueCorrespondenceInnerCode)
             ' One entry is added per item, open questions included, so index ItemCounter here
-            ' matches the question row used later for checking and scoring.
-            CurrentValueCorrespondence.Add(ActiveValueCorrespondences(ValueCor_no))
+            ' matches the question row used later for checking and scoring. An open question has
+            ' no set, so it gets an empty one: only a blank answer is accepted, and it scores 0.
+            CurrentValueCorrespondence.Add(If(ValueCor_no < 0, New clsValueCorrespondence, ActiveValueCorrespondences(ValueCor_no)))
 
             ' Second sheet only. First sheet is just a number.
             If BufferValueCorrespondenceInnerCode = NullValueCorrespondenceInnerCode Then
-                PutIntoCalc(sheet2, CentralCellPositionX + 2, CellPositionY - 1 + ItemCounter, "Ερώτηση ανοικτής συμπλήρωσης...", 1, 0)
+                PutIntoCalc(sheet2, CentralCellPositionX + 6, CellPositionY - 1 + ItemCounter, "Ερώτηση ανοικτής συμπλήρωσης...", 1, 0)
             Else
                 Dim BufferValueCorrespondence As New clsValueCorrespondence
                 BufferValueCorrespondence = ActiveValueCorrespondences(ValueCor_no)
@@ -224,6 +225,7 @@ Partial Public Class frmScaleAssistant
             Try
                 MaxCollumsFound = CountAnswers(oCalcDocument, sheet1, CentralCellPositionX, CentralCellPositionY - 1, CentralCellPositionY + QuestionCounter - 1)
             Catch Ex As Exception
+                MyMessageBox(Ex.Message, StringsRepository.txtRunTimeError, StringsRepository.btnOKText, StringsRepository.btnAbortText, 1.0F, 0, 0)
                 Exit Sub
             End Try
             Dim TemporaryLocation As Object

@@ -309,7 +309,9 @@ Partial Public Class frmScaleAssistant
     ''' </summary>
     Private Function TryToReadRegistry(ByVal WhatToLookFor As Object, ByVal ValueToPutIfRegistryIsNothing As Object, Optional ByRef Result As Object = True)
         Dim temp As Object
-        temp = My.Computer.Registry.CurrentUser.OpenSubKey("Software\ScaleAssistant", True).GetValue(WhatToLookFor)
+        Using ProgramKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\ScaleAssistant", True)
+            temp = ProgramKey.GetValue(WhatToLookFor)
+        End Using
         If IsNothing(temp) Then
             Result = False
             Return ValueToPutIfRegistryIsNothing
@@ -321,9 +323,8 @@ Partial Public Class frmScaleAssistant
     Private Sub InitializeRegistry()
         Try
             ' This must stay before the reads. CreateSubKey opens the key if it exists or creates
-            ' it, so the OpenSubKey call in TryToReadRegistry finds it. The returned key object is
-            ' not kept.
-            My.Computer.Registry.CurrentUser.CreateSubKey("Software\ScaleAssistant")
+            ' it, so the OpenSubKey call in TryToReadRegistry finds it. The returned key is closed.
+            My.Computer.Registry.CurrentUser.CreateSubKey("Software\ScaleAssistant").Close()
             MakeOwnerDrawListView = True
             WorkingDirectory = TryToReadRegistry("WorkingDirectory", Directory.GetCurrentDirectory())
             KeepBackupFiles = TryToReadRegistry("KeepBackupFiles", True)

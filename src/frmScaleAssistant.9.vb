@@ -340,10 +340,10 @@ Partial Public Class frmScaleAssistant
         Me.SetColorsToGroupBox(grbNameOfMultipleItemScale)
         Me.SetColorsToTextBox(TextBox2)
 
-        grbNameOfMultipleItemScale.Top = 0.03 * pnlNewValueCorrespondence.Height
+        grbNameOfMultipleItemScale.Top = 0.03 * pnlMultipleItems.Height
         grbNameOfMultipleItemScale.Width = grbNewScaleOrQuestionnaireLongName.Width
         grbNameOfMultipleItemScale.Left = grbNewScaleOrQuestionnaireLongName.Left
-        grbNameOfMultipleItemScale.Height = 0.1 * pnlNewValueCorrespondence.Height
+        grbNameOfMultipleItemScale.Height = 0.1 * pnlMultipleItems.Height
         Label25.Text = StringsRepository.txtShortName
         Label25.Left = 0.03 * grbNewItemShortName.Width
 

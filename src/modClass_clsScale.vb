@@ -197,13 +197,12 @@ Public Class clsScaleOrQuestionnairePredecessor
         TheSplit = frmScaleAssistant.MySplit(OneLineFromTheFile, frmScaleAssistant.txtModulePartEnd)
         Dim a1, i1 As Int32
         For i1 = 0 To TheSplit.Count - 1
-            ' Each segment after the first starts with the space that SaveScaleToFile writes
-            ' before the tag. That is why IndexOf searches with the leading space, while Contains
-            ' searches with the trimmed tag.
+            ' MySplit trims each segment, so a segment starts with the tag itself and ends with
+            ' the value, without the spaces that SaveScaleToFile writes around them.
             If TheSplit(i1).Contains(Trim(" #ShortName:")) Then
-                ' Mid is 1-based, so the 0-based IndexOf plus the tag length plus 1 points just
-                ' past the colon. For " #ShortName:Abc " IndexOf is 0, Len is 12 and a1 is 13, so
-                ' Mid gives "Abc ". The value keeps the space written before the separator.
+                ' IndexOf searches with the leading space, which the trimmed segment lacks, so it
+                ' gives -1. For "#ShortName:Abc" Len is 12 and a1 is 12, just past the colon in
+                ' 1-based Mid, which gives "Abc".
                 a1 = TheSplit(i1).IndexOf(" #ShortName:") + Len(" #ShortName:") + +1
                 Me.Name = Mid(TheSplit(i1), a1)
             ElseIf TheSplit(i1).Contains(Trim(" #DateSubmitted:")) Then

@@ -79,6 +79,7 @@ Public Class Issue13Tests
                    Palette.btnxovery.PerformClick()
                    Palette.btnsqrtx.PerformClick()
                    Assert.Equal("x is {α} over {β}  {sqrt{x}} ", MainForm.txtItemPrompt.Text)
+                   Assert.Equal(MainForm.txtItemPrompt.Text.Length, Palette.IdNewItemPromptCaretPosition)
                End Sub)
     End Sub
 

@@ -40,18 +40,20 @@ Public Class Issue5Tests
     End Sub
 
     <Fact>
-    Public Sub TwoRandomCopiesGiveTwoDocumentsOfTheScalesQuestions()
+    Public Sub TenRandomCopiesGiveTenDocumentsOfTheScalesQuestionsInDifferentOrders()
         Dim Folder = NewDocumentsFolder()
+        Dim MessageBoxes = 0
         Ui.Run(Sub()
                    Dim MainForm = Make.SmallScale()
                    MainForm.tbMainControl.SelectedTab = MainForm.tbManage
                    Ui.ClickRow(MainForm.lstScales, 0)
-                   ' The copy dialog asks for the count; each message box on the way is answered OK.
+                   ' The copy dialog asks for the count; a message box on the way is counted and answered OK.
                    Using Answerer = Ui.Answering(Sub(Window)
                                                   If TypeOf Window Is frmRandomCopy Then
-                                                      CType(Window, frmRandomCopy).NumericUpDown1.Value = 2
+                                                      CType(Window, frmRandomCopy).NumericUpDown1.Value = 10
                                                       CType(Window, frmRandomCopy).Button1.PerformClick()
                                                   ElseIf Window.GetType().Name = "MessageBoxForm" Then
+                                                      MessageBoxes += 1
                                                       Window.Controls.OfType(Of Button)().First().PerformClick()
                                                   End If
                                               End Sub)
@@ -59,14 +61,19 @@ Public Class Issue5Tests
                        Ui.Raise(MainForm.btnRandomCopy, "OnClick", EventArgs.Empty)
                    End Using
                End Sub)
+        Assert.Equal(0, MessageBoxes)
         Dim Documents = Directory.GetFiles(Folder)
-        Assert.Equal(2, Documents.Length)
+        Assert.Equal(10, Documents.Length)
+        Dim Orders As New HashSet(Of String)
         For Each Document In Documents
             Dim Written = File.ReadAllText(Document)
-            For Each Prompt In {"Πρώτη ερώτηση", "Δεύτερη ερώτηση", "Τρίτη ερώτηση"}
+            Dim Prompts = {"Πρώτη ερώτηση", "Δεύτερη ερώτηση", "Τρίτη ερώτηση"}
+            For Each Prompt In Prompts
                 Assert.Contains(Prompt, Written)
             Next
+            Orders.Add(String.Join(",", Prompts.OrderBy(Function(Prompt) Written.IndexOf(Prompt))))
         Next
+        Assert.True(Orders.Count > 1)
     End Sub
 
     <Fact>

@@ -57,6 +57,38 @@ Public Class Issue6Tests
         IO.Directory.Delete(Folder, True)
     End Sub
 
+    ' A password with $ and ", a scale name with ', and a prompt on two lines reach the grading page as typed.
+    <Fact>
+    Public Sub TheMailedGradingPageKeepsTheMailSettingsAndPromptsAsTyped()
+        Dim Folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "issue6-" & Guid.NewGuid().ToString("N"))).FullName
+        Ui.Run(Sub()
+                   Dim MainForm = Ui.NewMainForm()
+                   Make.ValueCorrespondence(MainForm, "Συμφωνία", "Ναι", "Όχι")
+                   Make.Item(MainForm, "Ε1", "Πρώτη" & vbLf & "γραμμή", 0)
+                   Make.Scale(MainForm, "Test's", 0)
+                   Ui.ClickRow(MainForm.lstScales, 0)
+                   MainForm.btnSubmitToHTML.PerformClick()
+                   Dim Dialog = Application.OpenForms.OfType(Of frmCreateHTML)().Single()
+                   Dialog.txtWorkingDirectory.Text = Folder
+                   Dialog.rbtHTMLWithPHP.Checked = True
+                   Dialog.chkSendEmail.Checked = True
+                   Dialog.chkRememberEmail.Checked = False
+                   Dialog.txtEmailHost.Text = "localhost"
+                   Dialog.txtUserName.Text = "teacher"
+                   Dialog.txtEmailPassword.Text = "pa$s""word"
+                   Dialog.txtEmailPassword2.Text = "pa$s""word"
+                   Dialog.txtEmaiSCHAddress.Text = "teacher@localhost"
+                   Dialog.txtEmailAddressToReceiveData.Text = "results@localhost"
+                   Ui.Answer(Of frmMyMessageBox)("btnOK")
+                   Dialog.btnContinue.PerformClick()
+               End Sub)
+        Dim Grading = IO.File.ReadAllText(IO.Directory.GetFiles(Folder, "*.php").Single())
+        Assert.Contains("$mail -> Password = 'pa$s""word';", Grading)
+        Assert.Contains("Test\'s '", Grading)
+        Assert.Contains("Πρώτη γραμμή, από", Grading)
+        IO.Directory.Delete(Folder, True)
+    End Sub
+
     ''' <summary>The main window's private converter of a text with formulas between $$ … $$.</summary>
     Private Shared Function TransformLibreOfficeMathToMathML(ByVal MainForm As frmScaleAssistant, ByVal Text As String) As String
         Dim Transform = GetType(frmScaleAssistant).GetMethod("TransformLibreOfficeMathToMathML", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -87,6 +119,13 @@ Public Class Issue6Tests
     Public Sub AFormulaMayBeginWithAnOperator()
         Assert.Contains("<mo stretchy=""false"">-</mo><mrow><mfrac>", LibreMathToHTML.ChangeFormulaToMathML("-{1} over {2}"))
         Assert.Contains("<mfrac>", LibreMathToHTML.ChangeFormulaToMathML(" overline {a} "))
+    End Sub
+
+    <Fact>
+    Public Sub AKeywordInsideALongerOneIsNotSplitOut()
+        Assert.Contains("<mo stretchy=""false"">..</mo>", LibreMathToHTML.ChangeFormulaToMathML("ddot x"))
+        Assert.DoesNotContain("<mo stretchy=""false"">.</mo>", LibreMathToHTML.ChangeFormulaToMathML("ddot x"))
+        Assert.Contains("∤", LibreMathToHTML.ChangeFormulaToMathML("a ndivides b"))
     End Sub
 
     <Fact>

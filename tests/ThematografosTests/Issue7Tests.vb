@@ -206,6 +206,25 @@ Public Class Issue7Tests
     End Sub
 
     <Fact>
+    Public Sub TheRememberedSetIsCheckedInTheNextItemForm()
+        Ui.Run(Sub()
+                   Dim MainForm = Ui.NewMainForm()
+                   Make.ValueCorrespondence(MainForm, "Α", "Ναι", "Όχι")
+                   Make.ValueCorrespondence(MainForm, "Β", "Λίγο", "Πολύ")
+                   MainForm.ValueCorrespondenceToRemember = MainForm.ActiveValueCorrespondences(1).InnerCode
+                   MainForm.btnCreateItem.PerformClick()
+                   Assert.True(MainForm.lstAvailableValCorr.Items(1).Checked)
+                   MainForm.chkRememberChoices.Checked = True
+                   MainForm.txtItemPrompt.Text = "Πρώτη"
+                   Pick(MainForm.lstAvailableValCorr, 1)
+                   MainForm.btnSubmitNewItem.PerformClick()
+                   Assert.Equal(MainForm.ActiveValueCorrespondences(1).InnerCode, MainForm.ValueCorrespondenceToRemember)
+                   MainForm.btnCreateItem.PerformClick()
+                   Assert.True(MainForm.lstAvailableValCorr.Items(1).Checked)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ItemRenamedOnDoubleClickKeepsItsNewName()
         Ui.Run(Sub()
                    Dim MainForm = Ui.NewMainForm()

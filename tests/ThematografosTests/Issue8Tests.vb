@@ -42,6 +42,31 @@ Public Class Issue8Tests
                End Sub)
     End Sub
 
+    ' Down moves a block of two selected rows down as one, keeping both selected.
+    <Fact>
+    Public Sub DownMovesTwoSelectedRowsTogether()
+        Ui.Run(Sub()
+                   Dim MainForm = Ui.NewMainForm()
+                   For Each Name In {"Ε1", "Ε2", "Ε3", "Ε4"}
+                       Make.Item(MainForm, Name, "Ερώτηση " & Name, -1, "Υπόδειξη")
+                   Next
+                   With MainForm
+                       .btnCreateScale.PerformClick()
+                       .txtScaleOrQuestionnaireLongName.Text = "Κάτω"
+                       For Each Row As ListViewItem In .lstAvailableItemsOrScales.Items
+                           Row.Selected = True
+                       Next
+                       .btnGoToSelected.PerformClick()
+                       .lstSelectedItemsOrScales.Items(1).Selected = True
+                       .lstSelectedItemsOrScales.Items(2).Selected = True
+                       .btnDown.PerformClick()
+                       Assert.Equal({False, False, True, True}, .lstSelectedItemsOrScales.Items.Cast(Of ListViewItem).Select(Function(Row) Row.Selected))
+                       .btnNewScaleOrQuestionnaireSubmit.PerformClick()
+                       Assert.Equal(Codes(MainForm, 0, 3, 1, 2), .ActiveScales(0).ItemOrderOfAppearance)
+                   End With
+               End Sub)
+    End Sub
+
     ' (b) the grid from the Create-tab button makes the items, their options and the scale.
     <Fact>
     Public Sub TheGridFromTheCreateTabMakesAScaleWithNewItems()
@@ -120,6 +145,20 @@ Public Class Issue8Tests
                    Grid.Item(4, 1).Value = "c"
                    MainForm.btnSubmitMultipleItems.PerformClick()
                    Assert.Equal({"3", "3", "5"}, {CStr(Grid.Item(2, 3).Value), CStr(Grid.Item(3, 3).Value), CStr(Grid.Item(4, 3).Value)})
+               End Sub)
+    End Sub
+
+    ' A points cell of a lone minus is flagged like any other non-number; a filled row is not empty, the new row is.
+    <Fact>
+    Public Sub TheGridFlagsALoneMinusAndTellsAFilledRowFromTheNewOne()
+        Ui.Run(Sub()
+                   Dim MainForm = Ui.NewMainForm()
+                   MainForm.btnInsertFromSheet.PerformClick()
+                   SubmitGrid(MainForm, "Πλέγμα", {"Πρώτη", "Ναι", "-", "Όχι", "0"})
+                   Assert.Empty(MainForm.ActiveScales)
+                   Assert.Equal(System.Drawing.Color.YellowGreen, MainForm.dgrMultipleitems.Item(2, 0).Style.BackColor)
+                   Assert.False(MainForm.RowIsEmpty(0))
+                   Assert.True(MainForm.RowIsEmpty(1))
                End Sub)
     End Sub
 

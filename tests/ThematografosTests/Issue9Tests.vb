@@ -58,16 +58,22 @@ Public Class Issue9Tests
         Return Text
     End Function
 
-    ''' <summary>Runs Body and puts the program's registry values back as they were (the registry is shared).</summary>
+    ''' <summary>
+    ''' Runs Body and puts the program's registry values back as they were (the registry is shared).
+    ''' The key is not held open while Body runs: under Mono, a handle of a key is of no more use
+    ''' once another handle of it is closed.
+    ''' </summary>
     Private Shared Sub KeepingTheRegistry(ByVal Body As Action)
         Dim Key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\ScaleAssistant")
         Dim Kept As New Dictionary(Of String, Object)
         For Each Name In Key.GetValueNames()
             Kept(Name) = Key.GetValue(Name)
         Next
+        Key.Close()
         Try
             Body()
         Finally
+            Key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\ScaleAssistant")
             For Each Name In Key.GetValueNames()
                 If Not Kept.ContainsKey(Name) Then Key.DeleteValue(Name)
             Next
@@ -280,6 +286,36 @@ Public Class Issue9Tests
                                           Assert.False(Ui.NewMainForm().SaveAlsoPreferencesWithSaveFile)
                                       End Sub)
                            End Sub)
+    End Sub
+
+    ' A scale that cannot be written (read from a line without its description) is reported by Save As, and the work stays marked unsaved.
+    <Fact>
+    Public Sub Fault7_SaveAsReportsAModuleItCouldNotWrite()
+        Ui.Run(Sub()
+                   Dim MainForm = Make.SmallScale()
+                   Dim FileName = Path.Combine(Folder, "test.sca")
+                   SaveAs(MainForm, FileName)
+                   File.WriteAllText(FileName, Text.RegularExpressions.Regex.Replace(File.ReadAllText(FileName), " #Description:[^#]*#&#", ""))
+                   MainForm = Ui.NewMainForm()
+                   Open(MainForm, FileName)
+                   Dim Said As New List(Of String)
+                   Using Answerer = Ui.Answering(Sub(Window)
+                                                  If TypeOf Window Is frmMyMessageBox Then
+                                                      Said.Add(CType(Window, frmMyMessageBox).TextBox1.Text)
+                                                      CType(Window, frmMyMessageBox).btnOK.PerformClick()
+                                                  End If
+                                              End Sub)
+                       SaveAs(MainForm, Path.Combine(Folder, "again.sca"))
+                   End Using
+                   Assert.Contains(StringsRepository.txtErrorWhileSavingScale & MainForm.ActiveScales(0).InnerCode, Assert.Single(Said))
+                   Assert.False(MainForm.CanCloseApplication)
+               End Sub)
+    End Sub
+
+    ' A text without the separator splits into no parts.
+    <Fact>
+    Public Sub Fault8_ATextWithoutTheSeparatorSplitsIntoNothing()
+        Ui.Run(Sub() Assert.Empty(Ui.NewMainForm().MySplit("abc", "#&#")))
     End Sub
 
 #End Region

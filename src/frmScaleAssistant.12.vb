@@ -307,9 +307,9 @@ Partial Public Class frmScaleAssistant
 
             .btnSubmitNewItem.Text = StringsRepository.txtSubmitItem
 
-            .RefreshValueCorrespondenceListView(lstAvailableValCorr)
             lstSelectedVerticalValCorr.Items.Clear()
-            ' The list is rebuilt before a remembered row is checked below, so the check stays.
+            ' The list is built (columns and rows) before a remembered row is checked below, so the
+            ' check stays.
             PrepareListOfpnlNewItem()
 
             ' Free answer is forced when no value correspondences exist, since multiple choice

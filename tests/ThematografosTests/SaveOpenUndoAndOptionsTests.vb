@@ -1,14 +1,14 @@
 Imports System.IO
 
 ''' <summary>
-''' Issue 9: Save, Save As, Open, Undo / Redo and Options, through the menus and tool-strip
+''' Save, Save As, Open, Undo / Redo and Options, through the menus and tool-strip
 ''' buttons of the main window. The file dialogs are answered as a user does: the file name is
 ''' put in the dialog and its Save / Open (or Cancel) button is pressed.
 ''' </summary>
-Public Class Issue9Tests
+Public Class SaveOpenUndoAndOptionsTests
     Implements IDisposable
 
-    Private ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "issue9_" & Guid.NewGuid().ToString("N"))).FullName
+    Private ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "thematografos_" & Guid.NewGuid().ToString("N"))).FullName
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Directory.Delete(Folder, True)
@@ -86,10 +86,8 @@ Public Class Issue9Tests
 
 #End Region
 
-#Region "Jobs"
-
     <Fact>
-    Public Sub A_SaveAsAndTheToolStripSaveWriteEveryModuleKeepABackupAndClearTheUnsavedMark()
+    Public Sub SaveAsAndTheToolStripSaveWriteEveryModuleKeepABackupAndClearTheUnsavedMark()
         Ui.Run(Sub()
                    Dim MainForm = Make.SmallScale()
                    MainForm.SaveAlsoPreferencesWithSaveFile = False ' or the tool-strip Save writes the shared registry
@@ -111,7 +109,7 @@ Public Class Issue9Tests
     End Sub
 
     <Fact>
-    Public Sub B_OpenAfterARestartBringsBackTheSessionAndReportsAMalformedLine()
+    Public Sub OpenAfterARestartBringsBackTheSessionAndReportsAMalformedLine()
         Ui.Run(Sub()
                    Dim MainForm = Ui.NewMainForm()
                    Make.ValueCorrespondence(MainForm, "Συμφωνία", "Ναι", "Όχι")
@@ -137,7 +135,7 @@ Public Class Issue9Tests
     End Sub
 
     <Fact>
-    Public Sub C_UndoAndRedoStepThroughTheHistory()
+    Public Sub UndoAndRedoStepThroughTheHistory()
         Ui.Run(Sub()
                    Dim MainForm = Make.SmallScale()
                    MainForm.tbMainControl.SelectedTab = MainForm.tbCreate
@@ -153,7 +151,7 @@ Public Class Issue9Tests
     End Sub
 
     <Fact>
-    Public Sub D_OptionsAreKeptForTheNextStart()
+    Public Sub OptionsAreKeptForTheNextStart()
         KeepingTheRegistry(Sub()
                                Ui.Run(Sub()
                                           Dim MainForm = Ui.NewMainForm()
@@ -179,7 +177,7 @@ Public Class Issue9Tests
     End Sub
 
     <Fact>
-    Public Sub E_ExitAndClosingAskWhileThereIsUnsavedWorkAndNotAfterSave()
+    Public Sub ExitAndClosingAskWhileThereIsUnsavedWorkAndNotAfterSave()
         Ui.Run(Sub()
                    Dim MainForm = Make.SmallScale()
                    Ui.Answer(Of frmMyMessageBox)("btnAbort")
@@ -194,12 +192,8 @@ Public Class Issue9Tests
                End Sub)
     End Sub
 
-#End Region
-
-#Region "Faults"
-
     <Fact>
-    Public Sub Fault1_LineBreaksInAPromptSurviveSaveThenOpen()
+    Public Sub LineBreaksInAPromptSurviveSaveThenOpen()
         Ui.Run(Sub()
                    Dim MainForm = Ui.NewMainForm()
                    Dim Prompt = vbLf & "Α" & vbLf & "Β"
@@ -213,7 +207,7 @@ Public Class Issue9Tests
     End Sub
 
     <Fact>
-    Public Sub Fault2_OpenedBesideOtherModulesEachItemKeepsItsSetAndEachScaleItsItems()
+    Public Sub OpenedBesideOtherModulesEachItemKeepsItsSetAndEachScaleItsItems()
         Ui.Run(Sub()
                    Dim MainForm = Ui.NewMainForm()
                    Make.ValueCorrespondence(MainForm, "Α", "Ναι", "Όχι")
@@ -238,7 +232,7 @@ Public Class Issue9Tests
     End Sub
 
     <Fact>
-    Public Sub Fault3_OpeningTheSameFileAgainAddsNothing()
+    Public Sub OpeningTheSameFileAgainAddsNothing()
         Ui.Run(Sub()
                    Dim MainForm = Make.SmallScale()
                    Dim FileName = Path.Combine(Folder, "test.sca")
@@ -250,7 +244,7 @@ Public Class Issue9Tests
     End Sub
 
     <Fact>
-    Public Sub Fault4_UndoRefreshesTheValueCorrespondenceList()
+    Public Sub UndoRefreshesTheValueCorrespondenceList()
         Ui.Run(Sub()
                    Dim MainForm = Ui.NewMainForm()
                    Make.ValueCorrespondence(MainForm, "Α", "Ναι", "Όχι")
@@ -263,7 +257,7 @@ Public Class Issue9Tests
     End Sub
 
     <Fact>
-    Public Sub Fault5_CancellingOpenLeavesNoUnsavedMark()
+    Public Sub CancellingOpenLeavesNoUnsavedMark()
         Ui.Run(Sub()
                    Dim MainForm = Ui.NewMainForm()
                    Make.ValueCorrespondence(MainForm, "Α", "Ναι", "Όχι")
@@ -276,7 +270,7 @@ Public Class Issue9Tests
     End Sub
 
     <Fact>
-    Public Sub Fault6_SaveTheEnvironmentWithTheDataIsKeptForTheNextStart()
+    Public Sub SaveTheEnvironmentWithTheDataIsKeptForTheNextStart()
         KeepingTheRegistry(Sub()
                                Ui.Run(Sub()
                                           Dim MainForm = Ui.NewMainForm()
@@ -290,7 +284,7 @@ Public Class Issue9Tests
 
     ' A scale that cannot be written (read from a line without its description) is reported by Save As, and the work stays marked unsaved.
     <Fact>
-    Public Sub Fault7_SaveAsReportsAModuleItCouldNotWrite()
+    Public Sub SaveAsReportsAModuleItCouldNotWrite()
         Ui.Run(Sub()
                    Dim MainForm = Make.SmallScale()
                    Dim FileName = Path.Combine(Folder, "test.sca")
@@ -314,10 +308,8 @@ Public Class Issue9Tests
 
     ' A text without the separator splits into no parts.
     <Fact>
-    Public Sub Fault8_ATextWithoutTheSeparatorSplitsIntoNothing()
+    Public Sub ATextWithoutTheSeparatorSplitsIntoNothing()
         Ui.Run(Sub() Assert.Empty(Ui.NewMainForm().MySplit("abc", "#&#")))
     End Sub
-
-#End Region
 
 End Class

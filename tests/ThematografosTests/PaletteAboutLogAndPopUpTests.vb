@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-Public Class Issue10Tests
+Public Class PaletteAboutLogAndPopUpTests
 
     ''' <summary>The texts of every field of the four editors that the palette can write into.</summary>
     Private Shared Function EditorFields(ByVal MainForm As frmScaleAssistant) As List(Of String)
@@ -18,7 +18,7 @@ Public Class Issue10Tests
         End With
     End Function
 
-    ' (a) In each editor: click a field, open the palette, press "a over b" and "square root": both
+    ' In each editor: click a field, open the palette, press "a over b" and "square root": both
     ' codes land in that field and nowhere else.
     <Theory>
     <InlineData("ValueCorrespondence")>
@@ -67,7 +67,7 @@ Public Class Issue10Tests
                End Sub)
     End Sub
 
-    ' (b) Help > About shows its six texts from StringsRepository and closes with its button.
+    ' Help > About shows its six texts from StringsRepository and closes with its button.
     <Fact>
     Public Sub AboutShowsItsTextsAndClosesWithItsButton()
         Ui.Run(Sub()
@@ -89,7 +89,7 @@ Public Class Issue10Tests
                End Sub)
     End Sub
 
-    ' (c) After two actions that leave status-line messages (a click on a set, then on an item, in
+    ' After two actions that leave status-line messages (a click on a set, then on an item, in
     ' the lists), a click on the status line opens the log window with both.
     <Fact>
     Public Sub TheStatusLineOpensTheLogWithEveryMessage()
@@ -108,7 +108,7 @@ Public Class Issue10Tests
                End Sub)
     End Sub
 
-    ' (d) Hovering over the summary shows the counts in a pop-up, and a click on the window closes it.
+    ' Hovering over the summary shows the counts in a pop-up, and a click on the window closes it.
     <Fact>
     Public Sub TheSummaryPopUpShowsAndCloses()
         Ui.Run(Sub()

@@ -2,11 +2,11 @@ Imports System.IO
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 13: the grid after its first use, Exit, the palette, pop-ups, the status hover, the web
-''' pages. Its points 2 and 3 (deletes and Undo) are checked in the delete tests of Issue7Tests and
-''' Issue8Tests.
+''' The grid after its first use, Exit, the palette, pop-ups, the status hover, the web
+''' pages. Deletes and their Undo are checked in the delete tests of ValueCorrespondenceAndItemTests
+''' and ScaleTests.
 ''' </summary>
-Public Class Issue13Tests
+Public Class GridExitPaletteAndStatusTests
 
     ' 1. A grid-made scale of 3 items, submitted with the current cell on the new row, opens for
     ' modification with 3 rows and is saved with 3; then the new grid has its new row and the scoring
@@ -123,7 +123,7 @@ Public Class Issue13Tests
     ' and the program stays open. The three xdg-open runs may finish in any order.
     <Fact>
     Public Sub TheWebPagesGoToXdgOpen()
-        Dim Folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "issue13_" & Guid.NewGuid().ToString("N"))).FullName
+        Dim Folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "thematografos_" & Guid.NewGuid().ToString("N"))).FullName
         Dim Record = Path.Combine(Folder, "opened")
         File.WriteAllText(Path.Combine(Folder, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & Record & "'" & vbLf)
         Process.Start("chmod", "+x " & Path.Combine(Folder, "xdg-open")).WaitForExit()

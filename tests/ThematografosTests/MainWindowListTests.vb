@@ -2,7 +2,7 @@
 ''' The list, tab and button handlers of the main window, reached through the events that the
 ''' program joins them to.
 ''' </summary>
-Public Class Issue4Tests
+Public Class MainWindowListTests
 
     Private Shared Function Click(ByVal Button As MouseButtons) As MouseEventArgs
         Return New MouseEventArgs(Button, 1, 5, 5, 0)

@@ -1,7 +1,7 @@
 Imports System.Linq
 
-''' <summary>Value correspondences and items: create, modify, relations, delete (issue 7).</summary>
-Public Class Issue7Tests
+''' <summary>Value correspondences and items: create, modify, relations, delete.</summary>
+Public Class ValueCorrespondenceAndItemTests
 
     ''' <summary>Focuses and selects a row as a click on it does.</summary>
     Private Shared Sub Pick(ByVal List As ListView, ByVal Row As Integer)
@@ -16,8 +16,6 @@ Public Class Issue7Tests
     Private Shared Function Codes(ByVal List As ListView) As List(Of String)
         Return List.Items.Cast(Of ListViewItem).Select(Function(Row) Row.SubItems(0).Text).ToList()
     End Function
-
-    ' (a) and fault 1
 
     <Fact>
     Public Sub SetFromTheCreateMenuNeedsItsOptionsThenIsSavedAndListed()
@@ -52,8 +50,6 @@ Public Class Issue7Tests
                End Sub)
     End Sub
 
-    ' (b)
-
     <Fact>
     Public Sub SetModifiedFromItsContextMenuKeepsItsCodeAndTakesTheNewOption()
         Ui.Run(Sub()
@@ -70,8 +66,6 @@ Public Class Issue7Tests
                    Assert.Equal({"Ναι", "Ποτέ"}, Modified.UserPrompt)
                End Sub)
     End Sub
-
-    ' (c) and faults 2, 3
 
     <Fact>
     Public Sub RelationsPanelListsTheSetsAndItsModifyButtonOpensTheFocusedOne()
@@ -128,15 +122,13 @@ Public Class Issue7Tests
                    Assert.Empty(MainForm.lstModifyVCItems.Items)
                    Assert.Equal(MainForm.NullValueCorrespondenceInnerCode, MainForm.ActiveItems(0).ValueCorrespondence)
                    Assert.Equal(CodeOfB, MainForm.ActiveItems(1).ValueCorrespondence)
-                   ' Issue 13 (2): the deletion is a change, and Undo brings the set back.
+                   ' The deletion is a change, and Undo brings the set back.
                    Assert.False(MainForm.CanCloseApplication)
                    Assert.EndsWith(StringsRepository.txtHasChanged, MainForm.Text)
                    MainForm.imgUndo.PerformClick()
                    Assert.Equal(2, MainForm.ActiveValueCorrespondences.Count)
                End Sub)
     End Sub
-
-    ' (d)
 
     <Fact>
     Public Sub ItemsNeedAPromptAndAreMultipleChoiceWithTheirSetOrFreeAnswerWithAHint()
@@ -157,8 +149,6 @@ Public Class Issue7Tests
                    Assert.Equal(2, MainForm.lstItems.Items.Count)
                End Sub)
     End Sub
-
-    ' (e) and faults 4, 5, 6
 
     <Fact>
     Public Sub ItemIsSummarisedModifiedAndDeletedFromTheManageTab()

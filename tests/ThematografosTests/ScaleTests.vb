@@ -1,5 +1,5 @@
-''' <summary>Scales: create, modify, delete, the item grid, and scoring answers (issue 8).</summary>
-Public Class Issue8Tests
+''' <summary>Scales: create, modify, delete, the item grid, and scoring answers.</summary>
+Public Class ScaleTests
 
     ''' <summary>Types one question per row (prompt, then option / points pairs) into the grid and submits it.</summary>
     Private Shared Sub SubmitGrid(ByVal MainForm As frmScaleAssistant, ByVal Name As String, ParamArray Rows As String()())
@@ -17,7 +17,7 @@ Public Class Issue8Tests
         Next
     End Function
 
-    ' (a) lists: two of three items moved over, their order swapped with Up, submitted.
+    ' Lists: two of three items moved over, their order swapped with Up, submitted.
     <Fact>
     Public Sub AScaleMadeWithTheListsKeepsTheOrderSetWithUp()
         Ui.Run(Sub()
@@ -67,7 +67,7 @@ Public Class Issue8Tests
                End Sub)
     End Sub
 
-    ' (b) the grid from the Create-tab button makes the items, their options and the scale.
+    ' The grid from the Create-tab button makes the items, their options and the scale.
     <Fact>
     Public Sub TheGridFromTheCreateTabMakesAScaleWithNewItems()
         Ui.Run(Sub()
@@ -82,7 +82,7 @@ Public Class Issue8Tests
                End Sub)
     End Sub
 
-    ' (c) context menu "modify in the grid": the grid shows the scale, an edited prompt replaces its item.
+    ' Context menu "modify in the grid": the grid shows the scale, an edited prompt replaces its item.
     <Fact>
     Public Sub ModifyingAScaleInTheGridReplacesTheEditedItem()
         Ui.Run(Sub()
@@ -99,8 +99,8 @@ Public Class Issue8Tests
                End Sub)
     End Sub
 
-    ' (d) context menu "delete", confirmed: the scale goes, its items stay and no longer name it;
-    ' Undo brings it back and Redo deletes it again (issue 13 (3)).
+    ' Context menu "delete", confirmed: the scale goes, its items stay and no longer name it;
+    ' Undo brings it back and Redo deletes it again.
     <Fact>
     Public Sub DeletingAScaleKeepsItsItemsAndIsUndoneAndRedone()
         Ui.Run(Sub()
@@ -121,7 +121,7 @@ Public Class Issue8Tests
                End Sub)
     End Sub
 
-    ' (e) scoring the clicked scale (Calc): an unknown answer is highlighted and stops the run; corrected, the totals appear.
+    ' Scoring the clicked scale (Calc): an unknown answer is highlighted and stops the run; corrected, the totals appear.
     <Fact>
     Public Sub ScoringGivesEachRespondentsTotalAndHighlightsABadCell()
         Ui.Run(Sub()
@@ -162,7 +162,7 @@ Public Class Issue8Tests
                End Sub)
     End Sub
 
-    ' Fault 1: the Create menu's "simple entry" starts the grid as the Create-tab button does.
+    ' The Create menu's "simple entry" starts the grid as the Create-tab button does.
     <Fact>
     Public Sub TheGridFromTheCreateMenuMakesAScale()
         Ui.Run(Sub()
@@ -174,7 +174,7 @@ Public Class Issue8Tests
                End Sub)
     End Sub
 
-    ' Fault 2: after a modification with the lists, a new scale from the Create menu is added beside it.
+    ' After a modification with the lists, a new scale from the Create menu is added beside it.
     <Fact>
     Public Sub ANewScaleAfterAModificationWithTheListsIsAdded()
         Ui.Run(Sub()
@@ -193,7 +193,7 @@ Public Class Issue8Tests
                End Sub)
     End Sub
 
-    ' Fault 3: "modify with lists" opens the scale that was clicked, not the one last opened in the grid.
+    ' "Modify with lists" opens the scale that was clicked, not the one last opened in the grid.
     <Fact>
     Public Sub ModifyWithListsOpensTheClickedScale()
         Ui.Run(Sub()
@@ -208,7 +208,7 @@ Public Class Issue8Tests
                End Sub)
     End Sub
 
-    ' Fault 4: the same scale submitted twice says it exists, with its date, and adds nothing.
+    ' The same scale submitted twice says it exists, with its date, and adds nothing.
     <Fact>
     Public Sub TheSameScaleTwiceSaysItExists()
         Ui.Run(Sub()

@@ -1,15 +1,15 @@
 Imports System.Reflection
 
-''' <summary>Issue 6: a scale exported to a web page, and the formula converter behind it.</summary>
-Public Class Issue6Tests
+''' <summary>A scale exported to a web page, and the formula converter behind it.</summary>
+Public Class HTMLExportTests
 
     ''' <summary>
-    ''' Builds the issue's scale (a multiple-choice item on three options, an open one, and one
+    ''' Builds a scale (a multiple-choice item on three options, an open one, and one
     ''' with two formulas), selects it, presses "HTML" and continues frmCreateHTML with a new
     ''' folder; returns that folder.
     ''' </summary>
     Private Shared Function ExportThroughTheDialog(ByVal WithPHP As Boolean) As String
-        Dim Folder = IO.Path.Combine(IO.Path.GetTempPath(), "issue6-" & Guid.NewGuid().ToString("N"))
+        Dim Folder = IO.Path.Combine(IO.Path.GetTempPath(), "thematografos-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(Folder)
         Ui.Run(Sub()
                    Dim MainForm = Ui.NewMainForm()
@@ -60,7 +60,7 @@ Public Class Issue6Tests
     ' A password with $ and ", a scale name with ', and a prompt on two lines reach the grading page as typed.
     <Fact>
     Public Sub TheMailedGradingPageKeepsTheMailSettingsAndPromptsAsTyped()
-        Dim Folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "issue6-" & Guid.NewGuid().ToString("N"))).FullName
+        Dim Folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "thematografos-" & Guid.NewGuid().ToString("N"))).FullName
         Ui.Run(Sub()
                    Dim MainForm = Ui.NewMainForm()
                    Make.ValueCorrespondence(MainForm, "Συμφωνία", "Ναι", "Όχι")

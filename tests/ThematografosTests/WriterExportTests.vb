@@ -4,7 +4,7 @@ Imports System.IO
 ''' Export of a scale to Writer, and random-order copies, through the LibreOffice stand-in
 ''' (stubs/), whose documents are written to the folder LIBREOFFICE_STANDIN_FOLDER names.
 ''' </summary>
-Public Class Issue5Tests
+Public Class WriterExportTests
 
     Private Const LibreOfficeKey As String = "Software\LibreOffice"
 
@@ -107,7 +107,7 @@ Public Class Issue5Tests
 
     ''' <summary>A new empty folder for the stand-in's documents.</summary>
     Private Function NewDocumentsFolder() As String
-        Dim Folder = Path.Combine(Path.GetTempPath(), "issue5-" & Guid.NewGuid().ToString("N"))
+        Dim Folder = Path.Combine(Path.GetTempPath(), "thematografos-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Folder)
         Environment.SetEnvironmentVariable("LIBREOFFICE_STANDIN_FOLDER", Folder)
         Return Folder

@@ -171,19 +171,19 @@ Partial Public Class frmScaleAssistant
 
         ' 2 marks the item panel as the target for inserted formulas. PartOfTheFormThatGetFocus
         ' picks the field that receives them.
-        FormThatCallForMathematicalFormulas = 2
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectCreateNewItem
         PartOfTheFormThatGetFocus = IdNewItemShortName
 
     End Sub
     Private Sub txtItemPrompt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtItemPrompt.Click
 
-        FormThatCallForMathematicalFormulas = 2
-        PartOfTheFormThatGetFocus = 0
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectCreateNewItem
+        PartOfTheFormThatGetFocus = SelectedObjectOnWhichTheUserClicks.txtItemPrompt
 
     End Sub
     Private Sub txtSolutionOfTheExercise_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSolutionOfTheExercise.Click
 
-        FormThatCallForMathematicalFormulas = 2
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectCreateNewItem
         PartOfTheFormThatGetFocus = IdNewItemSolution
 
     End Sub
@@ -377,12 +377,12 @@ Partial Public Class frmScaleAssistant
     ''' <summary>
     ''' This rebuilds the list as the items before pos, then buffer, then the items after pos, so
     ''' the count does not change. For example, 4 items with pos 2 become [0, 1, buffer, 3]. pos
-    ''' must lie between 0 and Count-1. The copy goes to Part1 first because clearing ActiveItems
+    ''' must lie between 0 and Count-1. The copy goes to RebuiltItems first because clearing ActiveItems
     ''' would otherwise lose the items. Refilling the same list object keeps other references to
     ''' ActiveItems valid.
     ''' </summary>
     Public Sub ReplaceItemInTheActiveList(ByRef buffer As clsItem, ByVal pos As Integer)
-        Dim Part1 As New List(Of clsItem)
+        Dim RebuiltItems As New List(Of clsItem)
         Dim i As Integer
         Dim tmp As clsItem
 
@@ -390,21 +390,21 @@ Partial Public Class frmScaleAssistant
 
             For i = 0 To pos - 1
 
-                Part1.Add(.ActiveItems.Item(i))
+                RebuiltItems.Add(.ActiveItems.Item(i))
 
             Next
 
-            Part1.Add(buffer)
+            RebuiltItems.Add(buffer)
 
             For i = pos + 1 To .ActiveItems.Count - 1
 
-                Part1.Add(.ActiveItems.Item(i))
+                RebuiltItems.Add(.ActiveItems.Item(i))
 
             Next
 
             .ActiveItems.Clear()
 
-            For Each tmp In Part1
+            For Each tmp In RebuiltItems
 
                 .ActiveItems.Add(tmp)
 
@@ -463,7 +463,7 @@ Partial Public Class frmScaleAssistant
     Private Sub btnSubmitNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSubmitNewItem.Click
         Dim newItem As New clsItem
         Dim position As Integer
-        Dim plistOfItems As Boolean
+        Dim CheckValueCorrespondenceAsWell As Boolean
 
         With Me
 
@@ -489,12 +489,12 @@ Partial Public Class frmScaleAssistant
 
                 Case StringsRepository.txtModifyItem
 
-                    plistOfItems = True
+                    CheckValueCorrespondenceAsWell = True
 
                     ' In modify mode, a match with another item (not the one being modified)
                     ' throws the edit away without a message. The panel is reinitialised and
                     ' nothing is saved.
-                    If newItem.AlreadyExistInActiveItemList(position, plistOfItems) = True AndAlso .ActiveItems(position).InnerCode <> .ModifiedItemInnerCode Then
+                    If newItem.AlreadyExistInActiveItemList(position, CheckValueCorrespondenceAsWell) = True AndAlso .ActiveItems(position).InnerCode <> .ModifiedItemInnerCode Then
 
                         InitpnlNewItem()
                         Exit Sub
@@ -523,9 +523,9 @@ Partial Public Class frmScaleAssistant
 
                 Case StringsRepository.txtSubmitItem
 
-                    plistOfItems = True
+                    CheckValueCorrespondenceAsWell = True
 
-                    If newItem.AlreadyExistInActiveItemList(position, plistOfItems) = True Then
+                    If newItem.AlreadyExistInActiveItemList(position, CheckValueCorrespondenceAsWell) = True Then
 
                         ' position is used as a row index into lstItems, so that list's row order
                         ' must match the positions returned by the check.
@@ -572,7 +572,7 @@ Partial Public Class frmScaleAssistant
     Private Sub btnCreateItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreateItem.Click
 
         ShowCreatePanel(pnlNewItem)
-        FormThatCallForMathematicalFormulas = 2
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectCreateNewItem
         InitpnlNewItem()
 
     End Sub
@@ -583,26 +583,25 @@ Partial Public Class frmScaleAssistant
     Private Sub txtNewScaleOrQuestionnaireShortName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         ' 1 marks the scale panel, and parts 1 to 3 are its three text fields.
-        FormThatCallForMathematicalFormulas = 1
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionsScale
         PartOfTheFormThatGetFocus = 1
 
     End Sub
     Private Sub txtScaleOrQuestionnaireLongName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtScaleOrQuestionnaireLongName.Click
 
-        FormThatCallForMathematicalFormulas = 1
-        PartOfTheFormThatGetFocus = 2
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionsScale
+        PartOfTheFormThatGetFocus = SelectedObjectOnWhichTheUserClicks.txtScaleOrQuestionnaireLongName
 
     End Sub
     Private Sub txtScaleOrQuestionnaireDescription_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtScaleOrQuestionnaireDescription.Click
 
-        FormThatCallForMathematicalFormulas = 1
-        PartOfTheFormThatGetFocus = 3
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionsScale
+        PartOfTheFormThatGetFocus = SelectedObjectOnWhichTheUserClicks.txtScaleOrQuestionnaireDescription
 
     End Sub
     Private Sub btnShowLessOrAllpnlNewScaleOrQuest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowLessOrAllpnlNewScaleOrQuestionnaire.Click
         Dim i As ListViewItem
-        Dim unselectedItem As clsItem
-        Dim selectedItem As clsItem
+        Dim Item As clsItem
         Dim selectedInnerCodes As New List(Of Integer)
 
         ' The selected inner codes are captured before both lists are rebuilt, so the selection
@@ -623,19 +622,19 @@ Partial Public Class frmScaleAssistant
                 Me.InitItemListView(lstAvailableItemsOrScales, False)
                 Me.InitItemListView(lstSelectedItemsOrScales, False)
 
-                For Each unselectedItem In ActiveItems
+                For Each Item In ActiveItems
 
-                    If selectedInnerCodes.Contains(unselectedItem.InnerCode) Then
+                    If selectedInnerCodes.Contains(Item.InnerCode) Then
 
-                        unselectedItem.PutTheItemIntoTheListView(lstSelectedItemsOrScales, -1)
+                        Item.PutTheItemIntoTheListView(lstSelectedItemsOrScales, -1)
 
                     Else
 
-                        unselectedItem.PutTheItemIntoTheListView(lstAvailableItemsOrScales, -1)
+                        Item.PutTheItemIntoTheListView(lstAvailableItemsOrScales, -1)
 
                     End If
 
-                Next unselectedItem
+                Next Item
 
             Case StringsRepository.txtShowAll
 
@@ -643,19 +642,19 @@ Partial Public Class frmScaleAssistant
                 Me.InitItemListView(lstAvailableItemsOrScales, True)
                 Me.InitItemListView(lstSelectedItemsOrScales, True)
 
-                For Each selectedItem In ActiveItems
+                For Each Item In ActiveItems
 
-                    If selectedInnerCodes.Contains(selectedItem.InnerCode) Then
+                    If selectedInnerCodes.Contains(Item.InnerCode) Then
 
-                        selectedItem.PutTheItemIntoTheListView(lstSelectedItemsOrScales, -1)
+                        Item.PutTheItemIntoTheListView(lstSelectedItemsOrScales, -1)
 
                     Else
 
-                        selectedItem.PutTheItemIntoTheListView(lstAvailableItemsOrScales, -1)
+                        Item.PutTheItemIntoTheListView(lstAvailableItemsOrScales, -1)
 
                     End If
 
-                Next selectedItem
+                Next Item
 
             Case Else
 
@@ -775,7 +774,6 @@ Partial Public Class frmScaleAssistant
     End Sub
     Private Sub GetScaleFromSubmitForm(ByRef Buffer As clsScale)
         Dim row As Object
-        Dim a As Integer
 
         With Buffer
 
@@ -789,8 +787,7 @@ Partial Public Class frmScaleAssistant
                 Try
                     ' A row whose first subitem is not a whole number raises an error box and is
                     ' skipped. The remaining rows are still added.
-                    a = CInt(row.SubItems(0).Text)
-                    .ItemOrderOfAppearance.Add(a)
+                    .ItemOrderOfAppearance.Add(CInt(row.SubItems(0).Text))
                 Catch ex As Exception
                     MyMessageBox(StringsRepository.txtProblemAtSubroutineGetScaleFromSubmitForm, StringsRepository.txtRunTimeError, StringsRepository.btnOKText, StringsRepository.btnAbortText, 1.0F, 0, 0)
                 End Try

@@ -6,7 +6,7 @@ Partial Public Class frmScaleAssistant
 
     ''' <summary>Almost what name says. Initializes application, appearance, and settings</summary>
     Private Sub InitializeApplication()
-        Dim ColorOfScreen As String
+        Dim CurrentDrive As String
         Dim SizeOfText As Single
 
         ' Me.Font is set from LetterSize before the screen-width adjustment. The fonts set later
@@ -38,11 +38,11 @@ Partial Public Class frmScaleAssistant
         InitializeRegistry() 'Initialize settings for VBScript autoword file application
         'the scripts are looked for at the root of the drive the app currently runs on,
         'so the following code extracts the current drive of the app
-        ColorOfScreen = Mid(CurDir(), 1, 3)
+        CurrentDrive = Mid(CurDir(), 1, 3)
         ' The first 3 characters of CurDir are used as the folder. With C:\Tools as the current
         ' directory, this gives C:\create_questionnaire_only_Item.vbs.
-        txtVBScriptToExecuteForOnlyItemDocumentOption = ColorOfScreen & "create_questionnaire_only_Item.vbs"
-        txtVBScriptToExecuteForHierarhicalDocumentOption = ColorOfScreen & "create_questionnaire_hierarhical.vbs"
+        txtVBScriptToExecuteForOnlyItemDocumentOption = CurrentDrive & "create_questionnaire_only_Item.vbs"
+        txtVBScriptToExecuteForHierarhicalDocumentOption = CurrentDrive & "create_questionnaire_hierarhical.vbs"
         SetColorsToForm(Me)
         SetColorsToButton(btnSubmitToHTML)
         SetColorsToButton(btnSubmitToCalc)
@@ -278,14 +278,14 @@ Partial Public Class frmScaleAssistant
     ''' <param name="InnerCodeToPut">integer representing new value correspondence InnerCodeToPut which would replace all old ones</param>
     Private Sub FindAndChangeValueCorrespondenceInnerCodeAtItemsFromFile(ByVal InnerCodeToFind As Integer, ByVal InnerCodeToPut As Integer)
         Dim i As Integer
-        Dim irVarCorr As Integer
+        Dim ItemValueCorrespondenceInnerCode As Integer
 
         ' Only FileItems are concerned here. Items already in ActiveItems keep their codes. As for
         ' the scales below, matches are only recorded, against the codes as read from the file,
         ' and PasteNewStuffIntoTheApplication applies them once.
         For i = 0 To FileItems.Count - 1
-            irVarCorr = FileItems(i).ValueCorrespondence   'returns one of the items'
-            If irVarCorr = InnerCodeToFind Then    'value correspondence InnerCodeToPut.
+            ItemValueCorrespondenceInnerCode = FileItems(i).ValueCorrespondence   'returns one of the items'
+            If ItemValueCorrespondenceInnerCode = InnerCodeToFind Then    'value correspondence InnerCodeToPut.
                 ItemWithAValueCorrespondenceToChange.Add(i)
                 NewValueCorrespondenceInnerCodeToPutInstead.Add(InnerCodeToPut)
             End If
@@ -326,10 +326,10 @@ Partial Public Class frmScaleAssistant
     ''' then it reflects change to all items in file</summary>
     Private Sub NormalizeIndexesBetweenTheModulesFromTheFileAndTheActiveModules()
         Dim irVarCorr As Integer                'counter variable related to value correspondences
-        Dim irVarCorrOfTheActiveModules As Integer
+        Dim PositionInTheActiveList As Integer
 
         Dim irItem As Integer             'counter variable related to items
-        Dim PhraseCodeAtTheFile As Integer      'Stores initial item PhraseCode
+        Dim OldValueCorrespondenceInnerCode As Integer      'Stores initial value correspondence InnerCode read from file
 
 
         Dim irScale As Integer            'Counter variable related to scales
@@ -343,34 +343,34 @@ Partial Public Class frmScaleAssistant
         ' codes.
         For irVarCorr = 0 To FileVarCorr.Count - 1   'initialize the ones scale which actively take part in the file items.
 
-            ' When this returns True, irVarCorrOfTheActiveModules is read right after as a
+            ' When this returns True, PositionInTheActiveList is read right after as a
             ' position in ActiveValueCorrespondences, so this code relies on the call setting it.
-            If FileVarCorr(irVarCorr).AlreadyExistInActiveValueCorrespondenceList(irVarCorrOfTheActiveModules, False) = True Then
+            If FileVarCorr(irVarCorr).AlreadyExistInActiveValueCorrespondenceList(PositionInTheActiveList, False) = True Then
                 FileVarCorr(irVarCorr).AllReadyInApplication = True
                 'Find the item so as to insert it to the list.
-                PhraseCodeAtTheFile = FileVarCorr(irVarCorr).InnerCode
-                FileVarCorr(irVarCorr).InnerCode = ActiveValueCorrespondences(irVarCorrOfTheActiveModules).InnerCode ' case a
-                FindAndChangeValueCorrespondenceInnerCodeAtItemsFromFile(PhraseCodeAtTheFile, ActiveValueCorrespondences(irVarCorrOfTheActiveModules).InnerCode) 'case b
+                OldValueCorrespondenceInnerCode = FileVarCorr(irVarCorr).InnerCode
+                FileVarCorr(irVarCorr).InnerCode = ActiveValueCorrespondences(PositionInTheActiveList).InnerCode ' case a
+                FindAndChangeValueCorrespondenceInnerCodeAtItemsFromFile(OldValueCorrespondenceInnerCode, ActiveValueCorrespondences(PositionInTheActiveList).InnerCode) 'case b
             End If
         Next
 
         For irItem = 0 To FileItems.Count - 1   'initialize the ones scale which actively take part in the file items.
             ' The same index variable is reused here as a position in ActiveItems, again relying
             ' on the call to set it when it returns True.
-            If FileItems(irItem).AlreadyExistInActiveItemList(irVarCorrOfTheActiveModules, False) = True Then
+            If FileItems(irItem).AlreadyExistInActiveItemList(PositionInTheActiveList, False) = True Then
                 FileItems(irItem).AllReadyInApplication = True
                 'Find all the scales with field FileScales.ItemOrdersOfAppearance(j)=items old InnerCode
                 'to set it with the new InnerCode: NewScales(j).ItemsOrdersOfAppearance(k)=active items InnerCode.
                 OldItemInnerCode = FileItems(irItem).InnerCode
-                NewItemInnerCode = ActiveItems(irVarCorrOfTheActiveModules).InnerCode
-                FileItems(irItem).InnerCode = ActiveItems(irVarCorrOfTheActiveModules).InnerCode
+                NewItemInnerCode = ActiveItems(PositionInTheActiveList).InnerCode
+                FileItems(irItem).InnerCode = ActiveItems(PositionInTheActiveList).InnerCode
                 FindAllTheItemsToBeChanged(OldItemInnerCode, NewItemInnerCode)
             End If
         Next
         ' A file scale of the same name and description as an active one is marked like the
         ' value correspondences and items above, so it is not added again.
         For irScale = 0 To FileScales.Count - 1
-            If FileScales(irScale).AlreadyExistInActiveScaleList(irVarCorrOfTheActiveModules, False) = True Then
+            If FileScales(irScale).AlreadyExistInActiveScaleList(PositionInTheActiveList, False) = True Then
                 FileScales(irScale).AllReadyInApplication = True
             End If
         Next
@@ -385,16 +385,16 @@ Partial Public Class frmScaleAssistant
 
         Dim OldItemInnerCode As Integer
         Dim NewItemInnerCode As Integer
-        Dim PhraseCodeAtTheFile As Integer
+        Dim OldValueCorrespondenceInnerCode As Integer
 
         ' Only entries not already in the application get a new inner code. Items that refer to
         ' the old code are updated to match before anything is added to the active lists.
         For irVarCorr = 0 To FileVarCorr.Count - 1           'important in finding the item codes
             If Not FileVarCorr(irVarCorr).AllReadyInApplication Then
-                PhraseCodeAtTheFile = FileVarCorr(irVarCorr).InnerCode
+                OldValueCorrespondenceInnerCode = FileVarCorr(irVarCorr).InnerCode
                 FileVarCorr(irVarCorr).SetInnerCode()
                 NewItemInnerCode = FileVarCorr(irVarCorr).InnerCode
-                FindAndChangeValueCorrespondenceInnerCodeAtItemsFromFile(PhraseCodeAtTheFile, NewItemInnerCode)
+                FindAndChangeValueCorrespondenceInnerCodeAtItemsFromFile(OldValueCorrespondenceInnerCode, NewItemInnerCode)
             End If
         Next
         For irItem = 0 To FileItems.Count - 1
@@ -456,9 +456,9 @@ Partial Public Class frmScaleAssistant
     ''' <remarks>Has not to do with the issue of inner integrity of the file
     ''' at the contemporary or previous versions of the application</remarks>
     Private Sub ReportIntegrityOfOpenFileProcedure(ByVal OpenFileName As String)
-        Dim FileReadingNameBuffer As String
+        Dim ReportText As String
         Dim SizeIndex As Single
-        Dim ErrorMessage As Integer
+        Dim NumberOfProblems As Integer
         Dim tmpValueCorrespondenceErrorMessage As String
         Dim tmpItemsErrorMessage As String
         Dim tmpScalesErrorMessage As String
@@ -471,32 +471,32 @@ Partial Public Class frmScaleAssistant
         ScalesErrorReport.Count > 0 Then
             ' The message lists the quoted file name, then every value correspondence problem,
             ' then every item problem, then every scale problem, in that order.
-            FileReadingNameBuffer = txtFile & """" + OpenFileName + """" + txtDoubleDots + txtProblemReportOfReadFileRoutine
+            ReportText = txtFile & """" + OpenFileName + """" + txtDoubleDots + txtProblemReportOfReadFileRoutine
             For Each tmpValueCorrespondenceErrorMessage In ValueCorrespondencesErrorReport
-                FileReadingNameBuffer += tmpValueCorrespondenceErrorMessage
+                ReportText += tmpValueCorrespondenceErrorMessage
             Next
             For Each tmpItemsErrorMessage In ItemsErrorReport
-                FileReadingNameBuffer += tmpItemsErrorMessage
+                ReportText += tmpItemsErrorMessage
             Next
             For Each tmpScalesErrorMessage In ScalesErrorReport
-                FileReadingNameBuffer += tmpScalesErrorMessage
+                ReportText += tmpScalesErrorMessage
             Next
-            FileReadingNameBuffer += txtNotSureThatModulesAreValid
-            ErrorMessage = ValueCorrespondencesErrorReport.Count + _
+            ReportText += txtNotSureThatModulesAreValid
+            NumberOfProblems = ValueCorrespondencesErrorReport.Count + _
             ItemsErrorReport.Count + ScalesErrorReport.Count
             ' The first matching Case wins. For example, 3 problems give 1.3, which makes
             ' MyMessageBox 455 x 260. Seven problems give 1.5, which makes it 525 x 300.
-            Select Case ErrorMessage
+            Select Case NumberOfProblems
                 Case Is <= 5
                     SizeIndex = 1.3
                 Case Is > 5
                     SizeIndex = 1.5
-                Case Is > IdNewValueCorrespondenceOption4
+                Case Is > 10
                     SizeIndex = 2
-                Case Is > IdNewValueCorrespondenceShortName
+                Case Is > 20
                     SizeIndex = 3
             End Select
-            MyMessageBox(FileReadingNameBuffer, txtErrorWhileReadingData, btnOKText, btnAbortText, SizeIndex, 0, 0)
+            MyMessageBox(ReportText, txtErrorWhileReadingData, btnOKText, btnAbortText, SizeIndex, 0, 0)
         Else
             MyPopUpMessage(txtReadingDataFinishedOK, Me.Width, Me.Height, True, -1)
         End If
@@ -555,7 +555,7 @@ Partial Public Class frmScaleAssistant
     Private Sub FindScalesWithoutCorrespondingItemsAndClean()
         Dim arrayOfMissingItem As List(Of Integer)
         Dim Scale As clsScale
-        Dim IdItemInFile As Integer
+        Dim PositionInTheScale As Integer
         Dim ItemInnerCode As Integer
         Dim bFoundCorrespondingItemInTheModulesFromTheFile As Boolean
         Dim irItem As Integer
@@ -566,7 +566,7 @@ Partial Public Class frmScaleAssistant
             ' scale's ItemOrderOfAppearance.
             arrayOfMissingItem = New List(Of Integer)
             'in atual file
-            IdItemInFile = 0
+            PositionInTheScale = 0
             For Each ItemInnerCode In Scale.ItemOrderOfAppearance
                 bFoundCorrespondingItemInTheModulesFromTheFile = False
                 For Each Item In FileItems
@@ -576,9 +576,9 @@ Partial Public Class frmScaleAssistant
                 Next
 
                 If bFoundCorrespondingItemInTheModulesFromTheFile = False Then
-                    arrayOfMissingItem.Add(IdItemInFile)
+                    arrayOfMissingItem.Add(PositionInTheScale)
                 End If
-                IdItemInFile += 1
+                PositionInTheScale += 1
             Next
             ' Same reverse order as for items. When InCaseOfNotCorrectReadingThenDelete is False,
             ' the unmatched codes stay in the scale.
@@ -595,7 +595,7 @@ Partial Public Class frmScaleAssistant
             End If
             arrayOfMissingItem.Clear()
 
-            IdItemInFile = 0
+            PositionInTheScale = 0
             For Each ItemInnerCode In Scale.ItemOrderOfAppearance
                 bFoundCorrespondingItemInTheModulesFromTheFile = False
                 For Each Item In FileItems
@@ -605,9 +605,9 @@ Partial Public Class frmScaleAssistant
                 Next
 
                 If bFoundCorrespondingItemInTheModulesFromTheFile = False Then
-                    arrayOfMissingItem.Add(IdItemInFile)
+                    arrayOfMissingItem.Add(PositionInTheScale)
                 End If
-                IdItemInFile += 1
+                PositionInTheScale += 1
             Next
             For irItem = arrayOfMissingItem.Count - 1 To 0 Step -1
                 'If unknown Item in current item selection belongs

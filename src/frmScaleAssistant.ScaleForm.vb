@@ -216,22 +216,22 @@ Partial Public Class frmScaleAssistant
     ''' </summary>
     Private Sub FindIfTheNewSubmittedItemsAreAlreadyExistInItemOrderOfAppearanceAndArrange(ByRef ModifiedScale As clsScale, ByVal Position As Integer)
 
-        Dim AlreadyExists(ActiveScales(Position).ItemOrderOfAppearance.Count - 1) As Boolean
+        Dim NoLongerInScale(ActiveScales(Position).ItemOrderOfAppearance.Count - 1) As Boolean
         Dim i As Integer
         For i = 0 To ActiveScales(Position).ItemOrderOfAppearance.Count - 1
             ' A True entry marks a stored item that the submitted scale no longer contains. Only
             ' False entries are kept below.
             If Not ModifiedScale.ItemOrderOfAppearance.Contains(ActiveScales(Position).ItemOrderOfAppearance.Item(i)) Then
-                AlreadyExists(i) = True
+                NoLongerInScale(i) = True
             Else
-                AlreadyExists(i) = False
+                NoLongerInScale(i) = False
             End If
         Next
 
         Dim FinalListOfItemOrderOfAppearance As New System.Collections.Generic.List(Of Integer)
 
         For i = 0 To ActiveScales(Position).ItemOrderOfAppearance.Count - 1
-            If AlreadyExists(i) = False Then
+            If NoLongerInScale(i) = False Then
                 FinalListOfItemOrderOfAppearance.Add(ActiveScales(Position).ItemOrderOfAppearance.Item(i))
             End If
         Next
@@ -287,8 +287,7 @@ Partial Public Class frmScaleAssistant
     Private Sub SubmitScale()
 
         Dim newScale As New clsScale
-        Dim Position As Integer
-        Dim tmpstring As Integer
+        Dim ExistingScalePosition As Integer
 
         With Me
             ' Each early Exit Sub below skips the panel reset at the end of this method, so the
@@ -319,8 +318,7 @@ Partial Public Class frmScaleAssistant
                             ' new scale gets a fresh one from SetInnerCode only after the
                             ' duplicate check.
                             newScale.InnerCode = .ModifiedScaleInnerCode
-                            Position = .FindScalePositionInActiveListFromInnerCode(.ModifiedScaleInnerCode)
-                            ReplaceScaleInTheActiveList(newScale, Position)
+                            ReplaceScaleInTheActiveList(newScale, .FindScalePositionInActiveListFromInnerCode(.ModifiedScaleInnerCode))
                             .RefreshScalesListView(.lstScales)
                             ' Marks unsaved changes before the environment is saved and the window
                             ' title refreshed.
@@ -331,11 +329,11 @@ Partial Public Class frmScaleAssistant
                             InitpnlNewScaleOrQuestionnaire()
                             StStrfrmScaleAssistant.Text = StringsRepository.txtThisScaleModifiedSuccesfully
                         Case StringsRepository.txtSubmitScale
-                            ' On a match, tmpstring is the position of the existing scale in
+                            ' On a match, ExistingScalePosition is the position of the existing scale in
                             ' ActiveScales, whose date is reported.
-                            If newScale.AlreadyExistInActiveScaleList(tmpstring, False) Then
+                            If newScale.AlreadyExistInActiveScaleList(ExistingScalePosition, False) Then
                                 StStrfrmScaleAssistant.Text = StringsRepository.txtScaleExist _
-                                & ActiveScales(tmpstring).DateSubmitted
+                                & ActiveScales(ExistingScalePosition).DateSubmitted
                                 Exit Sub
                             End If
                             If _
@@ -438,9 +436,9 @@ Partial Public Class frmScaleAssistant
     End Sub
 
     Private Sub lstAvailableItemsOrScales_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles lstAvailableItemsOrScales.DoubleClick
-        Dim i As ListViewHitTestInfo
-        i = lstAvailableItemsOrScales.HitTest(Location)
-        If i Is Nothing Then
+        Dim HitInfo As ListViewHitTestInfo
+        HitInfo = lstAvailableItemsOrScales.HitTest(Location)
+        If HitInfo Is Nothing Then
             Exit Sub
         End If
 
@@ -448,8 +446,7 @@ Partial Public Class frmScaleAssistant
 
         ' The item is taken from ActiveItems by the inner code in column 0, not copied from the
         ' row. It is added to the other list before the focused row is removed.
-        Dim Position As Integer = FindItemPositionInActiveListFromInnerCode(lstAvailableItemsOrScales.FocusedItem.SubItems.Item(0).Text)
-        Item = ActiveItems(Position)
+        Item = ActiveItems(FindItemPositionInActiveListFromInnerCode(lstAvailableItemsOrScales.FocusedItem.SubItems.Item(0).Text))
 
         Item.PutTheItemIntoTheListView(lstSelectedItemsOrScales, -1)
 
@@ -459,9 +456,9 @@ Partial Public Class frmScaleAssistant
 
 
     Private Sub lstSelectedItemsOrScales_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles lstSelectedItemsOrScales.DoubleClick
-        Dim i As ListViewHitTestInfo
-        i = lstSelectedItemsOrScales.HitTest(Location)
-        If i Is Nothing Then
+        Dim HitInfo As ListViewHitTestInfo
+        HitInfo = lstSelectedItemsOrScales.HitTest(Location)
+        If HitInfo Is Nothing Then
             Exit Sub
         End If
 
@@ -469,8 +466,7 @@ Partial Public Class frmScaleAssistant
 
         ' Mirror of lstAvailableItemsOrScales_DoubleClick: the focused row goes back to the
         ' available list.
-        Dim Position As Integer = FindItemPositionInActiveListFromInnerCode(lstSelectedItemsOrScales.FocusedItem.SubItems.Item(0).Text)
-        Item = ActiveItems(Position)
+        Item = ActiveItems(FindItemPositionInActiveListFromInnerCode(lstSelectedItemsOrScales.FocusedItem.SubItems.Item(0).Text))
 
         Item.PutTheItemIntoTheListView(lstAvailableItemsOrScales, -1)
 

@@ -21,7 +21,7 @@ Partial Public Class frmScaleAssistant
             ' characters give 13 * 6.4 = 83.2, stored as 83.
             PopUpWindowHeight = frmPopUpWindow.txtPopUpMessage.Font.Height * ((MessageText.Length / 50) + 4)
         Else
-            PopUpWindowHeight = frmPopUpWindow.txtPopUpMessage.Font.Height * LineNumber + IdNewValueCorrespondenceOption4
+            PopUpWindowHeight = frmPopUpWindow.txtPopUpMessage.Font.Height * LineNumber + 10
         End If
 
         ' The designed width is read before the window is shrunk to zero. Without this, the real
@@ -67,13 +67,13 @@ Partial Public Class frmScaleAssistant
 
         ' Opacity ends at the last step at or below 90, so the window stays slightly see-through.
         ' Each step costs one Sleep, so the total delay grows with the number of steps.
-        For I = IdNewValueCorrespondenceOption4 To 90 Step IdNewValueCorrespondenceOption4
+        For I = 10 To 90 Step 10
             ' On slower computers the appearing is not gradual.
             frmPopUpWindow.Opacity = I / 100
             ' Sleep stops the message loop. Without this Refresh, no step would be painted until
             ' the method returned.
             frmPopUpWindow.Refresh()
-            System.Threading.Thread.Sleep(IdNewValueCorrespondenceOption4)
+            System.Threading.Thread.Sleep(10)
         Next
     End Sub
 
@@ -83,7 +83,7 @@ Partial Public Class frmScaleAssistant
 
 #End Region
 
-#Region "Menu responses"
+#Region "Toolbar responses and the value correspondence panel"
 
     Private Sub imgOpenFile_Click(sender As Object, e As EventArgs) Handles imgOpen.Click
         mnuOpen_Click(sender, e)
@@ -142,11 +142,11 @@ Partial Public Class frmScaleAssistant
     Private Sub imgMathematicalSymbols_Click(sender As Object, e As EventArgs) Handles imgMathematicalSymbols.Click
         ' First let frmMathematicalFormulas know which panel called for mathematical formulas.
         If pnlNewValueCorrespondence.Visible Then
-            FormThatCallForMathematicalFormulas = 9
+            FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionType
         ElseIf pnlNewItem.Visible Then
-            FormThatCallForMathematicalFormulas = 2
+            FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectCreateNewItem
         ElseIf pnlNewScaleOrQuestionnaire.Visible Then
-            FormThatCallForMathematicalFormulas = 1
+            FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionsScale
         ElseIf pnlMultipleItems.Visible Then
             FormThatCallForMathematicalFormulas = IdMultipleItems
         Else
@@ -160,8 +160,7 @@ Partial Public Class frmScaleAssistant
         ' Make sure that no other windows are open.
         CloseAll("frmPopUpWindow")
 
-        Dim datapath As String = "http://el.libreoffice.org/download/?lang=el"
-        OpenWebPage(datapath)
+        OpenWebPage("http://el.libreoffice.org/download/?lang=el")
     End Sub
 
     ''' <summary>
@@ -196,58 +195,58 @@ Partial Public Class frmScaleAssistant
     ''' field codes must stay distinct.
     ''' </summary>
     Private Sub txtValCorrShortName_Click(sender As Object, e As EventArgs) Handles txtValCorrShortName.Click
-        FormThatCallForMathematicalFormulas = 9
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionType
         PartOfTheFormThatGetFocus = IdNewValueCorrespondenceShortName
     End Sub
 
     Private Sub txtOption1_Click(sender As Object, e As EventArgs) Handles txtOption1.Click
-        FormThatCallForMathematicalFormulas = 9
-        PartOfTheFormThatGetFocus = 7
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionType
+        PartOfTheFormThatGetFocus = SelectedObjectOnWhichTheUserClicks.txtOption1
     End Sub
 
     Private Sub txtOption2_Click(sender As Object, e As EventArgs) Handles txtOption2.Click
-        FormThatCallForMathematicalFormulas = 9
-        PartOfTheFormThatGetFocus = 8
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionType
+        PartOfTheFormThatGetFocus = SelectedObjectOnWhichTheUserClicks.txtOption2
     End Sub
 
     Private Sub txtOption3_Click(sender As Object, e As EventArgs) Handles txtOption3.Click
-        FormThatCallForMathematicalFormulas = 9
-        PartOfTheFormThatGetFocus = 9
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionType
+        PartOfTheFormThatGetFocus = SelectedObjectOnWhichTheUserClicks.txtOption3
     End Sub
 
     Private Sub txtOption4_Click(sender As Object, e As EventArgs) Handles txtOption4.Click
-        FormThatCallForMathematicalFormulas = 9
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionType
         PartOfTheFormThatGetFocus = IdNewValueCorrespondenceOption4
     End Sub
 
     Private Sub txtOption5_Click(sender As Object, e As EventArgs) Handles txtOption5.Click
-        FormThatCallForMathematicalFormulas = 9
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionType
         PartOfTheFormThatGetFocus = IdNewValueCorrespondenceOption5
     End Sub
 
     Private Sub txtOption6_Click(sender As Object, e As EventArgs) Handles txtOption6.Click
-        FormThatCallForMathematicalFormulas = 9
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionType
         PartOfTheFormThatGetFocus = IdNewValueCorrespondenceOption6
     End Sub
 
     Private Sub txtOption7_Click(sender As Object, e As EventArgs) Handles txtOption7.Click
-        FormThatCallForMathematicalFormulas = 9
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionType
         PartOfTheFormThatGetFocus = IdNewValueCorrespondenceOption7
     End Sub
 
     Private Sub txtOption8_Click(sender As Object, e As EventArgs) Handles txtOption8.Click
-        FormThatCallForMathematicalFormulas = 9
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionType
         PartOfTheFormThatGetFocus = IdNewValueCorrespondenceOption8
     End Sub
 
     Private Sub txtOption9_Click(sender As Object, e As EventArgs) Handles txtOption9.Click
-        FormThatCallForMathematicalFormulas = 9
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionType
         PartOfTheFormThatGetFocus = IdNewValueCorrespondenceOption9
     End Sub
 
     Private Sub txtOption10_Click(sender As Object, e As EventArgs) Handles txtOption10.Click
-        FormThatCallForMathematicalFormulas = 9
-        PartOfTheFormThatGetFocus = 16
+        FormThatCallForMathematicalFormulas = FormThatAsksForAMathematicalExpression.SelectOptionType
+        PartOfTheFormThatGetFocus = SelectedObjectOnWhichTheUserClicks.txtOption10
     End Sub
 
     ''' <summary>
@@ -678,15 +677,14 @@ Partial Public Class frmScaleAssistant
     End Sub
 
     ''' <summary>
-    ''' Boxes 1 to NumericUpDown1.Value are enabled, and the rest up to
-    ''' IdNewValueCorrespondenceOption5 are disabled. If the count reaches that bound, the second
-    ''' loop does not run.
+    ''' Boxes 1 to NumericUpDown1.Value are enabled, and the rest up to 11 are disabled. If the
+    ''' count reaches that bound, the second loop does not run.
     ''' </summary>
     Private Sub EnableOptionBoxes()
         For I As Integer = 1 To NumericUpDown1.Value
             PutEnabledAtPosition(I, True)
         Next
-        For I As Integer = NumericUpDown1.Value + 1 To IdNewValueCorrespondenceOption5
+        For I As Integer = NumericUpDown1.Value + 1 To 11
             PutEnabledAtPosition(I, False)
         Next
     End Sub
@@ -794,7 +792,7 @@ Partial Public Class frmScaleAssistant
 
         ' The loop starts at 0, which the setters ignore, so clearing effectively begins at
         ' position 1.
-        For I = 0 To IdNewValueCorrespondenceOption4
+        For I = 0 To 10
             SetUserPromptAtPosition(I, Nothing)
             SetCorrespondingValueAtPosition(I, PreDefinedNullNumericChoice)
         Next
@@ -809,8 +807,7 @@ Partial Public Class frmScaleAssistant
     ''' </summary>
     Public Sub PrepareFormToModifyValueCorrespondence(ByVal ValCorInnerCode As Integer)
         Dim vc As New clsValueCorrespondence
-        Dim posTemp As Integer = FindValueCorrespondencePositionInActiveListFromInnerCode(ValCorInnerCode)
-        vc = ActiveValueCorrespondences(posTemp)
+        vc = ActiveValueCorrespondences(FindValueCorrespondencePositionInActiveListFromInnerCode(ValCorInnerCode))
 
         txtValCorrShortName.Text = vc.Name
         For I = 0 To vc.UserPrompt.Count - 1

@@ -40,34 +40,34 @@ Partial Public Class frmScaleAssistant
                        StringsRepository.txtScales & StringsRepository.txtDoubleDots & ActiveScales.Count & vbNewLine, Me.Width, Me.Height, True, -1)
     End Sub
     Private Sub AboutToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AboutToolStripMenuItem.Click
-        Dim MyOriginalMessageBox As New frmMyAboutBox
+        Dim AboutBox As New frmMyAboutBox
         Dim ExitLoop As Boolean = False
         CloseAll("frmPopUpWindow")
 
-        MyOriginalMessageBox.Font = New Font(Me.Font.FontFamily, FormLetterSize, FontStyle.Regular)
+        AboutBox.Font = New Font(Me.Font.FontFamily, FormLetterSize, FontStyle.Regular)
 
-        SetColorsToForm(MyOriginalMessageBox)
+        SetColorsToForm(AboutBox)
 
-        SetColorsToTextBox(MyOriginalMessageBox.TextBox1)
-        SetColorsToTextBox(MyOriginalMessageBox.TextBox2)
-        SetColorsToTextBox(MyOriginalMessageBox.TextBox3)
-        SetColorsToTextBox(MyOriginalMessageBox.TextBox4)
-        SetColorsToTextBox(MyOriginalMessageBox.TextBox5)
-        SetColorsToTextBox(MyOriginalMessageBox.TextBox6)
+        SetColorsToTextBox(AboutBox.TextBox1)
+        SetColorsToTextBox(AboutBox.TextBox2)
+        SetColorsToTextBox(AboutBox.TextBox3)
+        SetColorsToTextBox(AboutBox.TextBox4)
+        SetColorsToTextBox(AboutBox.TextBox5)
+        SetColorsToTextBox(AboutBox.TextBox6)
 
-        SetColorsToButton(MyOriginalMessageBox.Button1)
+        SetColorsToButton(AboutBox.Button1)
 
         ' The title box is drawn 4 points larger than FormLetterSize, in italics.
-        MyOriginalMessageBox.TextBox6.Font = New Font(Me.Font.FontFamily, FormLetterSize + 4, FontStyle.Italic)
-        MyOriginalMessageBox.TextBox6.TextAlign = HorizontalAlignment.Center
-        MyOriginalMessageBox.TextBox6.Text = StringsRepository.txtThematografosTheSecondHandOfATeacher
-        MyOriginalMessageBox.TextBox1.Text = StringsRepository.txtAboutThematografos
-        MyOriginalMessageBox.TextBox2.Text = StringsRepository.txtPelbebexLorvidexMathematician
-        MyOriginalMessageBox.TextBox5.Text = StringsRepository.txtForCommentsDoNotHesitateToContactMe
-        MyOriginalMessageBox.TextBox3.Text = StringsRepository.txtMonthAndBuildOfThematografos
-        MyOriginalMessageBox.TextBox4.Text = StringsRepository.txtThematografosIsFreeSoftware
-        MyOriginalMessageBox.Font = New Font(Me.Font.FontFamily, FormLetterSize, FontStyle.Regular)
-        MyOriginalMessageBox.Show()
+        AboutBox.TextBox6.Font = New Font(Me.Font.FontFamily, FormLetterSize + 4, FontStyle.Italic)
+        AboutBox.TextBox6.TextAlign = HorizontalAlignment.Center
+        AboutBox.TextBox6.Text = StringsRepository.txtThematografosTheSecondHandOfATeacher
+        AboutBox.TextBox1.Text = StringsRepository.txtAboutThematografos
+        AboutBox.TextBox2.Text = StringsRepository.txtPelbebexLorvidexMathematician
+        AboutBox.TextBox5.Text = StringsRepository.txtForCommentsDoNotHesitateToContactMe
+        AboutBox.TextBox3.Text = StringsRepository.txtMonthAndBuildOfThematografos
+        AboutBox.TextBox4.Text = StringsRepository.txtThematografosIsFreeSoftware
+        AboutBox.Font = New Font(Me.Font.FontFamily, FormLetterSize, FontStyle.Regular)
+        AboutBox.Show()
 
         ' Show is not modal. This loop keeps the handler running and pumping messages until
         ' AboutWindowIsDone becomes True elsewhere. The flag is reset first so an earlier close
@@ -419,10 +419,7 @@ Partial Public Class frmScaleAssistant
             Exit Sub
         End If
 
-        Dim PositionOftheItemToSummarize As Integer
-
-        PositionOftheItemToSummarize = FindItemPositionInActiveListFromInnerCode(lstItems.FocusedItem.SubItems(0).Text)
-        ShowItemAbstractActivity(PositionOftheItemToSummarize)
+        ShowItemAbstractActivity(FindItemPositionInActiveListFromInnerCode(lstItems.FocusedItem.SubItems(0).Text))
     End Sub
     Private Sub ModifyToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ModifyToolStripMenuItem.Click
         Dim lsvi As New ListViewItem
@@ -440,11 +437,11 @@ Partial Public Class frmScaleAssistant
 
         Dim InnerCodeOfTheItemToDelete As Integer
         Dim lsvi As New ListViewItem
-        Dim PositionOfTheItemInTheListsActiveItemsAndActiveScales As Integer
+        Dim PositionOfTheItemToDelete As Integer
         Dim PositionOfTheItemInTheListsActiveItemsAndActiveScales2 As Integer
         Dim PositionOfTheItemInTheActiveItemList As Integer
         Dim PositionOfTheItemInTheActiveScaleList As Integer
-        Dim mySummary As New clsItem
+        Dim ItemToDelete As New clsItem
 
         lsvi = lstItems.FocusedItem
         If IsNothing(lsvi) Then
@@ -452,14 +449,14 @@ Partial Public Class frmScaleAssistant
         End If
         InnerCodeOfTheItemToDelete = lstItems.FocusedItem.SubItems(0).Text
 
-        PositionOfTheItemInTheListsActiveItemsAndActiveScales = FindItemPositionInActiveListFromInnerCode(lstItems.FocusedItem.SubItems(0).Text)
+        PositionOfTheItemToDelete = FindItemPositionInActiveListFromInnerCode(lstItems.FocusedItem.SubItems(0).Text)
 
         'Pf. an den iparxei to item i scale tha bgalw error ara na to kanw global list tou frmScaleAssistant.
-        mySummary = ActiveItems(PositionOfTheItemInTheListsActiveItemsAndActiveScales)
+        ItemToDelete = ActiveItems(PositionOfTheItemToDelete)
 
         ' Nothing is removed unless the user answers Yes. Any other answer leaves the lists and
         ' the saved data as they are.
-        If MyMessageBox(mySummary.ShortReportOfItemActivity & StringsRepository.txtPleaseConfirmDeletionOfTheItemWithPromptdd & mySummary.Prompt & StringsRepository.txtSubmitedIn & mySummary.DateSubmitted & StringsRepository.txtQuestionmark, StringsRepository.txtWarning, StringsRepository.btnOKText, StringsRepository.btnAbortText, 1, 0, 0) = MsgBoxResult.Yes Then
+        If MyMessageBox(ItemToDelete.ShortReportOfItemActivity & StringsRepository.txtPleaseConfirmDeletionOfTheItemWithPromptdd & ItemToDelete.Prompt & StringsRepository.txtSubmitedIn & ItemToDelete.DateSubmitted & StringsRepository.txtQuestionmark, StringsRepository.txtWarning, StringsRepository.btnOKText, StringsRepository.btnAbortText, 1, 0, 0) = MsgBoxResult.Yes Then
             'Vres th thesh tou item stin lista item
             PositionOfTheItemInTheActiveItemList = FindItemPositionInActiveListFromInnerCode(InnerCodeOfTheItemToDelete)
 
@@ -481,10 +478,10 @@ Partial Public Class frmScaleAssistant
                 ' The item's inner code is removed from each collection's ItemOrderOfAppearance,
                 ' so no collection keeps pointing at a deleted question. The first failure stops
                 ' the loop, and later collections are left as they were.
-                For Each ScaleInnerCodeThatObtainsThisItem In mySummary.ScalesInnerCodeThatObtainsThisItem
+                For Each ScaleInnerCodeThatObtainsThisItem In ItemToDelete.ScalesInnerCodeThatObtainsThisItem
                     'Find in the ActiveScale list the scale which contains the item.
                     ScalePositionInActiveList = FindScalePositionInActiveListFromInnerCode(ScaleInnerCodeThatObtainsThisItem)
-                    ActiveScales(ScalePositionInActiveList).ItemOrderOfAppearance.Remove(mySummary.InnerCode)
+                    ActiveScales(ScalePositionInActiveList).ItemOrderOfAppearance.Remove(ItemToDelete.InnerCode)
                 Next ScaleInnerCodeThatObtainsThisItem
             Catch ex As Exception
                 MyMessageBox(StringsRepository.txtErrorWhileLookingForItemInnerCodeInScaleItemLists, StringsRepository.txtRunTimeError, StringsRepository.btnOKText, StringsRepository.btnAbortText, 1, 0, 0)
@@ -608,9 +605,9 @@ Partial Public Class frmScaleAssistant
         If MyHitTest Is Nothing Then
             Exit Sub
         End If
-        Dim mySummary As New clsScale
+        Dim ScaleToModify As New clsScale
 
-        mySummary = GetFromTheListView(lstScales.FocusedItem, 2)
+        ScaleToModify = GetFromTheListView(lstScales.FocusedItem, 2)
         ' ModifiedScaleInnerCode is set here. The list-based modify menu reads it later, so that
         ' menu works on the collection last opened through this method.
         ModifiedScaleInnerCode = lstScales.FocusedItem.SubItems(0).Text
@@ -619,14 +616,14 @@ Partial Public Class frmScaleAssistant
         InitMultipleItemDataGrid()
         DataGridCharacter = 1
 
-        txtNameOfMultipleItemsScales.Text = mySummary.Name
-        txtMultipleItemScaleDescription.Text = mySummary.Description
+        txtNameOfMultipleItemsScales.Text = ScaleToModify.Name
+        txtMultipleItemScaleDescription.Text = ScaleToModify.Description
         btnSubmitMultipleItems.Text = StringsRepository.txtModifyScale
-        ' There is one grid row per question, in ItemOrderOfAppearance order. plistcounter walks
+        ' There is one grid row per question, in ItemOrderOfAppearance order. GridRow walks
         ' those rows in step with the loop.
-        dgrMultipleitems.Rows.Add(mySummary.ItemOrderOfAppearance.Count)
+        dgrMultipleitems.Rows.Add(ScaleToModify.ItemOrderOfAppearance.Count)
 
-        Dim plistcounter As Integer = 0
+        Dim GridRow As Integer = 0
         Dim myInnerCodeOfItem As Integer
         Dim CurrentItem As clsItem
         Dim PositionOfItem As Integer
@@ -635,12 +632,12 @@ Partial Public Class frmScaleAssistant
         Dim z As Integer
         Dim MultipleItemDatagridColumn As Integer
 
-        For Each myInnerCodeOfItem In mySummary.ItemOrderOfAppearance
+        For Each myInnerCodeOfItem In ScaleToModify.ItemOrderOfAppearance
             PositionOfItem = FindItemPositionInActiveListFromInnerCode(myInnerCodeOfItem)
             CurrentItem = ActiveItems.Item(PositionOfItem)
 
             ' Column 0 holds the question prompt.
-            dgrMultipleitems.Item(0, plistcounter).Value = CurrentItem.Prompt
+            dgrMultipleitems.Item(0, GridRow).Value = CurrentItem.Prompt
 
             ' Free-answer questions get only their prompt. Their choice cells stay empty.
             If CurrentItem.ValueCorrespondence <> NullValueCorrespondenceInnerCode Then
@@ -653,14 +650,14 @@ Partial Public Class frmScaleAssistant
                 ' three choices use columns 1 to 6.
                 MultipleItemDatagridColumn = 1
                 For z = 0 To myValueCorrespondence.UserPrompt.Count - 1
-                    dgrMultipleitems.Item(MultipleItemDatagridColumn, plistcounter).Value = myValueCorrespondence.UserPrompt.Item(z)
-                    dgrMultipleitems.Item(MultipleItemDatagridColumn + 1, plistcounter).Value = myValueCorrespondence.Values.Item(z)
+                    dgrMultipleitems.Item(MultipleItemDatagridColumn, GridRow).Value = myValueCorrespondence.UserPrompt.Item(z)
+                    dgrMultipleitems.Item(MultipleItemDatagridColumn + 1, GridRow).Value = myValueCorrespondence.Values.Item(z)
                     MultipleItemDatagridColumn = MultipleItemDatagridColumn + 2
                 Next z
 
                 'and leaving the empty cell empty.
             End If
-            plistcounter = plistcounter + 1
+            GridRow = GridRow + 1
         Next myInnerCodeOfItem
 
     End Sub
@@ -705,12 +702,12 @@ Partial Public Class frmScaleAssistant
         End If
 
         Dim InnerCodeOfScaleToDelete As Integer
-        Dim mySummary As New clsScale
+        Dim ScaleToDelete As New clsScale
 
         InnerCodeOfScaleToDelete = lstScales.FocusedItem.SubItems(0).Text
-        mySummary = GetFromTheListView(lstScales.FocusedItem, 2)
+        ScaleToDelete = GetFromTheListView(lstScales.FocusedItem, 2)
 
-        If MyMessageBox(StringsRepository.txtConfirmDeletionOfScale & mySummary.Name & StringsRepository.txtSubmitedIn & mySummary.DateSubmitted & StringsRepository.txtQuestionmark, StringsRepository.txtWarning, StringsRepository.btnOKText, StringsRepository.btnAbortText, 1, 0, 0) = MsgBoxResult.Yes Then
+        If MyMessageBox(StringsRepository.txtConfirmDeletionOfScale & ScaleToDelete.Name & StringsRepository.txtSubmitedIn & ScaleToDelete.DateSubmitted & StringsRepository.txtQuestionmark, StringsRepository.txtWarning, StringsRepository.btnOKText, StringsRepository.btnAbortText, 1, 0, 0) = MsgBoxResult.Yes Then
             Try
                 ' A failed removal shows an error. The lists are still refreshed and the counters
                 ' are still updated.

@@ -66,7 +66,7 @@ Partial Public Class frmScaleAssistant
             HTMLLines.Add("<p> " & TransformLibreOfficeMathToMathML(SelectedScale.Description, False, False) & "</p>")
         End If
         If WhatKindOfCreation = 2 Then
-            HTMLLines.Add("<form name=""myform"" action=""" & HTMLGreekLishTranslation(EliminateSlash(SelectedScale.Name)) & ".php"" method=""POST"">")
+            HTMLLines.Add("<form name=""myform"" action=""" & HTMLGreekLishTranslation(KeepOnlyLetters(SelectedScale.Name)) & ".php"" method=""POST"">")
         End If
 
         If WhatKindOfCreation = 2 Then
@@ -317,7 +317,7 @@ Partial Public Class frmScaleAssistant
         For Each HTMLLine In HTMLLines
             HTMLText = HTMLText & HTMLLine & vbCrLf
         Next
-        HTMLFilePath = txtDirectoryWherePageWillAppear & "\" & EliminateSlash(SelectedScale.Name) & ".html"
+        HTMLFilePath = txtDirectoryWherePageWillAppear & "\" & KeepOnlyLetters(SelectedScale.Name) & ".html"
         HTMLWriter = My.Computer.FileSystem.OpenTextFileWriter(HTMLFilePath, False)
         HTMLWriter.Write(HTMLText)
         HTMLWriter.Close()
@@ -330,7 +330,7 @@ Partial Public Class frmScaleAssistant
             For Each PHPLine As String In PHPLines
                 PHPText = PHPText & PHPLine & vbCrLf
             Next
-            PHPFilePath = txtDirectoryWherePageWillAppear & "\" & HTMLGreekLishTranslation(EliminateSlash(SelectedScale.Name)) & ".php"
+            PHPFilePath = txtDirectoryWherePageWillAppear & "\" & HTMLGreekLishTranslation(KeepOnlyLetters(SelectedScale.Name)) & ".php"
             PHPWriter = My.Computer.FileSystem.OpenTextFileWriter(PHPFilePath, False)
             PHPWriter.Write(PHPText)
             PHPWriter.Close()

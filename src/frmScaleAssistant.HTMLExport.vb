@@ -384,7 +384,7 @@ Partial Public Class frmScaleAssistant
     ''' This keeps only letters and drops spaces, digits and punctuation. An input of "Άλφα 1!"
     ''' gives "λφα" because capital Ά is not kept.
     ''' </summary>
-    Private Function EliminateSlash(ByVal AString As String) As String
+    Private Function KeepOnlyLetters(ByVal AString As String) As String
         Dim StringForGreekVersionWithOutSlash As String
         Dim CharacterToEvaluate As Char
         Dim Index As Integer

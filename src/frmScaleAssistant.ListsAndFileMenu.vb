@@ -252,14 +252,12 @@ Partial Public Class frmScaleAssistant
     Private Sub FillItemListView()
         Dim ActualListViewItemInstance As New ListViewItem
         Dim ActualVCInstance As New clsValueCorrespondence
-        Dim PositionInTheCollection As Integer
         Me.lstModifyVCItems.Items.Clear()
         ActualListViewItemInstance = lstModifyVCValCorr.FocusedItem
         If IsNothing(ActualListViewItemInstance) Then
             Exit Sub
         Else
-            PositionInTheCollection = FindValueCorrespondencePositionInActiveListFromInnerCode(CInt(ActualListViewItemInstance.SubItems(0).Text))
-            ActualVCInstance = ActiveValueCorrespondences(PositionInTheCollection)
+            ActualVCInstance = ActiveValueCorrespondences(FindValueCorrespondencePositionInActiveListFromInnerCode(CInt(ActualListViewItemInstance.SubItems(0).Text)))
             ' This refreshes the list of items using the correspondence before it is read below.
             ActualVCInstance.FindTheInstancesOfTheValueCorrespondenceInTheActiveItemsList()
             ' An item is added once for each matching code. Repeated codes therefore give repeated
@@ -393,10 +391,8 @@ Partial Public Class frmScaleAssistant
         ShowManagePanel(Me.pnlShowAll)
     End Sub
     Private Sub ΜετάβασηΣτηΒάσηΘεμάτωνToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoToDBToolStripMenuItem.Click
-        Dim TargetDBWebSite As String
         CloseAll("frmPopUpWindow")
-        TargetDBWebSite = "http://thematografos.example/download_files/download_files.htm"
-        OpenWebPage(TargetDBWebSite)
+        OpenWebPage("http://thematografos.example/download_files/download_files.htm")
     End Sub
     ''' <summary>
     ''' Modules are written in a fixed order: value correspondences, then items, then scales. A
@@ -440,14 +436,14 @@ Partial Public Class frmScaleAssistant
     ''' </summary>
     Private Sub CreateBackUpCopyIfNecessary(ByVal SavedFileName As String)
         Dim BackUpFileName As String, FullBackUpFileName As String, TempFileName As String
-        Dim RESULT As String
+        Dim TimeStampSuffix As String
         If Not KeepBackupFiles Then Exit Sub
         If My.Computer.FileSystem.FileExists(SavedFileName) Then
             TempFileName = Path.GetFileName(SavedFileName)
             BackUpFileName = "backup_" & TempFileName
             FullBackUpFileName = WorkingDirectory + "\" & Mid$(BackUpFileName, 1, Len(BackUpFileName) - 4)
-            RESULT = "_" & Now.Day & "_" & Now.Month & "_" & Now.Year & "_" & Now.Hour & "_" & Now.Minute & "_" & Now.Second
-            File.Copy(SavedFileName, FullBackUpFileName & RESULT + ".sca")
+            TimeStampSuffix = "_" & Now.Day & "_" & Now.Month & "_" & Now.Year & "_" & Now.Hour & "_" & Now.Minute & "_" & Now.Second
+            File.Copy(SavedFileName, FullBackUpFileName & TimeStampSuffix + ".sca")
         End If
     End Sub
 
@@ -545,10 +541,8 @@ Partial Public Class frmScaleAssistant
     End Sub
 
     Private Sub ΥποβολήΘεμάτωνΣτηΒάσηToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSubmitToDB.Click
-        Dim TargetDBWebSite As String
         CloseAll("frmPopUpWindow")
-        TargetDBWebSite = "http://thematografos.example/upload_files/upload_page.html"
-        OpenWebPage(TargetDBWebSite)
+        OpenWebPage("http://thematografos.example/upload_files/upload_page.html")
     End Sub
     Private Sub mnuOptions_Click(sender As System.Object, e As System.EventArgs) Handles mnuOptions.Click
         CloseAll("frmPopUpWindow")
@@ -578,7 +572,7 @@ Partial Public Class frmScaleAssistant
 
 #End Region
 
-#Region "Buttons"
+#Region "Create menu"
     Private Sub mnuCreateValueCorrespondence_Click(sender As System.Object, e As System.EventArgs) Handles mnuCreateValueCorrespondence.Click
         CloseAll("frmPopUpWindow")
         ShowCreatePanel(Me.pnlNewValueCorrespondence)

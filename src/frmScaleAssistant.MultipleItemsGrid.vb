@@ -50,7 +50,7 @@ Partial Public Class frmScaleAssistant
         btnMinimizelstScales.Hide()
         btnMaximizelstScales.Show()
         btnMaximizelstScales.Top = lstScales.Top
-        btnMaximizelstScales.Left = CInt(lstScales.Left + lstScales.Width)
+        btnMaximizelstScales.Left = lstScales.Left + lstScales.Width
 
     End Sub
 
@@ -70,7 +70,7 @@ Partial Public Class frmScaleAssistant
         RowIsEmpty = True
         ' Columns 0 to 20: the prompt and the ten option / points pairs. A cell is empty when it
         ' shows no text.
-        For i As Integer = 0 To IdMultipleItemsName - 1
+        For i As Integer = 0 To 20
             If Len(dgrMultipleitems.Item(i, Row).FormattedValue) > 0 Then
                 Return False
             End If
@@ -95,12 +95,12 @@ Partial Public Class frmScaleAssistant
 
         Dim AllCellsFullGreen As Boolean
         Dim ScaleToInsert As clsScale
-        Dim DataGridRows As Integer, MultipleItemsAA As Integer, MultipleItemsLines As Integer, Row As Integer
+        Dim DataGridRows As Integer, MultipleItemsAA As Integer, PointsColumnNumber As Integer, Row As Integer
         Dim stValue As String, i As Integer, stValueLine As String, RowsToCheck As List(Of String)
 
         Dim StringContainer As String, char1 As String, Explanation As String, GrPoints As Integer, ColumnFrom As Integer
 
-        Dim stWindowCpation As String, NewItem As clsItem, NewValueCorrespondence As clsValueCorrespondence
+        Dim PopUpMessageText As String, NewItem As clsItem, NewValueCorrespondence As clsValueCorrespondence
 
         Dim vCorrespondenceAlreadyExists As Boolean, vNewItemAlreadyExists As Boolean
         Dim at As Integer = 0, ValueCorrespondenceAtItemOrderOfAppearance As Integer, ItemOrderOfAppearance As List(Of Integer)
@@ -116,10 +116,9 @@ Partial Public Class frmScaleAssistant
         AllCellsFullGreen = True
 
         'Τα κελία γίνονται άσπρα
-        For ColumnFrom = 1 To IdMultipleItemsName
+        For ColumnFrom = 1 To 21
             ' Row runs to DataGridRows - 1 and cells are read at Row - 1, so the last grid row is
-            ' never checked. IdMultipleItemsName (21) bounds the columns here, so columns 0 to 20
-            ' are reset to white.
+            ' never checked. Columns 0 to 20 are reset to white.
             For Row = 1 To DataGridRows - 1
                 dgrMultipleitems.Item(ColumnFrom - 1, Row - 1).Style.BackColor = Color.White
             Next
@@ -135,23 +134,23 @@ Partial Public Class frmScaleAssistant
         Next
         'Έλεγχος για το αν κάποιος βαθμός δεν είναι παρά μόνο αριθμός
         'Χαρακτήρας προς χαρακτήρα
-        For MultipleItemsLines = 3 To IdMultipleItemsName Step 2
+        For PointsColumnNumber = 3 To 21 Step 2
             For Row = 1 To DataGridRows - 1
-                stValueLine = CType(dgrMultipleitems.Item(MultipleItemsLines - 1, Row - 1).FormattedValue, String)
+                stValueLine = CType(dgrMultipleitems.Item(PointsColumnNumber - 1, Row - 1).FormattedValue, String)
                 For i = 0 To stValueLine.Length - 1
                     char1 = stValueLine.Chars(i)
                     ' A minus is a sign only in front of digits.
                     If ((char1 <> "-" Or i > 0 Or stValueLine.Length = 1) And char1 <> "0" And char1 <> "1" And char1 <> "2" And char1 <> "3" And char1 <> "4" _
                 And char1 <> "5" And char1 <> "6" And char1 <> "7" And char1 <> "8" And char1 <> "9") Then
-                        dgrMultipleitems.Item(MultipleItemsLines - 1, Row - 1).Style.BackColor = Color.YellowGreen
-                        RowsToCheck.Add("Ο " & CStr(Math.Truncate(MultipleItemsLines / 2)) & "ος βαθμός της " & CType(Row, String) & "ης ερώτησης πρέπει να είναι αριθμός!" & vbCrLf)
+                        dgrMultipleitems.Item(PointsColumnNumber - 1, Row - 1).Style.BackColor = Color.YellowGreen
+                        RowsToCheck.Add("Ο " & CStr(Math.Truncate(PointsColumnNumber / 2)) & "ος βαθμός της " & CType(Row, String) & "ης ερώτησης πρέπει να είναι αριθμός!" & vbCrLf)
                         AllCellsFullGreen = False
                     End If
                 Next
             Next
         Next
         'Έλεγχος για το κενή επιλογή αν βαθμός έχει δοθεί
-        For MultipleItemsAA = 3 To IdMultipleItemsName Step 2
+        For MultipleItemsAA = 3 To 21 Step 2
             For Row = 1 To DataGridRows - 1
                 StringContainer = CType(dgrMultipleitems.Item(MultipleItemsAA - 1, Row - 1).FormattedValue, String)
                 Explanation = CType(dgrMultipleitems.Item(MultipleItemsAA - 2, Row - 1).FormattedValue, String)
@@ -163,7 +162,7 @@ Partial Public Class frmScaleAssistant
             Next
         Next
         'Έλεγχος για το στήλη που αντιστοιχεί σε βαθμούς μήπως είναι κενή
-        For GrPoints = 2 To IdNewValueCorrespondenceShortName Step 2
+        For GrPoints = 2 To 20 Step 2
             For Row = 1 To DataGridRows - 1
                 StringContainer = CType(dgrMultipleitems.Item(GrPoints - 1, Row - 1).FormattedValue, String)
                 Explanation = CType(dgrMultipleitems.Item(GrPoints, Row - 1).FormattedValue, String)
@@ -178,14 +177,14 @@ Partial Public Class frmScaleAssistant
         ' All checks run before anything is reported, so one message lists every problem. Nothing
         ' is added to the lists while any cell is flagged.
         If Not AllCellsFullGreen Then
-            stWindowCpation = ""
+            PopUpMessageText = ""
 
             For Each pItem As String In RowsToCheck
-                stWindowCpation = stWindowCpation & pItem
+                PopUpMessageText = PopUpMessageText & pItem
             Next
-            stWindowCpation = stWindowCpation & "Διορθώστε και επαναλάβετε την υποβολή!"
+            PopUpMessageText = PopUpMessageText & "Διορθώστε και επαναλάβετε την υποβολή!"
 
-            MyPopUpMessage(stWindowCpation, Me.Width, Me.Height, True, -1)
+            MyPopUpMessage(PopUpMessageText, Me.Width, Me.Height, True, -1)
             Return
         End If
 
@@ -209,7 +208,7 @@ Partial Public Class frmScaleAssistant
                     NewValueCorrespondence.Values.Add(CType(dgrMultipleitems.Item(i + 1, Row - 1).FormattedValue, Integer))
                 End If
                 i = i + 2
-            Loop While i <= IdNewItemShortName
+            Loop While i <= 19
             'Δίνεται όνομα με βάση τη σύμβαση για τις αυτόματα καταχωρήσεις
             NewValueCorrespondence.Name = "Ομάδα επιλογών" & CStr(Now.Date)
             'Ημερομηνία καταχωρησης γίνεται η τρέχουσα ημερομηνία
@@ -432,7 +431,7 @@ Partial Public Class frmScaleAssistant
 
         'Παρένθεση στα κελία που χαρακτηρίζονται από τους χαρακτήρες 9 που είναι ΤΑΒ και 13 που είναι RETURN
 
-        Dim NumberOfCells As Integer, ColIndex As Integer, RowIndex As Integer, StartCol As Integer
+        Dim NumberOfPastedRows As Integer, ColIndex As Integer, RowIndex As Integer, StartCol As Integer
 
         'Filling cells with text from the clipboard was easier than expected
         '  Tab is char 9, so Chr(9) produces that character            
@@ -445,11 +444,11 @@ Partial Public Class frmScaleAssistant
         StartCol = ColIndex
         ' Counts the pieces between carriage returns, which is the number of rows the paste will
         ' fill. For example, "a\tb\r\nc\td" gives 2. A trailing CR adds one more, empty, piece.
-        NumberOfCells = Split(Clipboard.GetText, vbCr).Count
-        'NumberOfCells denotes and the real number of rows that I need
+        NumberOfPastedRows = Split(Clipboard.GetText, vbCr).Count
+        'NumberOfPastedRows denotes and the real number of rows that I need
 
-        If RowIndex + NumberOfCells > dgrMultipleitems.Rows.Count - 1 Then
-            NewRowsNeededToBeAddedToDataGrid = RowIndex + NumberOfCells - dgrMultipleitems.Rows.Count
+        If RowIndex + NumberOfPastedRows > dgrMultipleitems.Rows.Count - 1 Then
+            NewRowsNeededToBeAddedToDataGrid = RowIndex + NumberOfPastedRows - dgrMultipleitems.Rows.Count
             For i = 1 To NewRowsNeededToBeAddedToDataGrid
                 dgrMultipleitems.Rows.Add()
             Next
@@ -467,7 +466,7 @@ Partial Public Class frmScaleAssistant
             If AscW(c) = 9 Then
                 ColIndex = ColIndex + 1
                 dgrMultipleitems.Item(ColIndex, RowIndex).Value = ""
-            ElseIf AscW(c) = IdNewValueCorrespondenceOption7 Then
+            ElseIf AscW(c) = 13 Then
                 RowIndex = RowIndex + 1
                 ColIndex = StartCol
                 i = i + 1

@@ -14,9 +14,9 @@ Partial Public Class frmScaleAssistant
         ' ItemOrderOfAppearance.
         TemporaryList = New List(Of Integer)(OriginalList)
         For i = 0 To OriginalList.Count - 1
-            Dim BReplace As Boolean
+            Dim ValueAdded As Boolean
             Dim y As Integer
-            BReplace = False
+            ValueAdded = False
             Do
                 ' Next's upper bound is exclusive, so y always indexes a value still in
                 ' TemporaryList; each accepted value is removed, so the result is a permutation,
@@ -29,26 +29,26 @@ Partial Public Class frmScaleAssistant
                 Else
                     RandomList.Add(TemporaryList.Item(y))
                     Diagnostics.Debug.Print("topotheto : " & CStr(TemporaryList.Item(y)))
-                    BReplace = True
+                    ValueAdded = True
                     TemporaryList.RemoveAt(y)
                 End If
-            Loop Until BReplace = True
+            Loop Until ValueAdded = True
         Next
         Diagnostics.Debug.Print("teliose")
         Return RandomList
     End Function
-    Private Sub MakeRandomWriterDocumentFromQuestionnaire(ByVal BufferQuestionnaire As clsScale, ByVal Rank As Integer, ByVal RandomItemPosition As List(Of Integer))
+    Private Sub MakeRandomWriterDocumentFromQuestionnaire(ByVal BufferQuestionnaire As clsScale, ByVal Rank As Integer, ByVal RandomItemInnerCodes As List(Of Integer))
         Dim oDoc As Object = New Object
         Dim oText As Object = New Object
         Dim oCursor As Object = New Object
-        Dim UserPrompts() As String
+        Dim AnswerLabels() As String
         Dim oCoreReflection As Object = New Object
         Dim oServiceManager As Object = New Object
         Dim Name As String = ""
         Dim NewLine As String = ""
         ' Indices 0 to 11 give one label per answer option position, used by JJ below.
-        ReDim UserPrompts(11)
-        Call LoadAnswers(UserPrompts)
+        ReDim AnswerLabels(11)
+        Call LoadAnswers(AnswerLabels)
         oServiceManager = CreateObject("com.sun.star.ServiceManager")
 
         oCoreReflection = oServiceManager.createInstance("com.sun.star.reflection.CoreReflection")
@@ -62,23 +62,21 @@ Partial Public Class frmScaleAssistant
         oText.insertString(oCursor, StringsRepository.txtQuestionnaireIndexdd & CStr(Rank), True)
 
         Dim ii As Integer
-        For ii = 0 To RandomItemPosition.Count - 1
+        For ii = 0 To RandomItemInnerCodes.Count - 1
             Dim Item As New clsItem
             Dim JJ As Integer
-            Dim y1 As Integer
-            ' RandomItemPosition holds inner codes, not list positions; this turns each into an
+            ' RandomItemInnerCodes holds inner codes, not list positions; this turns each into an
             ' index in ActiveItems.
-            y1 = FindItemPositionInActiveListFromInnerCode(RandomItemPosition.Item(ii))
-            Item = ActiveItems(y1)
+            Item = ActiveItems(FindItemPositionInActiveListFromInnerCode(RandomItemInnerCodes.Item(ii)))
             ' Items are numbered 1, 2, ... in shuffled order, whatever their inner codes.
             Call PrintLineToFile(Name & (ii + 1) & NewLine & Item.Prompt, ChangeLine, oCoreReflection, oDoc, oText, oCursor, OOoTools.dummyArray, 100, Me.Left)
-            ' -1 marks an item without answer options, so only its prompt is printed.
-            If Item.ValueCorrespondence = -1 Then
+            ' An item without answer options has only its prompt printed.
+            If Item.ValueCorrespondence = NullValueCorrespondenceInnerCode Then
             Else
                 Dim ValCorr As New clsValueCorrespondence
                 ValCorr = ActiveValueCorrespondences.Item(FindValueCorrespondencePositionInActiveListFromInnerCode(Item.ValueCorrespondence))
                 For JJ = 0 To ValCorr.UserPrompt.Count - 1
-                    Call PrintLineToFile(UserPrompts(JJ) & ValCorr.UserPrompt.Item(JJ), DoNotChangeLine, oCoreReflection, oDoc, oText, oCursor, OOoTools.dummyArray, 100, Me.Left)
+                    Call PrintLineToFile(AnswerLabels(JJ) & ValCorr.UserPrompt.Item(JJ), DoNotChangeLine, oCoreReflection, oDoc, oText, oCursor, OOoTools.dummyArray, 100, Me.Left)
                 Next
             End If
             Call PrintLineToFile(" ", ChangeLine, oCoreReflection, oDoc, oText, oCursor, OOoTools.dummyArray, 100, Me.Left)
@@ -87,12 +85,12 @@ Partial Public Class frmScaleAssistant
     End Sub
     Private Sub ΕξετάσειςΜεΤυχαίαΣειράToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRandomCopy.Click
         If IsNothing(lstScales.FocusedItem) Then Exit Sub
-        Dim SelectedScalePosition As Integer
+        Dim SelectedScaleInnerCode As Integer
         Dim QuestionnairePosition As Integer
         Dim BufferQuestionnaire As clsScale
         ' The first column holds the scale's inner code as text.
-        SelectedScalePosition = CType(lstScales.FocusedItem.SubItems(0).Text, Integer)
-        BufferQuestionnaire = ActiveScales(FindScalePositionInActiveListFromInnerCode(SelectedScalePosition))
+        SelectedScaleInnerCode = CType(lstScales.FocusedItem.SubItems(0).Text, Integer)
+        BufferQuestionnaire = ActiveScales(FindScalePositionInActiveListFromInnerCode(SelectedScaleInnerCode))
         Dim RandomnessMatrix() As List(Of Integer)
         Dim KK As Integer
         frmRandomCopy.Show()
@@ -157,19 +155,19 @@ Public Class clsHistoryItem
 
     Public Sub GetEnviroment()
         With frmScaleAssistant
-            Dim itm As clsValueCorrespondence
-            Dim itm2 As clsItem
-            Dim itm1 As clsScale
+            Dim ValueCorrespondence As clsValueCorrespondence
+            Dim Item As clsItem
+            Dim Scale As clsScale
             ' Copied entry by entry into this snapshot's own lists, so later Add or Remove on the
             ' active lists doesn't alter the snapshot.
-            For Each itm In .ActiveValueCorrespondences
-                BackUpValueCorrespondences.Add(itm)
+            For Each ValueCorrespondence In .ActiveValueCorrespondences
+                BackUpValueCorrespondences.Add(ValueCorrespondence)
             Next
-            For Each itm2 In .ActiveItems
-                BackUpItems.Add(itm2)
+            For Each Item In .ActiveItems
+                BackUpItems.Add(Item)
             Next
-            For Each itm1 In .ActiveScales
-                BackUpScales.Add(itm1)
+            For Each Scale In .ActiveScales
+                BackUpScales.Add(Scale)
             Next
             BackUpCurrentlyOpenFile = .CurrentlyOpenFile
             BackupScaleIndex = .ScaleIndex
@@ -190,19 +188,19 @@ Public Class clsHistoryItem
             ' seeing the restored contents, and the snapshot's own lists stay intact for a later
             ' restore.
             .ActiveValueCorrespondences.Clear()
-            Dim itm As clsValueCorrespondence
-            Dim itm2 As clsItem
-            Dim itm1 As clsScale
-            For Each itm In BackUpValueCorrespondences
-                .ActiveValueCorrespondences.Add(itm)
+            Dim ValueCorrespondence As clsValueCorrespondence
+            Dim Item As clsItem
+            Dim Scale As clsScale
+            For Each ValueCorrespondence In BackUpValueCorrespondences
+                .ActiveValueCorrespondences.Add(ValueCorrespondence)
             Next
             .ActiveItems.Clear()
-            For Each itm2 In BackUpItems
-                .ActiveItems.Add(itm2)
+            For Each Item In BackUpItems
+                .ActiveItems.Add(Item)
             Next
             .ActiveScales.Clear()
-            For Each itm1 In BackUpScales
-                .ActiveScales.Add(itm1)
+            For Each Scale In BackUpScales
+                .ActiveScales.Add(Scale)
             Next
             .CurrentlyOpenFile = BackUpCurrentlyOpenFile
             .ScaleIndex = BackupScaleIndex

@@ -76,13 +76,13 @@ Public Class clsAppPart
   Private A_inner_code As Integer
   Private A_date_inner As DateTime
   Private A_allready_in_application As Boolean = False
-  Private Α_name As String = ""
+  Private A_name As String = ""
   Public Property Name() As String
       Get
-          Return Α_name
+          Return A_name
       End Get
       Set(ByVal value As String)
-          Α_name = value
+          A_name = value
       End Set
   End Property
   Public Property InnerCode() As Integer

@@ -137,21 +137,19 @@ Partial Module LibreMathToHTML
     Private Sub LoadLibreMathObjects()
         Dim NewObjectToAdd As LibreMathObject
         NewObjectToAdd = Nothing
-        ' IdFactor has the same value as IdAfter, so these rows take the IdAfter branch and wrap
-        ' only the part that follows the keyword.
-        AddBasicFormula("abs", IdFactor, "<mfenced open=""|"" close=""|""><mrow>", "", "</mrow></mfenced>")
-        AddBasicFormula("widevc", IdFactor, "<mover accent=""true""><mi mathvariant=""italic"">", "", "</mi><mo stretchy=""false"">→</mo> </mover>")
-        AddBasicFormula("vec", IdFactor, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">→</mo> </mover>")
-        AddBasicFormula("bar", IdFactor, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">-</mo> </mover>")
-        AddBasicFormula("grave", IdFactor, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">`</mo> </mover>")
-        AddBasicFormula("acute", IdFactor, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">,</mo> </mover>")
-        AddBasicFormula("tilde", IdFactor, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">~</mo> </mover>")
-        AddBasicFormula("hat", IdFactor, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">^</mo> </mover>")
-        AddBasicFormula("dddot", IdFactor, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">...</mo> </mover>")
-        AddBasicFormula("ddot", IdFactor, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">..</mo> </mover>")
-        AddBasicFormula("dot", IdFactor, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">.</mo> </mover>")
-        AddBasicFormula("size *1.8", IdFactor, "<mstyle mathsize=""180%""><mrow>", "", "</mrow></mstyle>")
-        AddBasicFormula("size *2.8", IdFactor, "<mstyle mathsize=""280%""><mrow>", "", "</mrow></mstyle>")
+        AddBasicFormula("abs", IdAfter, "<mfenced open=""|"" close=""|""><mrow>", "", "</mrow></mfenced>")
+        AddBasicFormula("widevc", IdAfter, "<mover accent=""true""><mi mathvariant=""italic"">", "", "</mi><mo stretchy=""false"">→</mo> </mover>")
+        AddBasicFormula("vec", IdAfter, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">→</mo> </mover>")
+        AddBasicFormula("bar", IdAfter, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">-</mo> </mover>")
+        AddBasicFormula("grave", IdAfter, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">`</mo> </mover>")
+        AddBasicFormula("acute", IdAfter, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">,</mo> </mover>")
+        AddBasicFormula("tilde", IdAfter, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">~</mo> </mover>")
+        AddBasicFormula("hat", IdAfter, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">^</mo> </mover>")
+        AddBasicFormula("dddot", IdAfter, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">...</mo> </mover>")
+        AddBasicFormula("ddot", IdAfter, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">..</mo> </mover>")
+        AddBasicFormula("dot", IdAfter, "<mover accent=""true""><mrow>", "", "</mrow><mo stretchy=""false"">.</mo> </mover>")
+        AddBasicFormula("size *1.8", IdAfter, "<mstyle mathsize=""180%""><mrow>", "", "</mrow></mstyle>")
+        AddBasicFormula("size *2.8", IdAfter, "<mstyle mathsize=""280%""><mrow>", "", "</mrow></mstyle>")
         ' The key is the output of the " lim " replacement plus "csub". The next part goes under
         ' lim and the part after it is appended as the body.
         AddBasicFormula("<mi>lim</mi> csub", IdLimitLike, "<munder> <mi>lim</mi> <mrow>", "", "</mrow></munder>")
@@ -166,7 +164,7 @@ Partial Module LibreMathToHTML
         AddBasicFormula("<mo>&coprod;</mo> from", IdIntegralLike, " <mrow> <munderover> <mo stretchy=""false"">&coprod;</mo> <mrow>", "</mrow><mrow>", "</mrow></munderover>")
         AddBasicFormula("<mo>&Product;</mo> from", IdIntegralLike, " <mrow> <munderover> <mo stretchy=""false"">&Product;</mo> <mrow>", "</mrow><mrow>", "</mrow></munderover>")
         AddBasicFormula("<mo>&sum;</mo> from", IdIntegralLike, " <mrow> <munderover> <mo stretchy=""false"">&sum;</mo> <mrow>", "</mrow><mrow>", "</mrow></munderover>")
-        AddBasicFormula("sqrt", IdFactor, "<msqrt>", "", "</msqrt>")
+        AddBasicFormula("sqrt", IdAfter, "<msqrt>", "", "</msqrt>")
         ' Takes the two following parts and swaps them, because mroot wants base then index:
         ' "nroot {3}{x}" gives mroot(x, 3).
         AddBasicFormula("nroot", IdAfterAfter, "<mroot>", "", "</mroot>")
@@ -610,8 +608,7 @@ Partial Module LibreMathToHTML
         Dim NewParts = New List(Of PartOfFormula)()
         Dim i As Integer
         For i = 0 To OldParts.Count - 1
-            Dim Current As String = OldParts.Item(i).SmallFormula
-            If Len(Trim(Current)) > 0 Then
+            If Len(Trim(OldParts.Item(i).SmallFormula)) > 0 Then
                 NewParts.Add(OldParts.Item(i))
             End If
         Next
@@ -634,7 +631,7 @@ Partial Module LibreMathToHTML
     ''' Returns the concatenated parts as a MathML fragment, with no enclosing math element.
     ''' </summary>
     Public Function ChangeFormulaToMathML(ByVal FormulaToChange As String) As String
-        Dim FormulaBackup As String = FormulaToChange
+        Dim MathMLResult As String = FormulaToChange
         Dim CurrentDepth As Integer = 0
         Dim i As Integer
         Dim MathMLObject As LibreMathObject = Nothing
@@ -681,11 +678,10 @@ Partial Module LibreMathToHTML
         ' top level.
         NewFormula = TransformToMathML(FormulaInParties, i)
         FormulaInParties = TransferFrom(NewFormula)
-        ' FormulaBackup is reused to gather the output.
-        FormulaBackup = ""
+        MathMLResult = ""
         For Each CurrentPart In FormulaInParties
-            FormulaBackup = FormulaBackup + CurrentPart.SmallFormula
+            MathMLResult = MathMLResult + CurrentPart.SmallFormula
         Next
-        Return FormulaBackup
+        Return MathMLResult
     End Function
 End Module

@@ -5,7 +5,7 @@ Partial Module LibreMathToHTML
     Const IdOperator = 1
     Const IdFactor = 2
     ''' <summary>
-    ''' Action ids for KindOfAction; IdFactor shares IdAfter's value, 2.
+    ''' Action ids for KindOfAction.
     ''' </summary>
     Const IdBeforeAfter = 1
     Const IdAfter = 2

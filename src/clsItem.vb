@@ -229,7 +229,7 @@ Public Class clsItem
 
         Dim PeakOfPosition As Integer
 
-        DividedOneLineFromTheFile = frmScaleAssistant.MySplit(OneLineFromTheFile, CStr(frmScaleAssistant.txtModulePartEnd))
+        DividedOneLineFromTheFile = frmScaleAssistant.MySplit(OneLineFromTheFile, frmScaleAssistant.txtModulePartEnd)
 
         NumberOfWords = DividedOneLineFromTheFile.Count
 
@@ -279,7 +279,7 @@ Public Class clsItem
         Dim txt As String
 
         ' Let's have an theoritical question
-RGB5:   txt = "#Item#" & " " & frmScaleAssistant.txtModulePartEnd
+        txt = "#Item#" & " " & frmScaleAssistant.txtModulePartEnd
         ' common concept. The programmer can give a name
         txt = txt & " " & "#ShortName:" & Name & " " & frmScaleAssistant.txtModulePartEnd
         ' the date which the item is caracterised finished

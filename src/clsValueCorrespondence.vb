@@ -28,9 +28,7 @@ Public Class clsValueCorrespondence
 
     Public Property UserPrompt() As List(Of String)
         Get
-            Dim tempArrayOfString As List(Of String)
-            tempArrayOfString = VC_userprompt
-            Return tempArrayOfString
+            Return VC_userprompt
         End Get
 
         Set(ByVal Value As List(Of String))
@@ -40,9 +38,7 @@ Public Class clsValueCorrespondence
 
     Public Property Values() As List(Of Integer)
         Get
-            Dim tempArrayOfInteger As List(Of Integer)
-            tempArrayOfInteger = VC_values
-            Return tempArrayOfInteger
+            Return VC_values
         End Get
 
         Set(ByVal Value As List(Of Integer))
@@ -188,7 +184,7 @@ Public Class clsValueCorrespondence
         Dim txt As String
 
         ' Let's have a theoritical question what's the value correspondent
-RGB5:   txt = "#ValCor#" & " " & frmScaleAssistant.txtModulePartEnd
+        txt = "#ValCor#" & " " & frmScaleAssistant.txtModulePartEnd
         ' common concept. The programmer can give a name
         txt = txt & " " & "#ShortName:" & Name & " " & frmScaleAssistant.txtModulePartEnd
         ' the date which the item is caracterised finished
@@ -242,7 +238,7 @@ RGB5:   txt = "#ValCor#" & " " & frmScaleAssistant.txtModulePartEnd
 
         Dim PeakOfPosition As Integer
 
-        DividedOneLineFromTheFile = frmScaleAssistant.MySplit(OneLineFromTheFile, CStr(frmScaleAssistant.txtModulePartEnd))
+        DividedOneLineFromTheFile = frmScaleAssistant.MySplit(OneLineFromTheFile, frmScaleAssistant.txtModulePartEnd)
 
         NumberOfWords = DividedOneLineFromTheFile.Count
 

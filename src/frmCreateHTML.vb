@@ -130,8 +130,7 @@ Public Class frmCreateHTML
     Private Sub frmCreateHTML_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' One point smaller than the letter size of the main form.
         Me.Font = New System.Drawing.Font(Me.Font.FontFamily, frmScaleAssistant.FormLetterSize - 1, FontStyle.Regular)
-        Dim f As frmScaleAssistant = frmScaleAssistant
-        With f
+        With frmScaleAssistant
             .SetColorsToForm(Me)
             .SetColorsToButton(Me.btnCancel)
             .SetColorsToButton(Me.btnContinue)

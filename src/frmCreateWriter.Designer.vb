@@ -23,7 +23,7 @@ Partial Class frmCreateWriter
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmCreateWriter))
-        Me.rbtNumbersToMultipleChoice = New System.Windows.Forms.GroupBox
+        Me.grbNumbersToMultipleChoice = New System.Windows.Forms.GroupBox
         Me.rbtNothing = New System.Windows.Forms.RadioButton
         Me.rbtMultChoiceNumberplusDot = New System.Windows.Forms.RadioButton
         Me.rbtGrLetterPlusDot = New System.Windows.Forms.RadioButton
@@ -36,22 +36,22 @@ Partial Class frmCreateWriter
         Me.Label8 = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
         Me.lblScaleShortName = New System.Windows.Forms.Label
-        Me.rbtNumbersToMultipleChoice.SuspendLayout()
+        Me.grbNumbersToMultipleChoice.SuspendLayout()
         Me.SuspendLayout()
         '
-        'rbtNumbersToMultipleChoice
+        'grbNumbersToMultipleChoice
         '
-        Me.rbtNumbersToMultipleChoice.Controls.Add(Me.rbtNothing)
-        Me.rbtNumbersToMultipleChoice.Controls.Add(Me.rbtMultChoiceNumberplusDot)
-        Me.rbtNumbersToMultipleChoice.Controls.Add(Me.rbtGrLetterPlusDot)
-        Me.rbtNumbersToMultipleChoice.Controls.Add(Me.rbtLatinPlusDot)
-        Me.rbtNumbersToMultipleChoice.Controls.Add(Me.rbtNumberPlusParenthesis)
-        Me.rbtNumbersToMultipleChoice.Location = New System.Drawing.Point(12, 73)
-        Me.rbtNumbersToMultipleChoice.Name = "rbtNumbersToMultipleChoice"
-        Me.rbtNumbersToMultipleChoice.Size = New System.Drawing.Size(595, 49)
-        Me.rbtNumbersToMultipleChoice.TabIndex = 45
-        Me.rbtNumbersToMultipleChoice.TabStop = False
-        Me.rbtNumbersToMultipleChoice.Text = "Αρίθμηση Πολλαπλών Επιλογών"
+        Me.grbNumbersToMultipleChoice.Controls.Add(Me.rbtNothing)
+        Me.grbNumbersToMultipleChoice.Controls.Add(Me.rbtMultChoiceNumberplusDot)
+        Me.grbNumbersToMultipleChoice.Controls.Add(Me.rbtGrLetterPlusDot)
+        Me.grbNumbersToMultipleChoice.Controls.Add(Me.rbtLatinPlusDot)
+        Me.grbNumbersToMultipleChoice.Controls.Add(Me.rbtNumberPlusParenthesis)
+        Me.grbNumbersToMultipleChoice.Location = New System.Drawing.Point(12, 73)
+        Me.grbNumbersToMultipleChoice.Name = "grbNumbersToMultipleChoice"
+        Me.grbNumbersToMultipleChoice.Size = New System.Drawing.Size(595, 49)
+        Me.grbNumbersToMultipleChoice.TabIndex = 45
+        Me.grbNumbersToMultipleChoice.TabStop = False
+        Me.grbNumbersToMultipleChoice.Text = "Αρίθμηση Πολλαπλών Επιλογών"
         '
         'rbtNothing
         '
@@ -181,18 +181,18 @@ Partial Class frmCreateWriter
         Me.Controls.Add(Me.Label8)
         Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.btnNext)
-        Me.Controls.Add(Me.rbtNumbersToMultipleChoice)
+        Me.Controls.Add(Me.grbNumbersToMultipleChoice)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "frmCreateWriter"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Μεταφορά σε έγγραφο Writer"
-        Me.rbtNumbersToMultipleChoice.ResumeLayout(False)
-        Me.rbtNumbersToMultipleChoice.PerformLayout()
+        Me.grbNumbersToMultipleChoice.ResumeLayout(False)
+        Me.grbNumbersToMultipleChoice.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents rbtNumbersToMultipleChoice As System.Windows.Forms.GroupBox
+    Friend WithEvents grbNumbersToMultipleChoice As System.Windows.Forms.GroupBox
     Friend WithEvents rbtNothing As System.Windows.Forms.RadioButton
     Friend WithEvents rbtMultChoiceNumberplusDot As System.Windows.Forms.RadioButton
     Friend WithEvents rbtGrLetterPlusDot As System.Windows.Forms.RadioButton

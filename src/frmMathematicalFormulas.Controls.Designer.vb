@@ -2,7 +2,7 @@ Partial Class frmMathematicalFormulas
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
-    Friend WithEvents btnprod1ton As System.Windows.Forms.TabPage
+    Friend WithEvents tbSymbols As System.Windows.Forms.TabPage
     Friend WithEvents btnsetC As System.Windows.Forms.Button
     Friend WithEvents btnsetR As System.Windows.Forms.Button
     Friend WithEvents btnsetQ As System.Windows.Forms.Button

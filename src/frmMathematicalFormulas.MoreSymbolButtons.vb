@@ -11,51 +11,42 @@ Partial Public Class frmMathematicalFormulas
         ' This form reads positions 65 to 128, one per button, 64 buttons in all. Button numbers
         ' do not follow the positions, so use the index in each handler, not the button name, to
         ' find which symbol a button gives.
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(65)
         ' Every handler ends with this same call, so any change to how or where the text is
         ' inserted belongs in PutTheFormulaAtTheAppropriateTextBox rather than in the handlers.
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(65))
     End Sub
 
     Private Sub Button47_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button47.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(66)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(66))
     End Sub
 
     Private Sub Button48_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button48.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(67)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(67))
     End Sub
 
     Private Sub Button49_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button49.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(68)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(68))
     End Sub
 
     Private Sub Button50_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button50.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(69)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(69))
     End Sub
 
     Private Sub Button51_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button51.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(70)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(70))
     End Sub
 
     Private Sub Button52_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button52.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(71)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(71))
     End Sub
 
 
     Private Sub Button53_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button53.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(72)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(72))
     End Sub
 
     Private Sub Button54_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button54.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(73)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(73))
     End Sub
 
     ''' <summary>
@@ -63,43 +54,35 @@ Partial Public Class frmMathematicalFormulas
     ''' Button55 is wired further down to position 114.
     ''' </summary>
     Private Sub Button56_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button56.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(74)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(74))
     End Sub
 
     Private Sub Button57_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button57.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(75)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(75))
     End Sub
 
     Private Sub Button58_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button58.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(76)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(76))
     End Sub
 
     Private Sub Button59_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button59.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(77)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(77))
     End Sub
 
     Private Sub Button60_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button60.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(78)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(78))
     End Sub
 
     Private Sub Button61_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button61.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(79)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(79))
     End Sub
 
     Private Sub Button62_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button62.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(80)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(80))
     End Sub
 
     Private Sub Button63_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button63.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(81)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(81))
     End Sub
 
     ''' <summary>
@@ -107,73 +90,59 @@ Partial Public Class frmMathematicalFormulas
     ''' at 85.
     ''' </summary>
     Private Sub Button41_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button41.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(82)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(82))
     End Sub
 
     Private Sub Button42_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button42.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(83)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(83))
     End Sub
 
     Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(84)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(84))
     End Sub
 
     Private Sub Button64_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button64.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(85)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(85))
     End Sub
 
     Private Sub Button65_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button65.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(86)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(86))
     End Sub
 
     Private Sub Button66_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button66.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(87)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(87))
     End Sub
 
     Private Sub Button67_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button67.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(88)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(88))
     End Sub
 
     Private Sub Button68_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button68.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(89)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(89))
     End Sub
 
     Private Sub Button69_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button69.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(90)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(90))
     End Sub
 
     Private Sub Button70_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button70.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(91)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(91))
     End Sub
 
     Private Sub Button71_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button71.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(92)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(92))
     End Sub
 
     Private Sub Button72_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button72.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(93)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(93))
     End Sub
 
     Private Sub Button73_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button73.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(94)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(94))
     End Sub
 
     Private Sub Button74_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button74.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(95)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(95))
     End Sub
 
     ''' <summary>
@@ -181,88 +150,71 @@ Partial Public Class frmMathematicalFormulas
     ''' order and position order differ in this stretch.
     ''' </summary>
     Private Sub Button77_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button77.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(96)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(96))
     End Sub
 
     Private Sub Button78_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button78.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(97)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(97))
     End Sub
 
     Private Sub Button76_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button76.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(98)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(98))
     End Sub
 
     Private Sub Button79_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button79.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(99)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(99))
     End Sub
 
     Private Sub Button80_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button80.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(100)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(100))
     End Sub
 
     Private Sub Button81_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button81.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(101)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(101))
     End Sub
 
     Private Sub Button82_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button82.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(102)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(102))
     End Sub
 
     Private Sub Button83_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button83.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(103)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(103))
     End Sub
 
     Private Sub Button84_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button84.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(104)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(104))
     End Sub
 
     Private Sub Button85_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button85.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(105)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(105))
     End Sub
 
     Private Sub Button86_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button86.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(106)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(106))
     End Sub
 
     Private Sub Button87_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button87.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(107)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(107))
     End Sub
 
     Private Sub Button88_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button88.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(108)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(108))
     End Sub
 
     Private Sub Button89_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button89.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(109)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(109))
     End Sub
 
     Private Sub Button90_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button90.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(110)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(110))
     End Sub
 
     Private Sub Button91_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button91.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(111)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(111))
     End Sub
 
     Private Sub Button92_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button92.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(112)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(112))
     End Sub
 
     ''' <summary>
@@ -270,33 +222,27 @@ Partial Public Class frmMathematicalFormulas
     ''' numeric sequence.
     ''' </summary>
     Private Sub Button75_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button75.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(113)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(113))
     End Sub
 
     Private Sub Button55_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button55.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(114)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(114))
     End Sub
 
     Private Sub Button93_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button93.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(115)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(115))
     End Sub
 
     Private Sub Button94_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button94.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(116)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(116))
     End Sub
 
     Private Sub Button95_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button95.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(117)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(117))
     End Sub
 
     Private Sub Button96_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button96.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(118)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(118))
     End Sub
 
     ''' <summary>
@@ -304,51 +250,42 @@ Partial Public Class frmMathematicalFormulas
     ''' continues at 124.
     ''' </summary>
     Private Sub Button101_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button101.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(119)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(119))
     End Sub
 
     Private Sub Button97_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button97.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(120)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(120))
     End Sub
 
     Private Sub Button98_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button98.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(121)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(121))
     End Sub
 
     Private Sub Button99_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button99.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(122)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(122))
     End Sub
 
     Private Sub Button100_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button100.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(123)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(123))
     End Sub
 
     Private Sub Button102_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button102.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(124)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(124))
     End Sub
 
     ''' <summary>
     ''' Buttons 106 down to 103 map to positions 125 up to 128, in reverse order of their numbers.
     ''' </summary>
     Private Sub Button106_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button106.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(125)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(125))
     End Sub
 
     Private Sub Button105_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button105.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(126)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(126))
     End Sub
 
     Private Sub Button104_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button104.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(127)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(127))
     End Sub
 
     ''' <summary>
@@ -356,8 +293,7 @@ Partial Public Class frmMathematicalFormulas
     ''' entries for every button here to insert a symbol.
     ''' </summary>
     Private Sub Button103_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button103.Click
-        Dim Answer As String = frmScaleAssistant.MathematicalSymbols.Keys(128)
-        PutTheFormulaAtTheAppropriateTextBox(Answer)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys(128))
     End Sub
 
 End Class

@@ -8,9 +8,9 @@ Partial Public Class frmMathematicalFormulas
     ''' clicks routed through SelectCreateNewItem update them. Until the first such insertion they
     ''' stay 0, and otherwise they keep their last value.
     ''' </summary>
-    Public IdNewItemPromptCaretPosition As Integer
-    Public IdNewItemShortNameCaretPosition As Integer
-    Public IdNewItemSolutionCaretPosition As Integer
+    Public NewItemPromptCaretPosition As Integer
+    Public NewItemShortNameCaretPosition As Integer
+    Public NewItemSolutionCaretPosition As Integer
 
     ''' <summary>
     ''' This inserts FormulaToAdd at the caret of the given box by rebuilding its entire text from
@@ -100,13 +100,13 @@ Partial Public Class frmMathematicalFormulas
                         ' This stores the position just after the inserted symbol so the caret can
                         ' be put back there: PutFormulaAtCaret left SelectionStart there. For
                         ' example, a caret at 4 and a 3-character symbol give 7.
-                        IdNewItemShortNameCaretPosition = frmScaleAssistant.txtNewItemShortName.SelectionStart
+                        NewItemShortNameCaretPosition = frmScaleAssistant.txtNewItemShortName.SelectionStart
                     Case SelectedObjectOnWhichTheUserClicks.txtItemPrompt
                         PutFormulaAtCaret(frmScaleAssistant.txtItemPrompt, FormulaToAdd)
-                        IdNewItemPromptCaretPosition = frmScaleAssistant.txtItemPrompt.SelectionStart
+                        NewItemPromptCaretPosition = frmScaleAssistant.txtItemPrompt.SelectionStart
                     Case SelectedObjectOnWhichTheUserClicks.txtSolutionOfTheExercise
                         PutFormulaAtCaret(frmScaleAssistant.txtSolutionOfTheExercise, FormulaToAdd)
-                        IdNewItemSolutionCaretPosition = frmScaleAssistant.txtSolutionOfTheExercise.SelectionStart
+                        NewItemSolutionCaretPosition = frmScaleAssistant.txtSolutionOfTheExercise.SelectionStart
                 End Select
 
             ' The scale options editor accepts symbols only in the long name and the description.
@@ -156,68 +156,57 @@ Partial Public Class frmMathematicalFormulas
         ' Inserting, removing or reordering entries in that collection shifts what this button and
         ' every later one inserts. An index past the end gives Nothing, which the string
         ' concatenation treats as empty, so the click then adds no text.
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(0)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(0))
 
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsetZ.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(1)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(1))
 
     End Sub
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsetQ.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(2)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(2))
 
     End Sub
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsetR.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(3)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(3))
 
     End Sub
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsetC.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(4)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(4))
 
     End Sub
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnxovery.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(5)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(5))
 
     End Sub
     Private Sub btnsqrtx_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsqrtx.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(6)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(6))
 
     End Sub
     Private Sub btnnthroot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnthroot.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(7)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(7))
 
     End Sub
     Private Sub btnexpa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnexpa.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(8)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(8))
 
     End Sub
     Private Sub Button1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnbara.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(9)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(9))
 
     End Sub
     Private Sub Button1_Click_3(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnveca.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(10)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(10))
 
     End Sub
     ''' <summary>
@@ -227,140 +216,117 @@ Partial Public Class frmMathematicalFormulas
     ''' </summary>
     Private Sub Button4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(11)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(11))
 
     End Sub
     Private Sub Button5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(12)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(12))
 
     End Sub
     Private Sub Button6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(13)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(13))
 
     End Sub
     Private Sub btnabsa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnabsa.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(14)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(14))
 
     End Sub
     Private Sub btnexists_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnexists.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(15)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(15))
 
     End Sub
     Private Sub btnemptyset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnemptyset.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(16)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(16))
 
     End Sub
     Private Sub btninfty_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btninfty.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(17)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(17))
 
     End Sub
     Private Sub btnin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnin.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(18)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(18))
 
     End Sub
     Private Sub btnnotin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnotin.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(19)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(19))
 
     End Sub
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(20)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(20))
 
     End Sub
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(21)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(21))
 
     End Sub
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(22)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(22))
 
     End Sub
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(23)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(23))
 
     End Sub
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(24)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(24))
 
     End Sub
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(25)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(25))
 
     End Sub
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(26)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(26))
 
     End Sub
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(27)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(27))
 
     End Sub
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(28)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(28))
 
     End Sub
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(29)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(29))
 
     End Sub
     Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(30)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(30))
 
     End Sub
     Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(31)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(31))
 
     End Sub
     Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(32)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(32))
 
     End Sub
     Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(33)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(33))
 
     End Sub
     ''' <summary>
@@ -369,167 +335,139 @@ Partial Public Class frmMathematicalFormulas
     ''' </summary>
     Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(34)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(34))
 
     End Sub
     Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(35)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(35))
 
     End Sub
     Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(36)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(36))
 
     End Sub
     Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(37)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(37))
 
     End Sub
     Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(38)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(38))
 
     End Sub
     Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(39)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(39))
 
     End Sub
     Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button27.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(40)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(40))
 
     End Sub
     Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(41)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(41))
 
     End Sub
     Private Sub Button29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button29.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(42)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(42))
 
     End Sub
     Private Sub Button30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button30.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(43)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(43))
 
     End Sub
     Private Sub Button31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button31.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(44)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(44))
 
     End Sub
     Private Sub Button32_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button32.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(45)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(45))
 
     End Sub
     Private Sub Button33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button33.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(46)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(46))
 
     End Sub
     Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button34.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(47)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(47))
 
     End Sub
     Private Sub btninta_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btninta.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(48)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(48))
 
     End Sub
     Private Sub btniint_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btniint.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(49)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(49))
 
     End Sub
     Private Sub btniiinta_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btniiinta.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(50)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(50))
 
     End Sub
     Private Sub btnsuma_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsuma.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(51)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(51))
 
     End Sub
     Private Sub sumfrom3b_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sumfrom3b.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(52)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(52))
 
     End Sub
     Private Sub btnproda_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnproda.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(53)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(53))
 
     End Sub
 
     Private Sub Button1_Click_5(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(54)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(54))
 
     End Sub
 
     Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(55)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(55))
 
     End Sub
 
     Private Sub Button35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button35.Click
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(56)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(56))
     End Sub
 
     Private Sub Button36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button36.Click
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(57)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(57))
     End Sub
 
     Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button37.Click
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(58)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(58))
     End Sub
 
     Private Sub Button38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button38.Click
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(59)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(59))
     End Sub
 
     Private Sub Button39_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button39.Click
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(60)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(60))
     End Sub
 
     Private Sub Button40_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button40.Click
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(61)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(61))
     End Sub
 
     ''' <summary>
@@ -537,13 +475,11 @@ Partial Public Class frmMathematicalFormulas
     ''' consecutive.
     ''' </summary>
     Private Sub Button43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button43.Click
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(62)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(62))
     End Sub
 
     Private Sub Button44_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button44.Click
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(63)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(63))
     End Sub
 
     ''' <summary>
@@ -551,8 +487,7 @@ Partial Public Class frmMathematicalFormulas
     ''' no button here.
     ''' </summary>
     Private Sub Button45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button45.Click
-        Dim StrFormulaToAdd As String = frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(64)
-        PutTheFormulaAtTheAppropriateTextBox(StrFormulaToAdd)
+        PutTheFormulaAtTheAppropriateTextBox(frmScaleAssistant.MathematicalSymbols.Keys.ElementAtOrDefault(64))
     End Sub
 
 

@@ -25,7 +25,7 @@ Partial Class frmOptions
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmOptions))
         Me.tbOptions = New System.Windows.Forms.TabControl()
         Me.tbGeneralChoices = New System.Windows.Forms.TabPage()
-        Me.rbtNumbersToMultipleChoice = New System.Windows.Forms.GroupBox()
+        Me.grbNumbersToMultipleChoice = New System.Windows.Forms.GroupBox()
         Me.rbtNothing = New System.Windows.Forms.RadioButton()
         Me.rbtMultChoiceNumberplusDot = New System.Windows.Forms.RadioButton()
         Me.rbtGrLetterPlusDot = New System.Windows.Forms.RadioButton()
@@ -45,7 +45,7 @@ Partial Class frmOptions
         Me.btnAbort = New System.Windows.Forms.Button()
         Me.tbOptions.SuspendLayout()
         Me.tbGeneralChoices.SuspendLayout()
-        Me.rbtNumbersToMultipleChoice.SuspendLayout()
+        Me.grbNumbersToMultipleChoice.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
         CType(Me.NumericUpDown1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -62,7 +62,7 @@ Partial Class frmOptions
         'tbGeneralChoices
         '
         Me.tbGeneralChoices.BackColor = System.Drawing.SystemColors.ActiveCaptionText
-        Me.tbGeneralChoices.Controls.Add(Me.rbtNumbersToMultipleChoice)
+        Me.tbGeneralChoices.Controls.Add(Me.grbNumbersToMultipleChoice)
         Me.tbGeneralChoices.Controls.Add(Me.GroupBox1)
         Me.tbGeneralChoices.Controls.Add(Me.chkSaveBackupFiles)
         Me.tbGeneralChoices.Controls.Add(Me.NumericUpDown1)
@@ -77,19 +77,19 @@ Partial Class frmOptions
         Me.tbGeneralChoices.TabIndex = 3
         Me.tbGeneralChoices.Text = "Γενικές Ρυθμίσεις"
         '
-        'rbtNumbersToMultipleChoice
+        'grbNumbersToMultipleChoice
         '
-        Me.rbtNumbersToMultipleChoice.Controls.Add(Me.rbtNothing)
-        Me.rbtNumbersToMultipleChoice.Controls.Add(Me.rbtMultChoiceNumberplusDot)
-        Me.rbtNumbersToMultipleChoice.Controls.Add(Me.rbtGrLetterPlusDot)
-        Me.rbtNumbersToMultipleChoice.Controls.Add(Me.rbtLatinPlusDot)
-        Me.rbtNumbersToMultipleChoice.Controls.Add(Me.rbtNumberPlusParenthesis)
-        Me.rbtNumbersToMultipleChoice.Location = New System.Drawing.Point(11, 123)
-        Me.rbtNumbersToMultipleChoice.Name = "rbtNumbersToMultipleChoice"
-        Me.rbtNumbersToMultipleChoice.Size = New System.Drawing.Size(275, 100)
-        Me.rbtNumbersToMultipleChoice.TabIndex = 34
-        Me.rbtNumbersToMultipleChoice.TabStop = False
-        Me.rbtNumbersToMultipleChoice.Text = "Αρίθμηση πολλαπλών επιλογών"
+        Me.grbNumbersToMultipleChoice.Controls.Add(Me.rbtNothing)
+        Me.grbNumbersToMultipleChoice.Controls.Add(Me.rbtMultChoiceNumberplusDot)
+        Me.grbNumbersToMultipleChoice.Controls.Add(Me.rbtGrLetterPlusDot)
+        Me.grbNumbersToMultipleChoice.Controls.Add(Me.rbtLatinPlusDot)
+        Me.grbNumbersToMultipleChoice.Controls.Add(Me.rbtNumberPlusParenthesis)
+        Me.grbNumbersToMultipleChoice.Location = New System.Drawing.Point(11, 123)
+        Me.grbNumbersToMultipleChoice.Name = "grbNumbersToMultipleChoice"
+        Me.grbNumbersToMultipleChoice.Size = New System.Drawing.Size(275, 100)
+        Me.grbNumbersToMultipleChoice.TabIndex = 34
+        Me.grbNumbersToMultipleChoice.TabStop = False
+        Me.grbNumbersToMultipleChoice.Text = "Αρίθμηση πολλαπλών επιλογών"
         '
         'rbtNothing
         '
@@ -277,8 +277,8 @@ Partial Class frmOptions
         Me.tbOptions.ResumeLayout(false)
         Me.tbGeneralChoices.ResumeLayout(false)
         Me.tbGeneralChoices.PerformLayout
-        Me.rbtNumbersToMultipleChoice.ResumeLayout(false)
-        Me.rbtNumbersToMultipleChoice.PerformLayout
+        Me.grbNumbersToMultipleChoice.ResumeLayout(false)
+        Me.grbNumbersToMultipleChoice.PerformLayout
         Me.GroupBox1.ResumeLayout(false)
         Me.GroupBox1.PerformLayout
         CType(Me.NumericUpDown1,System.ComponentModel.ISupportInitialize).EndInit
@@ -299,7 +299,7 @@ End Sub
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents rbtDeleteModules As System.Windows.Forms.RadioButton
     Friend WithEvents rbtReplaceModules As System.Windows.Forms.RadioButton
-    Friend WithEvents rbtNumbersToMultipleChoice As System.Windows.Forms.GroupBox
+    Friend WithEvents grbNumbersToMultipleChoice As System.Windows.Forms.GroupBox
     Friend WithEvents rbtNothing As System.Windows.Forms.RadioButton
     Friend WithEvents rbtMultChoiceNumberplusDot As System.Windows.Forms.RadioButton
     Friend WithEvents rbtGrLetterPlusDot As System.Windows.Forms.RadioButton

@@ -1,5 +1,5 @@
 Public Class frmPopUpWindow
-    Private Sub PopUpMessage_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmPopUpWindow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' One point smaller than the shared letter size.
         Me.Font = New Font(Font.FontFamily, frmScaleAssistant.FormLetterSize - 1, FontStyle.Regular)
         frmScaleAssistant.SetColorsToForm(Me)

@@ -79,7 +79,7 @@ Public Class GridExitPaletteAndStatusTests
                    Palette.btnxovery.PerformClick()
                    Palette.btnsqrtx.PerformClick()
                    Assert.Equal("x is {α} over {β}  {sqrt{x}} ", MainForm.txtItemPrompt.Text)
-                   Assert.Equal(MainForm.txtItemPrompt.Text.Length, Palette.IdNewItemPromptCaretPosition)
+                   Assert.Equal(MainForm.txtItemPrompt.Text.Length, Palette.NewItemPromptCaretPosition)
                End Sub)
     End Sub
 

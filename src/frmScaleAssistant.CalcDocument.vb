@@ -8,8 +8,6 @@ Partial Public Class frmScaleAssistant
     Inherits System.Windows.Forms.Form
 
     Private Sub MakeCalcDocumentFromQuestionnaire(ByVal BufferScale As clsScale)
-        Dim ColorOfTheCells As System.Drawing.Color = ColorOfTheBackground
-        Dim ArgbColorOfTheCells As Integer = ColorOfTheCells.ToArgb()
 
         Dim BufferSheet As Object
         Dim sheet1 As Object
@@ -18,15 +16,15 @@ Partial Public Class frmScaleAssistant
         Dim oDesktop As Object
         Dim oCalcDocument As Object
 
-        Dim NewCalcDocument() As Object
+        Dim NoProperties() As Object
         oServiceManager = CreateObject("com.sun.star.ServiceManager")
         oDesktop = oServiceManager.createInstance("com.sun.star.frame.Desktop")
         ' An empty array passes no properties, both to loadComponentFromURL and later to
         ' storeToURL.
-        ReDim NewCalcDocument(-1)
+        ReDim NoProperties(-1)
         Try
             ' If Calc cannot be started the user is told and nothing else is done.
-            oCalcDocument = oDesktop.loadComponentFromURL("private:factory/scalc", "_blank", 0, NewCalcDocument)
+            oCalcDocument = oDesktop.loadComponentFromURL("private:factory/scalc", "_blank", 0, NoProperties)
         Catch ex As Exception
             MyMessageBox(StringsRepository.txtCanNotStartCalcPleaseCheckLibreOfficeInstallation, _
                 StringsRepository.txtRunTimeError, StringsRepository.btnOKText, StringsRepository.btnAbortText, 1.0F, 0, 0)
@@ -61,7 +59,7 @@ Partial Public Class frmScaleAssistant
 
         ' Step 5 : Process the sheet.
         Dim CentralCellPositionY, CentralCellPositionX As Integer
-        Dim FileName As String
+        Dim ScaleTitle As String
         ' Layout anchor, all zero-based. Answers start at column 3, and columns 0-2 hold the scale
         ' name, the number and the question. The first question sits on row Y - 1 = 8, the column
         ' numbers on row 7 and the answers header on row 6.
@@ -72,16 +70,16 @@ Partial Public Class frmScaleAssistant
         ' Step 5.a Fix the questions side
         '/////////////////////////////////////////////////////////////////
         'Name of the scale
-        FileName = StringsRepository.txtScale + StringsRepository.txtDoubleDots
+        ScaleTitle = StringsRepository.txtScale + StringsRepository.txtDoubleDots
         ' A name that is blank after trimming leaves the title with no scale label.
         If Len(Trim(BufferScale.Name)) > 0 Then
-            FileName = FileName + BufferScale.Name
+            ScaleTitle = ScaleTitle + BufferScale.Name
         ElseIf (Len(Trim(BufferScale.Name)) = 0) And (Len(Trim(BufferScale.Name)) > 0) Then
-            FileName = FileName + BufferScale.Name
+            ScaleTitle = ScaleTitle + BufferScale.Name
         ElseIf (Len(Trim(BufferScale.Name)) = 0) And (Len(Trim(BufferScale.Name)) = 0) Then
-            FileName = ""
+            ScaleTitle = ""
         End If
-        PutIntoCalc(sheet1, 0, 0, ("Φύλλο καταγραφής αποκρίσεων." + FileName), 2, 0)
+        PutIntoCalc(sheet1, 0, 0, ("Φύλλο καταγραφής αποκρίσεων." + ScaleTitle), 2, 0)
         sheet1.getCellRangeByPosition(0, 0, CentralCellPositionX + 49, 0).merge(True)
         'First sentence
         PutIntoCalc(sheet1, 0, 1, "Δημιουργήθηκε από το Θεματογράφο στις " & Now(), 2, 0)
@@ -134,7 +132,7 @@ Partial Public Class frmScaleAssistant
         Dim BufferItem As clsItem
         CellPositionY = CentralCellPositionY
         QuestionCounter = 0
-        Dim CurrentValueCorrespondence As New List(Of clsValueCorrespondence)
+        Dim ValueCorrespondenceOfEachItem As New List(Of clsValueCorrespondence)
 
         ' First sheet
         PutIntoCalc(sheet1, CentralCellPositionX - 3, CellPositionY - 1, BufferScale.Name, 1, 2)
@@ -172,7 +170,7 @@ Partial Public Class frmScaleAssistant
             ' One entry is added per item, open questions included, so index ItemCounter here
             ' matches the question row used later for checking and scoring. An open question has
             ' no set, so it gets an empty one: only a blank answer is accepted, and it scores 0.
-            CurrentValueCorrespondence.Add(If(ValueCor_no < 0, New clsValueCorrespondence, ActiveValueCorrespondences(ValueCor_no)))
+            ValueCorrespondenceOfEachItem.Add(If(ValueCor_no < 0, New clsValueCorrespondence, ActiveValueCorrespondences(ValueCor_no)))
 
             ' Second sheet only. First sheet is just a number.
             If BufferValueCorrespondenceInnerCode = NullValueCorrespondenceInnerCode Then
@@ -241,8 +239,8 @@ Partial Public Class frmScaleAssistant
 
             ChangeCellZoneIntoNumbers(BufferDataArray, MaxCollumsFound, QuestionCounter)
 
-            Dim ItemDeleteIsNeeded As Boolean
-            ItemDeleteIsNeeded = True
+            Dim AllCellsValid As Boolean
+            AllCellsValid = True
 
             ' Each pass first clears all marks, so cells fixed since the previous pass lose their
             ' colour, and then checks again. The loop ends only on a pass with no invalid cell, or
@@ -256,7 +254,7 @@ Partial Public Class frmScaleAssistant
                     Next
                 Next
 
-                ItemDeleteIsNeeded = True
+                AllCellsValid = True
                 'Check for non-numbers inserted in cells or non-valid  inserted values in cells
                 For RowCounter = 1 To MaxCollumsFound
                     For ColumnCounter = 1 To QuestionCounter
@@ -274,7 +272,7 @@ Partial Public Class frmScaleAssistant
                         Else
                             BufferCell = sheet1.getCellByPosition(CentralCellPositionX + RowCounter - 1, CentralCellPositionY + ColumnCounter - 2)
                             BufferCell.CellBackColor = RGB(200, 200, 0)
-                            ItemDeleteIsNeeded = False
+                            AllCellsValid = False
                             ' Leaving here stops checking the rest of this respondent's column for
                             ' this pass. Only the first non-code cell in each column is marked,
                             ' and the range check below is skipped for it.
@@ -285,16 +283,16 @@ Partial Public Class frmScaleAssistant
                         ' with four values a 5 is marked. A 0 passes because the scoring loop
                         ' treats it as no answer.
                         If (BufferDataArray(ColumnCounter - 1)(RowCounter - 1) < 0) _
-                        Or (BufferDataArray(ColumnCounter - 1)(RowCounter - 1) > CurrentValueCorrespondence.Item(ColumnCounter - 1).Values.Count) Then
+                        Or (BufferDataArray(ColumnCounter - 1)(RowCounter - 1) > ValueCorrespondenceOfEachItem.Item(ColumnCounter - 1).Values.Count) Then
                             BufferCell = sheet1.getCellByPosition(CentralCellPositionX + RowCounter - 1, CentralCellPositionY + ColumnCounter - 2)
                             BufferCell.CellBackColor = RGB(200, 200, 0)
-                            ItemDeleteIsNeeded = False
+                            AllCellsValid = False
                         End If
                     Next
                 Next
 
                 'Display the MessageBox
-                If Not ItemDeleteIsNeeded Then
+                If Not AllCellsValid Then
                     If MyMessageBox(StringsRepository.txtNoValidCellsPleaseCorrect, _
                         StringsRepository.txtNoValidCells, StringsRepository.btnSubmitText, StringsRepository.btnAbortText, 1.0F, 0, 0) = Windows.Forms.DialogResult.Yes Then
                         ' The data is read again because the user may have corrected cells or
@@ -313,7 +311,7 @@ Partial Public Class frmScaleAssistant
                         Exit Sub
                     End If
                 End If
-            Loop Until ItemDeleteIsNeeded
+            Loop Until AllCellsValid
 
             ' Indices 0 to MaxCollumsFound exist. Respondent n is stored at index n, and index 0
             ' stays unused.
@@ -326,7 +324,7 @@ Partial Public Class frmScaleAssistant
                     If BufferDataArray((ColumnCounter - 1))((RowCounter - 1)) > 0 Then
                         ' Code 1 adds the first value. If Values holds 5, 3 and 1, a code of 2
                         ' adds 3. Cells holding 0 add nothing.
-                        Total = Total + CurrentValueCorrespondence.Item(ColumnCounter - 1).Values.Item(BufferDataArray((ColumnCounter - 1))((RowCounter - 1)) - 1)
+                        Total = Total + ValueCorrespondenceOfEachItem.Item(ColumnCounter - 1).Values.Item(BufferDataArray((ColumnCounter - 1))((RowCounter - 1)) - 1)
                     End If
                 Next
                 ResultsArray(RowCounter) = Total
@@ -348,7 +346,7 @@ Partial Public Class frmScaleAssistant
             PrepareFileNameForCalcUse(FileName_String)
             ' Turns the path into the file URL form that storeToURL takes.
             FileName_String = "file:///" & FileName_String
-            oCalcDocument.storeToURL(FileName_String, NewCalcDocument)
+            oCalcDocument.storeToURL(FileName_String, NoProperties)
             MyMessageBox(StringsRepository.txtFinalCalcMessage + StandardFilename + StringsRepository.txtDot + _
                 StringsRepository.txtYouMayLaterChange, StringsRepository.txtCalcFinish, StringsRepository.btnOKText, StringsRepository.btnAbortText, 1.0F, 0, 0)
             SetInfoLabelText(StringsRepository.txtFinalCalcMessageShort, False)

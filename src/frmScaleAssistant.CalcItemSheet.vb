@@ -8,19 +8,16 @@ Partial Public Class frmScaleAssistant
         Dim objServiceManager As Object
         Dim objDesktop As Object
 
-        Dim objDocumentPraw As Object
-        Dim objSheetPraw As Object
+        Dim objDocument As Object
+        Dim objSheet As Object
         ' An upper bound of −1 gives an empty array, passed as the empty property list to the load
         ' and store calls.
         Dim objArgs(-1) As Object
 
         Dim oCell As Object
-        Dim oColor As Object
 
         Dim ItemPromptColumn As Integer
         Dim ItemPromptRow As Integer
-
-        oColor = ColorOfTheBackground.ToArgb
 
         ItemPromptColumn = 3
         ItemPromptRow = 9
@@ -29,7 +26,7 @@ Partial Public Class frmScaleAssistant
         objDesktop = objServiceManager.createInstance("com.sun.star.frame.Desktop")
 
         Try
-            objDocumentPraw = objDesktop.loadComponentFromURL("private:factory/scalc", "_blank", 0, objArgs)
+            objDocument = objDesktop.loadComponentFromURL("private:factory/scalc", "_blank", 0, objArgs)
         Catch ex As Exception
             MyMessageBox(StringsRepository.txtCanNotStartCalcPleaseCheckLibreOfficeInstallation, StringsRepository.txtRunTimeError, StringsRepository.btnOKText, StringsRepository.btnAbortText, 1.0F, 0, 0)
             Return
@@ -37,77 +34,77 @@ Partial Public Class frmScaleAssistant
 
         ' Inserts a second sheet when the new document has only one, so the document always holds
         ' at least two sheets.
-        If objDocumentPraw.Sheets.Count = 1 Then
-            objSheetPraw = objDocumentPraw.createInstance("com.sun.star.sheet.Spreadsheet")
-            objDocumentPraw.Sheets.insertByName(StringsRepository.txtNewSheet, objSheetPraw)
+        If objDocument.Sheets.Count = 1 Then
+            objSheet = objDocument.createInstance("com.sun.star.sheet.Spreadsheet")
+            objDocument.Sheets.insertByName(StringsRepository.txtNewSheet, objSheet)
         End If
 
-        objSheetPraw = objDocumentPraw.Sheets.getByIndex(0)
-        objSheetPraw.Name = StringsRepository.txtData
+        objSheet = objDocument.Sheets.getByIndex(0)
+        objSheet.Name = StringsRepository.txtData
         ' Every path from here must reach unlockControllers, otherwise the document view stays
         ' frozen.
-        objDocumentPraw.lockControllers()
-        objSheetPraw.VertJustify = 2
-        objSheetPraw.HoriJustify = 2
-        objSheetPraw.CharHeight = IdNewValueCorrespondenceOption5
+        objDocument.lockControllers()
+        objSheet.VertJustify = 2
+        objSheet.HoriJustify = 2
+        objSheet.CharHeight = 11
 
-        objSheetPraw.Rows.CellBackColor = RGB(255, 255, 255)
+        objSheet.Rows.CellBackColor = RGB(255, 255, 255)
 
-        objSheetPraw.Columns.Width = 5000
+        objSheet.Columns.Width = 5000
 
-        PutIntoCalc(objSheetPraw, 0, 3, "Οδηγίες : Σε κάθε μία γραμμή καταχωρήστε την εκφώνηση και τις πιθανές αποκρίσεις μαζί με τον αντίστοιχο βαθμό της κάθε μίας απόκρισης. Καταχωρήστε από 2 έως και 10 πιθανές αποκρίσεις και μετά επιλέξτε ""Υποβολή"" στο παράθυρο του Θεμάτογράφου που περιμένει για την ανάγνωση των δεδομένων!", 1, 0)
-        objSheetPraw.getCellRangeByPosition(0, 3, ItemPromptColumn + 49, 3).merge(True)
-        PutIntoCalc(objSheetPraw, ItemPromptColumn - 2, ItemPromptRow - 1, "Εκφώνηση", 2, 0)
-        PutIntoCalc(objSheetPraw, ItemPromptColumn - 3, ItemPromptRow - 1, "αα", 2, 0)
+        PutIntoCalc(objSheet, 0, 3, "Οδηγίες : Σε κάθε μία γραμμή καταχωρήστε την εκφώνηση και τις πιθανές αποκρίσεις μαζί με τον αντίστοιχο βαθμό της κάθε μίας απόκρισης. Καταχωρήστε από 2 έως και 10 πιθανές αποκρίσεις και μετά επιλέξτε ""Υποβολή"" στο παράθυρο του Θεμάτογράφου που περιμένει για την ανάγνωση των δεδομένων!", 1, 0)
+        objSheet.getCellRangeByPosition(0, 3, ItemPromptColumn + 49, 3).merge(True)
+        PutIntoCalc(objSheet, ItemPromptColumn - 2, ItemPromptRow - 1, "Εκφώνηση", 2, 0)
+        PutIntoCalc(objSheet, ItemPromptColumn - 3, ItemPromptRow - 1, "αα", 2, 0)
         ' Serial numbers 1–100 fill column 0 from row 9 downward, beneath the header row 8.
         For i As Integer = 1 To 100
-            PutIntoCalc(objSheetPraw, ItemPromptColumn - 3, ItemPromptRow + i - 1, i, 2, 0)
+            PutIntoCalc(objSheet, ItemPromptColumn - 3, ItemPromptRow + i - 1, i, 2, 0)
         Next
 
-        For j As Integer = 1 To IdNewValueCorrespondenceOption4
+        For j As Integer = 1 To 10
             ' Choice j goes in column 2j and its score in column 2j+1, so choice 1 lands in
             ' columns 2–3 and choice 2 in columns 4–5.
-            PutIntoCalc(objSheetPraw, ItemPromptColumn - 3 + 2 * j, ItemPromptRow - 1, "Επιλογή " & j & "η", 2, 0)
-            PutIntoCalc(objSheetPraw, ItemPromptColumn - 3 + 2 * j + 1, ItemPromptRow - 1, "Βαθμός " & j & "ος", 2, 0)
+            PutIntoCalc(objSheet, ItemPromptColumn - 3 + 2 * j, ItemPromptRow - 1, "Επιλογή " & j & "η", 2, 0)
+            PutIntoCalc(objSheet, ItemPromptColumn - 3 + 2 * j + 1, ItemPromptRow - 1, "Βαθμός " & j & "ος", 2, 0)
         Next
 
-        PutIntoCalc(objSheetPraw, ItemPromptColumn, ItemPromptRow - 2, "Απαντήσεις", 2, 0)
-        objSheetPraw.getCellRangeByPosition(ItemPromptColumn, ItemPromptRow - 2, ItemPromptColumn + 49, ItemPromptRow - 2).merge(True)
-        objSheetPraw.getCellRangeByPosition(0, ItemPromptRow - 2, ItemPromptColumn - 1, ItemPromptRow - 2).CellBackColor = Cellcolor
-        objDocumentPraw.unlockControllers()
+        PutIntoCalc(objSheet, ItemPromptColumn, ItemPromptRow - 2, "Απαντήσεις", 2, 0)
+        objSheet.getCellRangeByPosition(ItemPromptColumn, ItemPromptRow - 2, ItemPromptColumn + 49, ItemPromptRow - 2).merge(True)
+        objSheet.getCellRangeByPosition(0, ItemPromptRow - 2, ItemPromptColumn - 1, ItemPromptRow - 2).CellBackColor = Cellcolor
+        objDocument.unlockControllers()
 
         LoadLetters()
 
         If MyMessageBox(StringsRepository.txtDoNotCloseThisWindowBeforeItemIntroduction, StringsRepository.txtInsertItemPromptToSheet, StringsRepository.btnSubmitText, StringsRepository.btnAbortText, 1.0F, 0, 1) = DialogResult.Yes Then
             Dim NumOfRows As Integer
             Dim DataArray As Object
-            Dim RowAllEmpty As Boolean
+            Dim AllCellsValid As Boolean
 
             Try
                 ' The read range starts at sheet column 1, so DataArray index 0 is the prompt,
                 ' index 2j−1 is choice j and index 2j is score j. The range spans NumOfRows + 1
                 ' rows, but only the first NumOfRows are used.
-                NumOfRows = CountItems(objDocumentPraw, objSheetPraw, ItemPromptRow, ItemPromptColumn - 2, ItemPromptColumn + IdNewItemShortName)
-                DataArray = objSheetPraw.getCellRangebyPosition(ItemPromptColumn - 2, ItemPromptRow, ItemPromptColumn + IdNewItemShortName, ItemPromptRow + NumOfRows)
+                NumOfRows = CountItems(objDocument, objSheet, ItemPromptRow, ItemPromptColumn - 2, ItemPromptColumn + 19)
+                DataArray = objSheet.getCellRangebyPosition(ItemPromptColumn - 2, ItemPromptRow, ItemPromptColumn + 19, ItemPromptRow + NumOfRows)
             Catch ex As Exception
                 Return
             End Try
 
             DataArray = DataArray.getDataArray
 
-            RowAllEmpty = True
+            AllCellsValid = True
 
-            ' RowAllEmpty stays True only when no check flags a cell. The sheet is re-read and
+            ' AllCellsValid stays True only when no check flags a cell. The sheet is re-read and
             ' checked again until a pass flags nothing, or the user aborts and the document
             ' closes.
             Do
-                RowAllEmpty = True
+                AllCellsValid = True
 
                 ' Resets the checked columns to near-white before each pass, so corrected cells
                 ' lose their earlier highlight.
-                For j As Integer = 0 To IdMultipleItemsName
+                For j As Integer = 0 To 21
                     For i As Integer = 1 To NumOfRows
-                        oCell = objSheetPraw.getCellByPosition(ItemPromptColumn + j - 3, ItemPromptRow + i - 1)
+                        oCell = objSheet.getCellByPosition(ItemPromptColumn + j - 3, ItemPromptRow + i - 1)
                         oCell.CellBackColor = RGB(250, 250, 250)
                     Next
                 Next
@@ -118,9 +115,9 @@ Partial Public Class frmScaleAssistant
                     If Len(Trim(Prompt)) = 0 Then
                         ' An empty or blank prompt is marked on its serial-number cell in column
                         ' 0, not on the prompt cell.
-                        oCell = objSheetPraw.getCellByPosition(ItemPromptColumn - 3, ItemPromptRow + i - 1)
+                        oCell = objSheet.getCellByPosition(ItemPromptColumn - 3, ItemPromptRow + i - 1)
                         oCell.CellBackColor = RGB(200, 200, 0)
-                        RowAllEmpty = False
+                        AllCellsValid = False
                     End If
                 Next
 
@@ -130,16 +127,16 @@ Partial Public Class frmScaleAssistant
                 ' checks score 1 in column 3. Any character other than 0–9 flags the cell, so a
                 ' score such as 2.5 or −1 is rejected. An empty score has no characters and passes
                 ' here.
-                For j As Integer = 3 To IdMultipleItemsName Step 2
+                For j As Integer = 3 To 21 Step 2
                     For i As Integer = 1 To NumOfRows
                         VarZeroOrGreater = DataArray(i - 1)(j - 1)
 
                         For k As Integer = 0 To VarZeroOrGreater.Length - 1
                             Dim c As Char = VarZeroOrGreater(k)
                             If (Not c = "0") And (Not c = "1") And (Not c = "2") And (Not c = "3") And (Not c = "4") And (Not c = "5") And (Not c = "6") And (Not c = "7") And (Not c = "8") And (Not c = "9") Then
-                                oCell = objSheetPraw.getCellByPosition(ItemPromptColumn + j - 3, ItemPromptRow + i - 1)
+                                oCell = objSheet.getCellByPosition(ItemPromptColumn + j - 3, ItemPromptRow + i - 1)
                                 oCell.CellBackColor = RGB(200, 200, 0)
-                                RowAllEmpty = False
+                                AllCellsValid = False
                             End If
                         Next
                     Next
@@ -147,55 +144,55 @@ Partial Public Class frmScaleAssistant
 
                 ' Flags a score whose choice is empty. The choice at index j−2 sits in sheet
                 ' column j−1, so j = 3 highlights column 2.
-                For j As Integer = 3 To IdMultipleItemsName Step 2
+                For j As Integer = 3 To 21 Step 2
                     For i As Integer = 1 To NumOfRows
-                        Dim ScoreLarge As String
-                        Dim ScoreSmall As String
+                        Dim ChoiceText As String
+                        Dim ScoreText As String
 
-                        ScoreSmall = DataArray(i - 1)(j - 1)
-                        ScoreLarge = DataArray(i - 1)(j - 2)
+                        ScoreText = DataArray(i - 1)(j - 1)
+                        ChoiceText = DataArray(i - 1)(j - 2)
 
-                        If Len(ScoreLarge) = 0 And Len(ScoreSmall) > 0 Then
-                            oCell = objSheetPraw.getCellByPosition(ItemPromptColumn + j - 4, ItemPromptRow + i - 1)
+                        If Len(ChoiceText) = 0 And Len(ScoreText) > 0 Then
+                            oCell = objSheet.getCellByPosition(ItemPromptColumn + j - 4, ItemPromptRow + i - 1)
                             oCell.CellBackColor = RGB(200, 200, 0)
-                            RowAllEmpty = False
+                            AllCellsValid = False
                         End If
                     Next
                 Next
 
                 ' Flags a choice whose score is empty. Even j reads choice index j−1 and score
                 ' index j, and highlights the score in sheet column j+1, so j = 2 marks column 3.
-                For j As Integer = 2 To IdNewValueCorrespondenceShortName Step 2
+                For j As Integer = 2 To 20 Step 2
                     For i As Integer = 1 To NumOfRows
-                        Dim ScoreLarge As String
-                        Dim ScoreSmall As String
+                        Dim ChoiceText As String
+                        Dim ScoreText As String
 
-                        ScoreLarge = DataArray(i - 1)(j - 1)
-                        ScoreSmall = DataArray(i - 1)(j)
+                        ChoiceText = DataArray(i - 1)(j - 1)
+                        ScoreText = DataArray(i - 1)(j)
 
-                        If Len(ScoreLarge) > 0 And Len(ScoreSmall) = 0 Then
-                            oCell = objSheetPraw.getCellByPosition(ItemPromptColumn + j - 2, ItemPromptRow + i - 1)
+                        If Len(ChoiceText) > 0 And Len(ScoreText) = 0 Then
+                            oCell = objSheet.getCellByPosition(ItemPromptColumn + j - 2, ItemPromptRow + i - 1)
                             oCell.CellBackColor = RGB(200, 200, 0)
-                            RowAllEmpty = False
+                            AllCellsValid = False
                         End If
                     Next
                 Next
 
-                If Not RowAllEmpty Then
+                If Not AllCellsValid Then
 
                     If MyMessageBox(StringsRepository.txtNoValidCellsPleaseCorrect, StringsRepository.txtNoValidCells, StringsRepository.btnSubmitText, StringsRepository.btnAbortText, 1.0F, 0, 0) = DialogResult.Yes Then
-                        NumOfRows = CountItems(objDocumentPraw, objSheetPraw, ItemPromptRow, ItemPromptColumn - 2, ItemPromptColumn + IdNewItemShortName)
-                        DataArray = objSheetPraw.getCellRangebyPosition(ItemPromptColumn - 2, ItemPromptRow, ItemPromptColumn + IdNewItemShortName, ItemPromptRow + NumOfRows)
+                        NumOfRows = CountItems(objDocument, objSheet, ItemPromptRow, ItemPromptColumn - 2, ItemPromptColumn + 19)
+                        DataArray = objSheet.getCellRangebyPosition(ItemPromptColumn - 2, ItemPromptRow, ItemPromptColumn + 19, ItemPromptRow + NumOfRows)
                         DataArray = DataArray.getDataArray
                     Else
-                        objDocumentPraw.Close(True)
+                        objDocument.Close(True)
                         Exit Sub
 
                     End If
 
                 End If
 
-            Loop Until RowAllEmpty
+            Loop Until AllCellsValid
 
             'DataArray now contains the relevant cell values that were filled in by the user
 
@@ -210,7 +207,7 @@ Partial Public Class frmScaleAssistant
 
                 ' Choices and scores are added only when non-empty. The checks above guarantee
                 ' they stay paired.
-                For jj As Integer = 1 To IdNewItemShortName Step 2
+                For jj As Integer = 1 To 19 Step 2
                     If Len(DataArray(kk - 1)(jj)) > 0 Then
                         VC.UserPrompt.Add(DataArray(kk - 1)(jj))
                     End If
@@ -315,16 +312,16 @@ Partial Public Class frmScaleAssistant
 
             Try
                 ' storeToURL writes a copy, and the document is closed right after.
-                objDocumentPraw.storeToURL(ChangedFileNameIfNecessary, objArgs)
+                objDocument.storeToURL(ChangedFileNameIfNecessary, objArgs)
                 KeepLogFile(StringsRepository.txtFinalCalcHTMLMessage & FileToSaveThisDocumentAs & StringsRepository.txtDot & StringsRepository.txtYouMayLaterChange)
                 SetInfoLabelText(StringsRepository.txtFinalCalcHTMLMessageShort, False)
             Catch ex As Exception
                 MyMessageBox("Φαίνεται πως το αρχείο " & FileToSaveThisDocumentAs & " είναι ανοικτό. Κλείστε το και επαναλάβετε τη διαδικασία!", StringsRepository.txtRunTimeError, StringsRepository.btnOKText, StringsRepository.btnAbortText, 1.0F, 0, 0)
             End Try
 
-            objDocumentPraw.Close(True)
+            objDocument.Close(True)
         Else
-            objDocumentPraw.Close(True)
+            objDocument.Close(True)
         End If
 
     End Sub

@@ -11,19 +11,19 @@ Partial Public Class frmScaleAssistant
         End If
 
     End Sub
-    Sub SetColorsToTextBox(ByRef LabelToConsider As TextBox)
+    Sub SetColorsToTextBox(ByRef TextBoxToConsider As TextBox)
 
         If MakeOwnerDrawListView Then
-            LabelToConsider.BackColor = ColorOfTheBackground
-            LabelToConsider.ForeColor = ColorOfTheFont
+            TextBoxToConsider.BackColor = ColorOfTheBackground
+            TextBoxToConsider.ForeColor = ColorOfTheFont
         End If
 
     End Sub
-    Sub SetColorsToRichTextBox(ByRef LabelToConsider As RichTextBox)
+    Sub SetColorsToRichTextBox(ByRef RichTextBoxToConsider As RichTextBox)
 
         If MakeOwnerDrawListView Then
-            LabelToConsider.BackColor = ColorOfTheBackground
-            LabelToConsider.ForeColor = ColorOfTheFont
+            RichTextBoxToConsider.BackColor = ColorOfTheBackground
+            RichTextBoxToConsider.ForeColor = ColorOfTheFont
         End If
 
     End Sub
@@ -217,11 +217,11 @@ Partial Public Class frmScaleAssistant
         Dim InitialOffset As Integer
         Dim UsedSpace As Integer
         Dim HeightOfTopGroup As Integer
-        Dim HeightOfBottomGroup As Integer
+        Dim HeightLeftForGaps As Integer
         Dim WidthOfTheLeftTextBox As Integer
         Dim WidthOfTheRightTextBox As Integer
-        Dim InitialX As Integer
-        Dim WidthOfOcandLabel As Integer
+        Dim VerticalCenter As Integer
+        Dim WidthOfOptionLabel As Integer
         Dim WidthOfCorrValLabel As Integer
         Dim WidthOfCorrValTextBox As Integer
 
@@ -290,11 +290,11 @@ Partial Public Class frmScaleAssistant
         txtValCorrShortName.Height = 0.6 * grbNewScaleOrQuestionnaireLongName.Height
         txtValCorrShortName.Width = 0.9 * (0.94 * grbValCorrShortName.Width - Label20.Width)
         txtValCorrShortName.Left = Label20.Right + 0.03 * grbValCorrShortName.Width
-        ' InitialX holds a vertical position, 60% down the group box. Each label and box in the
-        ' row is centred on it by subtracting half its own height.
-        InitialX = 0.6 * grbValCorrShortName.Height
-        Label20.Top = InitialX - Label20.Height / 2
-        txtValCorrShortName.Top = InitialX - txtValCorrShortName.Height / 2
+        ' VerticalCenter lies 60% down the group box. Each label and box in the row is centred on
+        ' it by subtracting half its own height.
+        VerticalCenter = 0.6 * grbValCorrShortName.Height
+        Label20.Top = VerticalCenter - Label20.Height / 2
+        txtValCorrShortName.Top = VerticalCenter - txtValCorrShortName.Height / 2
 
         grbHowToAppearoHTMLT.Top = grbValCorrShortName.Bottom + 0.01 * grbValCorrShortName.Width
         grbHowToAppearoHTMLT.Left = grbValCorrShortName.Left
@@ -303,10 +303,10 @@ Partial Public Class frmScaleAssistant
         grbHowToAppearoHTMLT.Width = 0.8 * pnlNewValueCorrespondence.Width - grbNumeric.Width
         grbHowToAppearoHTMLT.Height = grbValCorrShortName.Height
 
-        InitialX = 0.6 * grbHowToAppearoHTMLT.Height
-        Label37.Top = InitialX - Label37.Height / 2
+        VerticalCenter = 0.6 * grbHowToAppearoHTMLT.Height
+        Label37.Top = VerticalCenter - Label37.Height / 2
         Label37.Left = Label20.Left
-        cmbHowToAppearToHTML.Top = InitialX - cmbHowToAppearToHTML.Height / 2
+        cmbHowToAppearToHTML.Top = VerticalCenter - cmbHowToAppearToHTML.Height / 2
         cmbHowToAppearToHTML.Width = 0.8 * grbHowToAppearoHTMLT.Width - Label37.Width
         cmbHowToAppearToHTML.Left = txtValCorrShortName.Left
 
@@ -316,9 +316,9 @@ Partial Public Class frmScaleAssistant
         Label1.Left = 0.03 * grbNumeric.Width
         NumericUpDown1.Left = Label1.Right + 0.03 * grbNumeric.Width
 
-        InitialX = 0.6 * grbNumeric.Height
-        Label1.Top = InitialX - Label1.Height / 2
-        NumericUpDown1.Top = InitialX - NumericUpDown1.Height / 2
+        VerticalCenter = 0.6 * grbNumeric.Height
+        Label1.Top = VerticalCenter - Label1.Height / 2
+        NumericUpDown1.Top = VerticalCenter - NumericUpDown1.Height / 2
 
         ' The option grid takes 60% of the panel height. Eighty percent of that is shared by the
         ' five boxes in each column, so each box is 9.6% of the panel. For a panel 600 high:
@@ -340,10 +340,10 @@ Partial Public Class frmScaleAssistant
         ' The rest of the 60% is split into sixths as gaps between the boxes. With the numbers
         ' above, 360 - 5*58 = 70, giving gaps of about 11.67. Box k (1 to 5) starts at
         ' InitialOffset + k/6 of that plus (k - 1) box heights.
-        HeightOfBottomGroup = UsedSpace - 5 * grboxOption1.Height
+        HeightLeftForGaps = UsedSpace - 5 * grboxOption1.Height
         ' In Visual Basic `/` always divides in floating point, so 1 / 6 is 0.1667 and not zero.
         ' The Double result is rounded when it is stored in the Integer Top.
-        grboxOption1.Top = InitialOffset + 1 / 6 * HeightOfBottomGroup + 0 * grboxOption1.Height
+        grboxOption1.Top = InitialOffset + 1 / 6 * HeightLeftForGaps + 0 * grboxOption1.Height
         grboxOption1.Width = 0.45 * pnlNewValueCorrespondence.Width
         grboxOption1.Left = grbValCorrShortName.Left
         ' Row widths are fractions of the box width minus both label widths. The right edge of the
@@ -353,27 +353,27 @@ Partial Public Class frmScaleAssistant
         WidthOfTheLeftTextBox = grboxOption1.Width - Label2.Width - Label3.Width
         WidthOfTheRightTextBox = 0.65 * WidthOfTheLeftTextBox
         WidthOfCorrValTextBox = 0.2 * WidthOfTheLeftTextBox
-        WidthOfOcandLabel = Label2.Width
+        WidthOfOptionLabel = Label2.Width
         WidthOfCorrValLabel = Label3.Width
 
         Label2.Left = 0.02 * WidthOfTheLeftTextBox
         txtOption1.Width = WidthOfTheRightTextBox
-        ' The option text box is not centred on InitialX. It spans 25% to 85% of the box height,
-        ' so its centre sits at 55%.
+        ' The option text box is not centred on VerticalCenter. It spans 25% to 85% of the box
+        ' height, so its centre sits at 55%.
         txtOption1.Top = 0.25 * grboxOption1.Height
         txtOption1.Height = 0.6 * grboxOption1.Height
         txtCorrVal1.Width = WidthOfCorrValTextBox
-        txtOption1.Left = WidthOfOcandLabel + 0.04 * WidthOfTheLeftTextBox
-        Label3.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
-        txtCorrVal1.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
-        InitialX = 0.6 * grboxOption1.Height
-        Label2.Top = InitialX - Label2.Height / 2
-        Label3.Top = InitialX - Label3.Height / 2
-        txtCorrVal1.Top = InitialX - txtCorrVal1.Height / 2
+        txtOption1.Left = WidthOfOptionLabel + 0.04 * WidthOfTheLeftTextBox
+        Label3.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
+        txtCorrVal1.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
+        VerticalCenter = 0.6 * grboxOption1.Height
+        Label2.Top = VerticalCenter - Label2.Height / 2
+        Label3.Top = VerticalCenter - Label3.Height / 2
+        txtCorrVal1.Top = VerticalCenter - txtCorrVal1.Height / 2
 
         ' Every later row copies sizes from row 1: txtOption1's Top and Height, Label2 and Label3
         ' heights, and txtCorrVal1's height. Change row 1 and all ten rows move together.
-        grboxOption2.Top = InitialOffset + 2 / 6 * HeightOfBottomGroup + 1 * grboxOption1.Height
+        grboxOption2.Top = InitialOffset + 2 / 6 * HeightLeftForGaps + 1 * grboxOption1.Height
         grboxOption2.Width = grboxOption1.Width
         grboxOption2.Left = grboxOption1.Left
         Label5.Left = 0.02 * WidthOfTheLeftTextBox
@@ -381,14 +381,14 @@ Partial Public Class frmScaleAssistant
         txtOption2.Top = txtOption1.Top
         txtOption2.Height = txtOption1.Height
         txtCorrVal2.Width = WidthOfCorrValTextBox
-        txtOption2.Left = WidthOfOcandLabel + 0.04 * WidthOfTheLeftTextBox
-        Label4.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
-        txtCorrVal2.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
-        Label4.Top = InitialX - Label2.Height / 2
-        Label5.Top = InitialX - Label3.Height / 2
-        txtCorrVal2.Top = InitialX - txtCorrVal1.Height / 2
+        txtOption2.Left = WidthOfOptionLabel + 0.04 * WidthOfTheLeftTextBox
+        Label4.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
+        txtCorrVal2.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
+        Label4.Top = VerticalCenter - Label2.Height / 2
+        Label5.Top = VerticalCenter - Label3.Height / 2
+        txtCorrVal2.Top = VerticalCenter - txtCorrVal1.Height / 2
 
-        grboxOption3.Top = InitialOffset + 3 / 6 * HeightOfBottomGroup + 2 * grboxOption1.Height
+        grboxOption3.Top = InitialOffset + 3 / 6 * HeightLeftForGaps + 2 * grboxOption1.Height
         grboxOption3.Width = grboxOption1.Width
         grboxOption3.Left = grboxOption1.Left
         Label7.Left = 0.02 * WidthOfTheLeftTextBox
@@ -396,14 +396,14 @@ Partial Public Class frmScaleAssistant
         txtOption3.Top = txtOption1.Top
         txtOption3.Height = txtOption1.Height
         txtCorrVal3.Width = WidthOfCorrValTextBox
-        txtOption3.Left = WidthOfOcandLabel + 0.04 * WidthOfTheLeftTextBox
-        Label6.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
-        txtCorrVal3.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
-        Label6.Top = InitialX - Label2.Height / 2
-        Label7.Top = InitialX - Label3.Height / 2
-        txtCorrVal3.Top = InitialX - txtCorrVal1.Height / 2
+        txtOption3.Left = WidthOfOptionLabel + 0.04 * WidthOfTheLeftTextBox
+        Label6.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
+        txtCorrVal3.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
+        Label6.Top = VerticalCenter - Label2.Height / 2
+        Label7.Top = VerticalCenter - Label3.Height / 2
+        txtCorrVal3.Top = VerticalCenter - txtCorrVal1.Height / 2
 
-        grboxOption4.Top = InitialOffset + 4 / 6 * HeightOfBottomGroup + 3 * grboxOption1.Height
+        grboxOption4.Top = InitialOffset + 4 / 6 * HeightLeftForGaps + 3 * grboxOption1.Height
         grboxOption4.Width = grboxOption1.Width
         grboxOption4.Left = grboxOption1.Left
         Label9.Left = 0.02 * WidthOfTheLeftTextBox
@@ -411,14 +411,14 @@ Partial Public Class frmScaleAssistant
         txtOption4.Top = txtOption1.Top
         txtOption4.Height = txtOption1.Height
         txtCorrVal4.Width = WidthOfCorrValTextBox
-        txtOption4.Left = WidthOfOcandLabel + 0.04 * WidthOfTheLeftTextBox
-        Label8.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
-        txtCorrVal4.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
-        Label9.Top = InitialX - Label2.Height / 2
-        Label8.Top = InitialX - Label3.Height / 2
-        txtCorrVal4.Top = InitialX - txtCorrVal1.Height / 2
+        txtOption4.Left = WidthOfOptionLabel + 0.04 * WidthOfTheLeftTextBox
+        Label8.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
+        txtCorrVal4.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
+        Label9.Top = VerticalCenter - Label2.Height / 2
+        Label8.Top = VerticalCenter - Label3.Height / 2
+        txtCorrVal4.Top = VerticalCenter - txtCorrVal1.Height / 2
 
-        grboxOption5.Top = InitialOffset + 5 / 6 * HeightOfBottomGroup + 4 * grboxOption1.Height
+        grboxOption5.Top = InitialOffset + 5 / 6 * HeightLeftForGaps + 4 * grboxOption1.Height
         grboxOption5.Width = grboxOption1.Width
         grboxOption5.Left = grboxOption1.Left
         Label19.Left = 0.02 * WidthOfTheLeftTextBox
@@ -426,16 +426,16 @@ Partial Public Class frmScaleAssistant
         txtOption5.Top = txtOption1.Top
         txtOption5.Height = txtOption1.Height
         txtCorrVal5.Width = WidthOfCorrValTextBox
-        txtOption5.Left = WidthOfOcandLabel + 0.04 * WidthOfTheLeftTextBox
-        Label18.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
-        txtCorrVal5.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
-        Label19.Top = InitialX - Label2.Height / 2
-        Label18.Top = InitialX - Label3.Height / 2
-        txtCorrVal5.Top = InitialX - txtCorrVal1.Height / 2
+        txtOption5.Left = WidthOfOptionLabel + 0.04 * WidthOfTheLeftTextBox
+        Label18.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
+        txtCorrVal5.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
+        Label19.Top = VerticalCenter - Label2.Height / 2
+        Label18.Top = VerticalCenter - Label3.Height / 2
+        txtCorrVal5.Top = VerticalCenter - txtCorrVal1.Height / 2
 
         ' The second column (options 6 to 10) repeats the first column's tops. It starts at 54% of
         ' the panel width, 9% after the first column, which is 45% wide.
-        grboxOption6.Top = InitialOffset + 1 / 6 * HeightOfBottomGroup + 0 * grboxOption1.Height
+        grboxOption6.Top = InitialOffset + 1 / 6 * HeightLeftForGaps + 0 * grboxOption1.Height
         grboxOption6.Width = grboxOption1.Width
         grboxOption6.Left = 0.54 * pnlNewValueCorrespondence.Width
         Label23.Left = 0.02 * WidthOfTheLeftTextBox
@@ -443,14 +443,14 @@ Partial Public Class frmScaleAssistant
         txtOption6.Top = txtOption1.Top
         txtOption6.Height = txtOption1.Height
         txtCorrVal6.Width = WidthOfCorrValTextBox
-        txtOption6.Left = WidthOfOcandLabel + 0.04 * WidthOfTheLeftTextBox
-        Label22.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
-        txtCorrVal6.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
-        Label23.Top = InitialX - Label2.Height / 2
-        Label22.Top = InitialX - Label3.Height / 2
-        txtCorrVal6.Top = InitialX - txtCorrVal1.Height / 2
+        txtOption6.Left = WidthOfOptionLabel + 0.04 * WidthOfTheLeftTextBox
+        Label22.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
+        txtCorrVal6.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
+        Label23.Top = VerticalCenter - Label2.Height / 2
+        Label22.Top = VerticalCenter - Label3.Height / 2
+        txtCorrVal6.Top = VerticalCenter - txtCorrVal1.Height / 2
 
-        grboxOption7.Top = InitialOffset + 2 / 6 * HeightOfBottomGroup + 1 * grboxOption1.Height
+        grboxOption7.Top = InitialOffset + 2 / 6 * HeightLeftForGaps + 1 * grboxOption1.Height
         grboxOption7.Width = grboxOption1.Width
         grboxOption7.Left = grboxOption6.Left
         Label11.Left = 0.02 * WidthOfTheLeftTextBox
@@ -458,14 +458,14 @@ Partial Public Class frmScaleAssistant
         txtOption7.Top = txtOption1.Top
         txtOption7.Height = txtOption1.Height
         txtCorrVal7.Width = WidthOfCorrValTextBox
-        txtOption7.Left = WidthOfOcandLabel + 0.04 * WidthOfTheLeftTextBox
-        Label10.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
-        txtCorrVal7.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
-        Label11.Top = InitialX - Label2.Height / 2
-        Label10.Top = InitialX - Label3.Height / 2
-        txtCorrVal7.Top = InitialX - txtCorrVal1.Height / 2
+        txtOption7.Left = WidthOfOptionLabel + 0.04 * WidthOfTheLeftTextBox
+        Label10.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
+        txtCorrVal7.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
+        Label11.Top = VerticalCenter - Label2.Height / 2
+        Label10.Top = VerticalCenter - Label3.Height / 2
+        txtCorrVal7.Top = VerticalCenter - txtCorrVal1.Height / 2
 
-        grboxOption8.Top = InitialOffset + 3 / 6 * HeightOfBottomGroup + 2 * grboxOption1.Height
+        grboxOption8.Top = InitialOffset + 3 / 6 * HeightLeftForGaps + 2 * grboxOption1.Height
         grboxOption8.Width = grboxOption1.Width
         grboxOption8.Left = grboxOption6.Left
         Label13.Left = 0.02 * WidthOfTheLeftTextBox
@@ -473,14 +473,14 @@ Partial Public Class frmScaleAssistant
         txtOption8.Top = txtOption1.Top
         txtOption8.Height = txtOption1.Height
         txtCorrVal8.Width = WidthOfCorrValTextBox
-        txtOption8.Left = WidthOfOcandLabel + 0.04 * WidthOfTheLeftTextBox
-        Label12.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
-        txtCorrVal8.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
-        Label13.Top = InitialX - Label2.Height / 2
-        Label12.Top = InitialX - Label3.Height / 2
-        txtCorrVal8.Top = InitialX - txtCorrVal1.Height / 2
+        txtOption8.Left = WidthOfOptionLabel + 0.04 * WidthOfTheLeftTextBox
+        Label12.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
+        txtCorrVal8.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
+        Label13.Top = VerticalCenter - Label2.Height / 2
+        Label12.Top = VerticalCenter - Label3.Height / 2
+        txtCorrVal8.Top = VerticalCenter - txtCorrVal1.Height / 2
 
-        grboxOption9.Top = InitialOffset + 4 / 6 * HeightOfBottomGroup + 3 * grboxOption1.Height
+        grboxOption9.Top = InitialOffset + 4 / 6 * HeightLeftForGaps + 3 * grboxOption1.Height
         grboxOption9.Width = grboxOption1.Width
         grboxOption9.Left = grboxOption6.Left
         Label15.Left = 0.02 * WidthOfTheLeftTextBox
@@ -488,14 +488,14 @@ Partial Public Class frmScaleAssistant
         txtOption9.Top = txtOption1.Top
         txtOption9.Height = txtOption1.Height
         txtCorrVal9.Width = WidthOfCorrValTextBox
-        txtOption9.Left = WidthOfOcandLabel + 0.04 * WidthOfTheLeftTextBox
-        Label14.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
-        txtCorrVal9.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
-        Label15.Top = InitialX - Label2.Height / 2
-        Label14.Top = InitialX - Label3.Height / 2
-        txtCorrVal9.Top = InitialX - txtCorrVal1.Height / 2
+        txtOption9.Left = WidthOfOptionLabel + 0.04 * WidthOfTheLeftTextBox
+        Label14.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
+        txtCorrVal9.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
+        Label15.Top = VerticalCenter - Label2.Height / 2
+        Label14.Top = VerticalCenter - Label3.Height / 2
+        txtCorrVal9.Top = VerticalCenter - txtCorrVal1.Height / 2
 
-        grboxOption10.Top = InitialOffset + 5 / 6 * HeightOfBottomGroup + 4 * grboxOption1.Height
+        grboxOption10.Top = InitialOffset + 5 / 6 * HeightLeftForGaps + 4 * grboxOption1.Height
         grboxOption10.Width = grboxOption1.Width
         grboxOption10.Left = grboxOption6.Left
         Label17.Left = 0.02 * WidthOfTheLeftTextBox
@@ -503,12 +503,12 @@ Partial Public Class frmScaleAssistant
         txtOption10.Top = txtOption1.Top
         txtOption10.Height = txtOption1.Height
         txtCorrVal10.Width = WidthOfCorrValTextBox
-        txtOption10.Left = WidthOfOcandLabel + 0.04 * WidthOfTheLeftTextBox
-        Label16.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
-        txtCorrVal10.Left = WidthOfOcandLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
-        Label17.Top = InitialX - Label2.Height / 2
-        Label16.Top = InitialX - Label3.Height / 2
-        txtCorrVal10.Top = InitialX - txtCorrVal1.Height / 2
+        txtOption10.Left = WidthOfOptionLabel + 0.04 * WidthOfTheLeftTextBox
+        Label16.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + 0.08 * WidthOfTheLeftTextBox
+        txtCorrVal10.Left = WidthOfOptionLabel + WidthOfTheRightTextBox + WidthOfCorrValLabel + 0.1 * WidthOfTheLeftTextBox
+        Label17.Top = VerticalCenter - Label2.Height / 2
+        Label16.Top = VerticalCenter - Label3.Height / 2
+        txtCorrVal10.Top = VerticalCenter - txtCorrVal1.Height / 2
 
         btnAbortNewValueCorrespondence.Text = StringsRepository.txtAbort
         btnAbortNewValueCorrespondence.Height = btnCreateItem.Height

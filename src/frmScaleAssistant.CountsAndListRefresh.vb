@@ -73,11 +73,11 @@ Partial Public Class frmScaleAssistant
     End Sub
 
     ''' <summary>
-    ''' Rewrites v in place, where v(j)(i) is item j, answer i. Blank or whitespace-only cells
+    ''' Rewrites DataArray in place, where DataArray(j)(i) is item j, answer i. Blank or whitespace-only cells
     ''' become 0. Each other label becomes its place in the a/α/A/Α/i/I series, e.g. "c", "Γ" or
     ''' "iii" gives 3. A label that matches no branch stays as it was.
     ''' </summary>
-    Private Sub ChangeCellZoneIntoNumbers(ByRef v As Object, TotalAnswers As Integer,
+    Private Sub ChangeCellZoneIntoNumbers(ByRef DataArray As Object, TotalAnswers As Integer,
                                                 TotalItems As Integer)
         'when one imports valueCorrespondences from calc sometimes letters are used to describe the letters, like a,b,c or i,ii,iii.
         'we convert them into numbers, 1,2,3, etc       
@@ -87,44 +87,42 @@ Partial Public Class frmScaleAssistant
                 ' the branch for 9 is reached only by ι, Ι, ix and IX. Labels are compared
                 ' exactly, so each case must be listed, and a label with surrounding spaces
                 ' matches nothing.
-                Dim TempStr As String = v(j)(i)
-                If Trim(v(j)(i)) = "" Then
-                    v(j)(i) = 0
+                Dim TempStr As String = DataArray(j)(i)
+                If Trim(DataArray(j)(i)) = "" Then
+                    DataArray(j)(i) = 0
                 ElseIf TempStr = "a" Or TempStr = "α" Or TempStr = "A" Or
                 TempStr = "Α" Or TempStr = "i" Or TempStr = "I" Then
-                    v(j)(i) = 1
+                    DataArray(j)(i) = 1
                 ElseIf TempStr = "b" Or TempStr = "β" Or TempStr = "B" Or
                 TempStr = "Β" Or TempStr = "ii" Or TempStr = "II" Then
-                    v(j)(i) = 2
+                    DataArray(j)(i) = 2
                 ElseIf TempStr = "c" Or TempStr = "γ" Or TempStr = "C" Or
                 TempStr = "Γ" Or TempStr = "iii" Or TempStr = "III" Then
-                    v(j)(i) = 3
+                    DataArray(j)(i) = 3
                 ElseIf TempStr = "d" Or TempStr = "δ" Or TempStr = "D" Or
                 TempStr = "Δ" Or TempStr = "iv" Or TempStr = "IV" Then
-                    v(j)(i) = 4
+                    DataArray(j)(i) = 4
                 ElseIf TempStr = "e" Or TempStr = "ε" Or TempStr = "E" Or
                 TempStr = "Ε" Or TempStr = "v" Or TempStr = "V" Then
-                    v(j)(i) = 5
+                    DataArray(j)(i) = 5
                 ElseIf TempStr = "f" Or TempStr = "ζ" Or TempStr = "F" Or
                 TempStr = "Ζ" Or TempStr = "vi" Or TempStr = "VI" Then
-                    v(j)(i) = 6
+                    DataArray(j)(i) = 6
                 ElseIf TempStr = "g" Or TempStr = "η" Or TempStr = "G" Or
                 TempStr = "Η" Or TempStr = "vii" Or TempStr = "VII" Then
-                    v(j)(i) = 7
+                    DataArray(j)(i) = 7
                 ElseIf TempStr = "h" Or TempStr = "θ" Or TempStr = "H" Or
                 TempStr = "Θ" Or TempStr = "viii" Or TempStr = "VIII" Then
-                    v(j)(i) = 8
+                    DataArray(j)(i) = 8
                 ElseIf TempStr = "i" Or TempStr = "ι" Or TempStr = "I" Or
                 TempStr = "Ι" Or TempStr = "ix" Or TempStr = "IX" Then
-                    v(j)(i) = 9
+                    DataArray(j)(i) = 9
                 ElseIf TempStr = "k" Or TempStr = "κ" Or TempStr = "K" Or
                 TempStr = "Κ" Or TempStr = "x" Or TempStr = "X" Then
-                    ' The tenth and eleventh labels use the constants, which hold 10 and 11, so
-                    ' the numbering stays continuous.
-                    v(j)(i) = IdNewValueCorrespondenceOption4
+                    DataArray(j)(i) = 10
                 ElseIf TempStr = "l" Or TempStr = "λ" Or TempStr = "L" Or
                 TempStr = "Λ" Or TempStr = "xi" Or TempStr = "XI" Then
-                    v(j)(i) = IdNewValueCorrespondenceOption5
+                    DataArray(j)(i) = 11
                 End If
             Next
         Next
@@ -194,13 +192,13 @@ Partial Public Class frmScaleAssistant
     ''' </summary>
     Private Function CountOfOccurences(StringToSearch As String, StringToLookFor As String) As Integer
         'returns the number of times a string appears at the expresion 
-        Dim ccc As Integer = 0
+        Dim OccurrenceCount As Integer = 0
         Dim ChangedString As String
         Dim DoItAgain As Boolean = True
         ChangedString = StringToSearch
         Do While DoItAgain = True
             If InStr(ChangedString, StringToLookFor) > 0 Then
-                ccc = ccc + 1
+                OccurrenceCount = OccurrenceCount + 1
                 ChangedString = Mid(ChangedString, InStr(ChangedString, StringToLookFor) +
                                       Len(StringToLookFor))
                 DoItAgain = True
@@ -209,7 +207,7 @@ Partial Public Class frmScaleAssistant
                 DoItAgain = False
             End If
         Loop
-        Return ccc
+        Return OccurrenceCount
     End Function
 
     Private Function FormulaThatAppearsInString(StringToLook As String) As List(Of Integer)

@@ -1,26 +1,7 @@
-Imports Θεματογράφος.TranslationAndStringRelatedFunctions
-Imports Θεματογράφος.TextBoxRichTextBoxAndOtherUIElementHelperFunctions
-Imports Θεματογράφος.ListViewAndTreeViewHelperFunctions
-Imports Θεματογράφος.ClassVariousScaleFunctions
-
 Partial Public Class frmScaleAssistant
     Inherits System.Windows.Forms.Form
 
-#Region "Fields"
-
-
-#Region "Easy flagging via properties"
-
-#End Region
-
-#End Region
-
-#Region "ReferencesToOtherForms"
-
-#End Region
-
-#Region "Methods"
-
+#Region "Controls"
 
     ''' <summary>
     ''' WithEvents lets any method with a Handles clause on these fields receive that control's
@@ -92,10 +73,6 @@ Partial Public Class frmScaleAssistant
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
-#End Region
-
-#Region "Properties"
-
 #End Region
 
 End Class

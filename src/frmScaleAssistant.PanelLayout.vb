@@ -7,7 +7,7 @@ Partial Public Class frmScaleAssistant
     ''' </summary>
     Public FormLetterSize As Integer 'The size of the font that is left by default in the form
 
-    '---Declaration of the constants---
+    '---Controls of the value correspondence modify panel---
 
     Friend WithEvents pnlModifyValueCorrespondence As System.Windows.Forms.Panel
     Friend WithEvents btnModifyValCorrShowAllorLess As System.Windows.Forms.Button
@@ -20,7 +20,6 @@ Partial Public Class frmScaleAssistant
     Friend WithEvents lstModifyVCValCorr As System.Windows.Forms.ListView
 
 #Region "Procedures that are used to format the forms when they first appear and at the Rectify procedure"
-#Region "Create a new item or question in an Available test and add it to database"
 
     ''' <summary>
     ''' Reads the size and position of grbNewScaleOrQuestionnaireLongName and
@@ -53,11 +52,10 @@ Partial Public Class frmScaleAssistant
         txtNewItemShortName.Top = VerticalCenter - txtNewItemShortName.Height / 2
 
         'grbItemPrompt
-        Dim SelfBottom As Integer = grbNewItemShortName.Bottom
         grbItemPrompt.Height = 0.35 * pnlNewItem.Height
         grbItemPrompt.Width = grbNewScaleOrQuestionnaireLongName.Width
         grbItemPrompt.Left = grbNewItemShortName.Left
-        grbItemPrompt.Top = SelfBottom + 0.03 * pnlNewItem.Height
+        grbItemPrompt.Top = grbNewItemShortName.Bottom + 0.03 * pnlNewItem.Height
 
         'grbChoices
         grbChoices.Top = grbItemPrompt.Bottom + 0.03 * pnlNewItem.Height
@@ -82,21 +80,20 @@ Partial Public Class frmScaleAssistant
 
         'Prepare grbChoices
         lblFreeAnswer.Left = 0.03 * grbChoices.Width
-        ' The constant is used here as a fixed gap in pixels between controls on one row, so
-        ' changing its value moves every control on this row and the next. Each Left reads the
-        ' Left and Width of the control before it, so these lines must stay in this order.
-        rbtMultipleChoice.Left = lblFreeAnswer.Left + lblFreeAnswer.Width + IdNewValueCorrespondenceOption4
-        rbtFreeAnswer.Left = rbtMultipleChoice.Left + rbtMultipleChoice.Width + IdNewValueCorrespondenceOption4
+        ' A fixed gap of 10 pixels lies between controls on one row. Each Left reads the Left
+        ' and Width of the control before it, so these lines must stay in this order.
+        rbtMultipleChoice.Left = lblFreeAnswer.Left + lblFreeAnswer.Width + 10
+        rbtFreeAnswer.Left = rbtMultipleChoice.Left + rbtMultipleChoice.Width + 10
 
         lblFreeAnswer.Top = 0.13 * grbChoices.Height
         rbtMultipleChoice.Top = lblFreeAnswer.Top
         rbtFreeAnswer.Top = lblFreeAnswer.Top
 
         chkRememberChoices.Top = lblFreeAnswer.Top
-        chkRememberChoices.Left = rbtFreeAnswer.Left + rbtFreeAnswer.Width + IdNewValueCorrespondenceOption4
+        chkRememberChoices.Left = rbtFreeAnswer.Left + rbtFreeAnswer.Width + 10
 
         TextBox3.Left = 0.03 * grbChoices.Width
-        txtSolutionOfTheExercise.Left = TextBox3.Left + TextBox3.Width + IdNewValueCorrespondenceOption4
+        txtSolutionOfTheExercise.Left = TextBox3.Left + TextBox3.Width + 10
         txtSolutionOfTheExercise.Width = 0.8 * grbChoices.Width
         txtSolutionOfTheExercise.Height = 0.6 * grbChoices.Height
         txtSolutionOfTheExercise.Top = lblFreeAnswer.Top + lblFreeAnswer.Height + 0.13 * grbChoices.Height
@@ -177,9 +174,9 @@ Partial Public Class frmScaleAssistant
         grbListsScaleOrQuestionnaire.Height = 0.5 * pnlNewScaleOrQuestionnaire.Height
 
         'lstAvailableItemsOrScales and lstSelectedItemsOrScales
-        Dim Lengthopment As Integer = grbListsScaleOrQuestionnaire.Width - TextBox1.Width - btnGoToSelected.Width
-        lstAvailableItemsOrScales.Width = 0.45 * Lengthopment
-        lstSelectedItemsOrScales.Width = 0.45 * Lengthopment
+        Dim FreeWidth As Integer = grbListsScaleOrQuestionnaire.Width - TextBox1.Width - btnGoToSelected.Width
+        lstAvailableItemsOrScales.Width = 0.45 * FreeWidth
+        lstSelectedItemsOrScales.Width = 0.45 * FreeWidth
         lstAvailableItemsOrScales.Height = 0.8 * grbListsScaleOrQuestionnaire.Height
         lstSelectedItemsOrScales.Height = 0.8 * grbListsScaleOrQuestionnaire.Height
         lstAvailableItemsOrScales.Top = 0.1 * grbListsScaleOrQuestionnaire.Height
@@ -192,13 +189,13 @@ Partial Public Class frmScaleAssistant
         ' spare width that becomes the gaps. Example: group 980, TextBox1 100, button 40 gives a
         ' first value of 840, lists of 378 each, and a spare of 840 - 756 - 40 = 44. The gaps stay
         ' positive only while btnGoToSelected is narrower than a tenth of the first value.
-        Lengthopment = Lengthopment - 2 * lstAvailableItemsOrScales.Width - btnGoToSelected.Width
+        FreeWidth = FreeWidth - 2 * lstAvailableItemsOrScales.Width - btnGoToSelected.Width
         ' With a spare of 44, this gives TextBox1 at 4 and the available list at 4 + 100 + 4 =
         ' 108. The button sits at 108 + 378 + 9 = 495 and the selected list at 495 + 40 + 9 = 544.
-        TextBox1.Left = 0.1 * Lengthopment
-        lstAvailableItemsOrScales.Left = TextBox1.Left + TextBox1.Width + 0.1 * Lengthopment
-        btnGoToSelected.Left = lstAvailableItemsOrScales.Left + lstAvailableItemsOrScales.Width + 0.2 * Lengthopment
-        btnReturnBack.Left = lstAvailableItemsOrScales.Left + lstAvailableItemsOrScales.Width + 0.2 * Lengthopment
+        TextBox1.Left = 0.1 * FreeWidth
+        lstAvailableItemsOrScales.Left = TextBox1.Left + TextBox1.Width + 0.1 * FreeWidth
+        btnGoToSelected.Left = lstAvailableItemsOrScales.Left + lstAvailableItemsOrScales.Width + 0.2 * FreeWidth
+        btnReturnBack.Left = lstAvailableItemsOrScales.Left + lstAvailableItemsOrScales.Width + 0.2 * FreeWidth
 
         ' The list height minus both button heights. Example: a list 240 high and buttons 30 high
         ' give 180, so the buttons sit 60 in from the list's top and bottom edges.
@@ -206,7 +203,7 @@ Partial Public Class frmScaleAssistant
         btnGoToSelected.Top = lstAvailableItemsOrScales.Top + VerticalSeperator / 3 - btnGoToSelected.Height
         btnReturnBack.Top = lstAvailableItemsOrScales.Bottom - VerticalSeperator / 3 - btnGoToSelected.Height
 
-        lstSelectedItemsOrScales.Left = btnGoToSelected.Left + btnGoToSelected.Width + 0.2 * Lengthopment
+        lstSelectedItemsOrScales.Left = btnGoToSelected.Left + btnGoToSelected.Width + 0.2 * FreeWidth
 
         btnUp.Top = lstSelectedItemsOrScales.Top
         ' btnUp and btnDown sit flush against the right edge of the selected list, aligned to its
@@ -310,23 +307,23 @@ Partial Public Class frmScaleAssistant
                                            Optional ByVal AAlign As DataGridViewContentAlignment = DataGridViewContentAlignment.MiddleLeft, _
                                             Optional ByVal Sortable As Boolean = True)
 
-        Dim str As New DataGridViewTextBoxColumn
-        str.ValueType = GetType(String)
-        str.Name = clmName
-        str.HeaderText = HeaderText
+        Dim NewColumn As New DataGridViewTextBoxColumn
+        NewColumn.ValueType = GetType(String)
+        NewColumn.Name = clmName
+        NewColumn.HeaderText = HeaderText
         If AWidth > 0 Then
-            str.Width = AWidth
+            NewColumn.Width = AWidth
         Else
-            str.Width = 150
+            NewColumn.Width = 150
         End If
-        str.ReadOnly = AReadOnly
-        str.DefaultCellStyle.Alignment = AAlign
+        NewColumn.ReadOnly = AReadOnly
+        NewColumn.DefaultCellStyle.Alignment = AAlign
         If Not Sortable Then
-            str.SortMode = DataGridViewColumnSortMode.NotSortable
+            NewColumn.SortMode = DataGridViewColumnSortMode.NotSortable
         Else
-            str.SortMode = DataGridViewColumnSortMode.Automatic
+            NewColumn.SortMode = DataGridViewColumnSortMode.Automatic
         End If
-        dgrMultipleitems.Columns.Add(str)
+        dgrMultipleitems.Columns.Add(NewColumn)
 
     End Sub
 
@@ -394,7 +391,6 @@ Partial Public Class frmScaleAssistant
         btnSubmitMultipleItems.Left = 0.99 * pnlMultipleItems.Width - btnSubmitMultipleItems.Width
 
     End Sub
-#End Region
 #End Region
 
 End Class

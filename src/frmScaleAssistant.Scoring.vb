@@ -34,7 +34,7 @@ Partial Public Class frmScaleAssistant
                 ElseIf StringToCheck = "i" Or StringToCheck = "ι" Or StringToCheck = "I" Or StringToCheck = "Ι" Or StringToCheck = "ix" Or StringToCheck = "IX" Then
                     DataArray(RowCounter, ColumnCounter) = CStr(9)
                 ElseIf StringToCheck = "k" Or StringToCheck = "κ" Or StringToCheck = "K" Or StringToCheck = "Κ" Or StringToCheck = "x" Or StringToCheck = "X" Then
-                    DataArray(RowCounter, ColumnCounter) = CStr(IdNewValueCorrespondenceOption4)
+                    DataArray(RowCounter, ColumnCounter) = CStr(10)
                 End If
             Next ColumnCounter
         Next RowCounter
@@ -138,27 +138,27 @@ Partial Public Class frmScaleAssistant
         ' This list is rebuilt in item order so that its index equals the item's grid row, which
         ' EvaluateScale relies on.
         ListOfValueCorrespondences.Clear()
-        Dim ColumnCounter As Integer = 0
+        Dim ItemRow As Integer = 0
         Dim ItemOfList As clsItem
-        Dim ItemOrderOfAppearance As Integer
-        For Each ItemOrderOfAppearance In Scale.ItemOrderOfAppearance
-            ItemOfList = ActiveItems(FindItemPositionInActiveListFromInnerCode(ItemOrderOfAppearance))
+        Dim ItemInnerCode As Integer
+        For Each ItemInnerCode In Scale.ItemOrderOfAppearance
+            ItemOfList = ActiveItems(FindItemPositionInActiveListFromInnerCode(ItemInnerCode))
             dgrMultipleitems.Rows.Add()
             ' Items are numbered from 1 in column 0, with the prompt in column 1. Respondent
             ' answers start at column 2.
-            dgrMultipleitems(0, ColumnCounter).Value = ColumnCounter + 1
-            dgrMultipleitems(1, ColumnCounter).Value = ItemOfList.Prompt
+            dgrMultipleitems(0, ItemRow).Value = ItemRow + 1
+            dgrMultipleitems(1, ItemRow).Value = ItemOfList.Prompt
             ListOfValueCorrespondences.Add(ActiveValueCorrespondences(FindValueCorrespondencePositionInActiveListFromInnerCode(ItemOfList.ValueCorrespondence)))
-            ColumnCounter += 1
-        Next ItemOrderOfAppearance
+            ItemRow += 1
+        Next ItemInnerCode
 
         ' Two rows follow the items: a blank separator at index item count and the score row at
         ' item count + 1.
         dgrMultipleitems.Rows.Add()
         dgrMultipleitems.Rows.Add()
-        dgrMultipleitems.Rows(ColumnCounter).ReadOnly = True
-        dgrMultipleitems.Rows(ColumnCounter + 1).ReadOnly = True
-        dgrMultipleitems.Rows(ColumnCounter + 2).ReadOnly = True
+        dgrMultipleitems.Rows(ItemRow).ReadOnly = True
+        dgrMultipleitems.Rows(ItemRow + 1).ReadOnly = True
+        dgrMultipleitems.Rows(ItemRow + 2).ReadOnly = True
         dgrMultipleitems(1, Scale.ItemOrderOfAppearance.Count + 1).Value = "Βαθμολογία"
         ' Freezing the number and prompt columns keeps them visible while scrolling across
         ' respondents.

@@ -21,22 +21,20 @@ Partial Public Class frmScaleAssistant
         MathematicalSymbolsToCheckAtItemPrompt.Add(" nroot ", 7)
         MathematicalSymbolsToCheckAtItemPrompt.Add(" func e^ ", 8)
         MathematicalSymbolsToCheckAtItemPrompt.Add(" bar ", 9)
-        ' The entries between 9 and 16, and between 17 and 24, take their values from named
-        ' constants. Changing one of those constants changes the value in both tables.
-        MathematicalSymbolsToCheckAtItemPrompt.Add(" vec ", IdNewValueCorrespondenceOption4)
-        MathematicalSymbolsToCheckAtItemPrompt.Add(" underline ", IdNewValueCorrespondenceOption5)
-        MathematicalSymbolsToCheckAtItemPrompt.Add(" overline ", IdNewValueCorrespondenceOption6)
-        MathematicalSymbolsToCheckAtItemPrompt.Add(" widevec ", IdNewValueCorrespondenceOption7)
-        MathematicalSymbolsToCheckAtItemPrompt.Add(" abs ", IdNewValueCorrespondenceOption8)
-        MathematicalSymbolsToCheckAtItemPrompt.Add(" exists ", IdNewValueCorrespondenceOption9)
+        MathematicalSymbolsToCheckAtItemPrompt.Add(" vec ", 10)
+        MathematicalSymbolsToCheckAtItemPrompt.Add(" underline ", 11)
+        MathematicalSymbolsToCheckAtItemPrompt.Add(" overline ", 12)
+        MathematicalSymbolsToCheckAtItemPrompt.Add(" widevec ", 13)
+        MathematicalSymbolsToCheckAtItemPrompt.Add(" abs ", 14)
+        MathematicalSymbolsToCheckAtItemPrompt.Add(" exists ", 15)
         MathematicalSymbolsToCheckAtItemPrompt.Add(" emptyset ", 16)
         MathematicalSymbolsToCheckAtItemPrompt.Add(" infty ", 17)
-        MathematicalSymbolsToCheckAtItemPrompt.Add(" in ", IdNewItemSolution)
-        MathematicalSymbolsToCheckAtItemPrompt.Add(" notin ", IdNewItemShortName)
-        MathematicalSymbolsToCheckAtItemPrompt.Add(" forall ", IdNewValueCorrespondenceShortName)
-        MathematicalSymbolsToCheckAtItemPrompt.Add(" rightarrow ", IdMultipleItemsName)
-        MathematicalSymbolsToCheckAtItemPrompt.Add(" leftarrow ", IdMultipleItems)
-        MathematicalSymbolsToCheckAtItemPrompt.Add(" ortho ", IdMultipleItemsDataGrid)
+        MathematicalSymbolsToCheckAtItemPrompt.Add(" in ", 18)
+        MathematicalSymbolsToCheckAtItemPrompt.Add(" notin ", 19)
+        MathematicalSymbolsToCheckAtItemPrompt.Add(" forall ", 20)
+        MathematicalSymbolsToCheckAtItemPrompt.Add(" rightarrow ", 21)
+        MathematicalSymbolsToCheckAtItemPrompt.Add(" leftarrow ", 22)
+        MathematicalSymbolsToCheckAtItemPrompt.Add(" ortho ", 23)
         MathematicalSymbolsToCheckAtItemPrompt.Add(" angle ", 24)
         MathematicalSymbolsToCheckAtItemPrompt.Add(" Im ", 25)
         MathematicalSymbolsToCheckAtItemPrompt.Add(" Re ", 26)
@@ -147,20 +145,20 @@ Partial Public Class frmScaleAssistant
         MathematicalSymbols.Add(" {nroot{ν}{α}} ", 7)
         MathematicalSymbols.Add(" func e^{a} ", 8)
         MathematicalSymbols.Add(" bar {a} ", 9)
-        MathematicalSymbols.Add(" vec {a} ", IdNewValueCorrespondenceOption4)
-        MathematicalSymbols.Add(" underline {abc} ", IdNewValueCorrespondenceOption5)
-        MathematicalSymbols.Add(" overline {abc} ", IdNewValueCorrespondenceOption6)
-        MathematicalSymbols.Add(" widevec {abc} ", IdNewValueCorrespondenceOption7)
-        MathematicalSymbols.Add(" abs {a} ", IdNewValueCorrespondenceOption8)
-        MathematicalSymbols.Add(" exists ", IdNewValueCorrespondenceOption9)
+        MathematicalSymbols.Add(" vec {a} ", 10)
+        MathematicalSymbols.Add(" underline {abc} ", 11)
+        MathematicalSymbols.Add(" overline {abc} ", 12)
+        MathematicalSymbols.Add(" widevec {abc} ", 13)
+        MathematicalSymbols.Add(" abs {a} ", 14)
+        MathematicalSymbols.Add(" exists ", 15)
         MathematicalSymbols.Add(" emptyset ", 16)
         MathematicalSymbols.Add(" infty ", 17)
-        MathematicalSymbols.Add(" in ", IdNewItemSolution)
-        MathematicalSymbols.Add(" notin ", IdNewItemShortName)
-        MathematicalSymbols.Add(" forall ", IdNewValueCorrespondenceShortName)
-        MathematicalSymbols.Add(" rightarrow ", IdMultipleItemsName)
-        MathematicalSymbols.Add(" leftarrow ", IdMultipleItems)
-        MathematicalSymbols.Add(" {a} ortho {b} ", IdMultipleItemsDataGrid)
+        MathematicalSymbols.Add(" in ", 18)
+        MathematicalSymbols.Add(" notin ", 19)
+        MathematicalSymbols.Add(" forall ", 20)
+        MathematicalSymbols.Add(" rightarrow ", 21)
+        MathematicalSymbols.Add(" leftarrow ", 22)
+        MathematicalSymbols.Add(" {a} ortho {b} ", 23)
         MathematicalSymbols.Add(" angle ", 24)
         MathematicalSymbols.Add(" Im { } ", 25)
         MathematicalSymbols.Add(" Re { } ", 26)
@@ -330,7 +328,7 @@ Partial Public Class frmScaleAssistant
             KeepBackupFiles = TryToReadRegistry("KeepBackupFiles", True)
             InCaseOfNotCorrectReadingThenDelete = TryToReadRegistry("InCaseOfNotCorrectReadingThenDelete", 1)
             UserWishToSeeMessagesAtPopUpWindow = TryToReadRegistry("ShowPopUpWindows", 1)
-            MaxHistoryMemory = TryToReadRegistry("MaxHistoryMemory", IdNewValueCorrespondenceShortName)
+            MaxHistoryMemory = TryToReadRegistry("MaxHistoryMemory", 20)
             LetterSize = TryToReadRegistry("LetterSize", 9)
             TypeOfAnswersToAppear = TryToReadRegistry("KindOfQuestionChoice", 1)
             SaveAlsoPreferencesWithSaveFile = TryToReadRegistry("SaveAlsoPreferencesWithSaveFile", True)
@@ -349,7 +347,7 @@ Partial Public Class frmScaleAssistant
             MakeOwnerDrawListView = True
             WorkingDirectory = Directory.GetCurrentDirectory()
             KeepBackupFiles = True
-            MaxHistoryMemory = IdNewValueCorrespondenceShortName
+            MaxHistoryMemory = 20
             TypeOfAnswersToAppear = 1
             MyPopUpMessage(StringsRepository.txtCannotReadRegistryPleaseCheckRights, Me.Width, Me.Height, True, -1)
         Finally
@@ -394,8 +392,7 @@ Partial Public Class frmScaleAssistant
     End Sub
     Private Function ApplicationIsEmpty() As Boolean
         'Is the application empty of any element, so we shouldn't save anything, and for example the "Save" button should be disabled?
-        Dim temp As Boolean = ActiveValueCorrespondences.Count = 0 And ActiveItems.Count = 0 And ActiveScales.Count = 0
-        Return (temp)
+        Return ActiveValueCorrespondences.Count = 0 And ActiveItems.Count = 0 And ActiveScales.Count = 0
     End Function
 
     Public Sub CheckToEnableButtonsOfMainWindow()
@@ -467,8 +464,8 @@ Partial Public Class frmScaleAssistant
         Dim FocusItem = lstItems.FocusedItem
         If IsNothing(FocusItem) Then Exit Sub
         'Item with that inner code!
-        Dim st As Integer = CInt(lstItems.FocusedItem.SubItems.Item(0).Text)
-        Dim pos As Integer = FindItemPositionInActiveListFromInnerCode(st)
+        Dim ItemInnerCode As Integer = CInt(lstItems.FocusedItem.SubItems.Item(0).Text)
+        Dim pos As Integer = FindItemPositionInActiveListFromInnerCode(ItemInnerCode)
         SetInfoLabelText(ActiveItems(pos).ShortReportOfItemActivity(), True)
         If (e.KeyCode = Keys.Enter) Then lstItems_ModifyItem()
         ' The KeyEventArgs is passed on as the click handler's EventArgs.

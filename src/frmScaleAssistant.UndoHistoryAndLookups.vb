@@ -437,7 +437,7 @@ Partial Public Class frmScaleAssistant
     'Prepare answers to appear.
     Public Sub LoadAnswers(ByRef Answer As String())
 
-        ' Answer must have at least IdNewValueCorrespondenceOption4 + 1 entries. Any type not
+        ' Answer must have at least 11 entries. Any type not
         ' listed here leaves the array unchanged.
         Select Case TypeOfAnswersToAppear
 
@@ -454,8 +454,8 @@ Partial Public Class frmScaleAssistant
                 Answer(7) = " "
                 Answer(8) = " "
                 Answer(9) = " "
-                ' Index IdNewValueCorrespondenceOption4 is the eleventh answer in every style.
-                Answer(IdNewValueCorrespondenceOption4) = " "
+                ' Index 10 is the eleventh answer in every style.
+                Answer(10) = " "
 
             Case 1 'Greek capital letters
 
@@ -469,7 +469,7 @@ Partial Public Class frmScaleAssistant
                 Answer(7) = "Θ. "
                 Answer(8) = "Ι. "
                 Answer(9) = "Κ. "
-                Answer(IdNewValueCorrespondenceOption4) = "Λ. "
+                Answer(10) = "Λ. "
 
             Case 8 'Latin capital letters
 
@@ -483,7 +483,7 @@ Partial Public Class frmScaleAssistant
                 Answer(7) = "H. "
                 Answer(8) = "I. "
                 Answer(9) = "J. "
-                Answer(IdNewValueCorrespondenceOption4) = "K. "
+                Answer(10) = "K. "
 
             Case 2 'Lower case Roman numerals
 
@@ -497,7 +497,7 @@ Partial Public Class frmScaleAssistant
                 Answer(7) = "viii. "
                 Answer(8) = "ix. "
                 Answer(9) = "x. "
-                Answer(IdNewValueCorrespondenceOption4) = "xi. "
+                Answer(10) = "xi. "
 
             Case 3 'Numbers with bracket
 
@@ -511,7 +511,7 @@ Partial Public Class frmScaleAssistant
                 Answer(7) = "8) "
                 Answer(8) = "9) "
                 Answer(9) = "10) "
-                Answer(IdNewValueCorrespondenceOption4) = "11) "
+                Answer(10) = "11) "
 
             Case 4 'Numbers with dot
 
@@ -525,7 +525,7 @@ Partial Public Class frmScaleAssistant
                 Answer(7) = "8. "
                 Answer(8) = "9. "
                 Answer(9) = "10. "
-                Answer(IdNewValueCorrespondenceOption4) = "11. "
+                Answer(10) = "11. "
 
         End Select
 

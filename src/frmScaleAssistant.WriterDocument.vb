@@ -23,9 +23,9 @@ Partial Public Class frmScaleAssistant
         '                                150 Semibold
         '                                100 Normal
         Dim FormulaText As String
-        Dim GoBack As String
-        Dim Δx As Integer
-        Dim Δz As Integer
+        Dim TextBeforeFormula As String
+        Dim FormulaStart As Integer
+        Dim FormulaEnd As Integer
         Dim Rest As String
 
         'Set the properties of the objText.
@@ -43,19 +43,19 @@ Partial Public Class frmScaleAssistant
                 objText.insertString(objCursor, StringToAnalyze, False)
             End If
         Else
-            Δx = InStr(StringToAnalyze, "$$") + 2
-            Δz = InStr(Δx, StringToAnalyze, "$$")
+            FormulaStart = InStr(StringToAnalyze, "$$") + 2
+            FormulaEnd = InStr(FormulaStart, StringToAnalyze, "$$")
             ' An opening "$$" with no closing "$$" returns here, so nothing of that line is
             ' printed.
-            If Δz = 0 Then Exit Sub
-            ' The text before the first "$$": for "ab$$x$$c" Δx is 5 and GoBack is "ab".
-            GoBack = Mid(StringToAnalyze, 1, Δx - 3)
-            objText.insertString(objCursor, GoBack, False)
-            ' Text between the markers becomes the formula; for "ab$$x$$c", Δx is 5, Δz is 6 and
+            If FormulaEnd = 0 Then Exit Sub
+            ' The text before the first "$$": for "ab$$x$$c" FormulaStart is 5 and TextBeforeFormula is "ab".
+            TextBeforeFormula = Mid(StringToAnalyze, 1, FormulaStart - 3)
+            objText.insertString(objCursor, TextBeforeFormula, False)
+            ' Text between the markers becomes the formula; for "ab$$x$$c", FormulaStart is 5, FormulaEnd is 6 and
             ' the formula is Mid(s, 5, 1) = "x".
-            FormulaText = Mid(StringToAnalyze, Δx, Δz - Δx)
+            FormulaText = Mid(StringToAnalyze, FormulaStart, FormulaEnd - FormulaStart)
             Call CreateFormula(FormulaText, objCoreReflection, myDoc, objText, objCursor, dummyArray)
-            Rest = Mid(StringToAnalyze, Δz + 2, Len(StringToAnalyze) - Δz)
+            Rest = Mid(StringToAnalyze, FormulaEnd + 2, Len(StringToAnalyze) - FormulaEnd)
             ' The text after the formula goes through the same procedure, so a line may hold
             ' several formulas. The remainder keeps NewLine, so the line feed asked for follows
             ' the last piece of the line.
@@ -106,7 +106,7 @@ Partial Public Class frmScaleAssistant
 
         ' One label per answer option, indices 0 to 11. A value correspondence with more than 12
         ' UserPrompt entries makes Answers(Record) throw.
-        Dim Answers(0 To IdNewValueCorrespondenceOption6 - 1) As String
+        Dim Answers(0 To 11) As String
         Dim QuestionID As String = ""
         Dim SeparatorOfQuestionNoFromQuestion As String = ". "
         Dim bPartOfLine As Boolean = False
@@ -254,18 +254,18 @@ Partial Public Class frmScaleAssistant
     ''' backslashes is left as it is.
     ''' </summary>
     Private Sub PrepareFileNameForCalcUse(ByRef FileNameToChange As String)
-        Dim Δx As Integer
+        Dim BackslashPosition As Integer
         Dim LeftPart As String
         Dim RightPart As String
         Dim repeat As Boolean = True
         Do
 
-            Δx = InStr(FileNameToChange, "\")
-            If Δx = 0 Then
+            BackslashPosition = InStr(FileNameToChange, "\")
+            If BackslashPosition = 0 Then
                 repeat = False
             Else
-                LeftPart = Mid(FileNameToChange, 1, Δx - 1)
-                RightPart = Mid(FileNameToChange, Δx + 1)
+                LeftPart = Mid(FileNameToChange, 1, BackslashPosition - 1)
+                RightPart = Mid(FileNameToChange, BackslashPosition + 1)
                 FileNameToChange = LeftPart & "/" & RightPart
             End If
         Loop Until repeat = False

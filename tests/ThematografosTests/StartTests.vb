@@ -6,7 +6,7 @@ Public Class StartTests
                    Dim MainForm = Ui.NewMainForm()
                    Assert.True(MainForm.Visible)
                    Assert.Equal(5, MainForm.MathematicalSymbols(" {α} over {β} "))
-                   Assert.Equal(frmScaleAssistant.IdNewItemSolution, MainForm.MathematicalSymbolsToCheckAtItemPrompt(" in "))
+                   Assert.Equal(18, MainForm.MathematicalSymbolsToCheckAtItemPrompt(" in "))
                    Assert.Equal("ΟΕ: 0 Ερ: 0 Εν: 0", MainForm.lblSummary.Text)
                    Assert.Equal(2, MainForm.tbMainControl.TabPages.Count)
                End Sub)

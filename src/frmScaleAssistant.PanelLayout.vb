@@ -19,7 +19,7 @@ Partial Public Class frmScaleAssistant
     Friend WithEvents btnModifyVCAbort As System.Windows.Forms.Button
     Friend WithEvents lstModifyVCValCorr As System.Windows.Forms.ListView
 
-#Region "Procedures that are used to format the forms when they first appear and at the Rectify procedure"
+#Region "Procedures that are used to format the panels when they first appear"
 
     ''' <summary>
     ''' Reads the size and position of grbNewScaleOrQuestionnaireLongName and

@@ -631,7 +631,7 @@ Partial Module LibreMathToHTML
     ''' Returns the concatenated parts as a MathML fragment, with no enclosing math element.
     ''' </summary>
     Public Function ChangeFormulaToMathML(ByVal FormulaToChange As String) As String
-        Dim MathMLResult As String = FormulaToChange
+        Dim MathMLResult As String
         Dim CurrentDepth As Integer = 0
         Dim i As Integer
         Dim MathMLObject As LibreMathObject = Nothing

@@ -438,7 +438,6 @@ Partial Public Class frmScaleAssistant
         Dim InnerCodeOfTheItemToDelete As Integer
         Dim lsvi As New ListViewItem
         Dim PositionOfTheItemToDelete As Integer
-        Dim PositionOfTheItemInTheListsActiveItemsAndActiveScales2 As Integer
         Dim PositionOfTheItemInTheActiveItemList As Integer
         Dim PositionOfTheItemInTheActiveScaleList As Integer
         Dim ItemToDelete As New clsItem

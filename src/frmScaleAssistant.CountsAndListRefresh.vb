@@ -73,9 +73,9 @@ Partial Public Class frmScaleAssistant
     End Sub
 
     ''' <summary>
-    ''' Rewrites DataArray in place, where DataArray(j)(i) is item j, answer i. Blank or whitespace-only cells
-    ''' become 0. Each other label becomes its place in the a/α/A/Α/i/I series, e.g. "c", "Γ" or
-    ''' "iii" gives 3. A label that matches no branch stays as it was.
+    ''' Rewrites DataArray in place, where DataArray(j)(i) is item j, answer i. Blank or
+    ''' whitespace-only cells become 0. Each other label becomes its place in the a/α/A/Α/i/I
+    ''' series, e.g. "c", "Γ" or "iii" gives 3. A label that matches no branch stays as it was.
     ''' </summary>
     Private Sub ChangeCellZoneIntoNumbers(ByRef DataArray As Object, TotalAnswers As Integer,
                                                 TotalItems As Integer)

@@ -48,11 +48,12 @@ Partial Public Class frmScaleAssistant
             ' An opening "$$" with no closing "$$" returns here, so nothing of that line is
             ' printed.
             If FormulaEnd = 0 Then Exit Sub
-            ' The text before the first "$$": for "ab$$x$$c" FormulaStart is 5 and TextBeforeFormula is "ab".
+            ' The text before the first "$$": for "ab$$x$$c" FormulaStart is 5 and
+            ' TextBeforeFormula is "ab".
             TextBeforeFormula = Mid(StringToAnalyze, 1, FormulaStart - 3)
             objText.insertString(objCursor, TextBeforeFormula, False)
-            ' Text between the markers becomes the formula; for "ab$$x$$c", FormulaStart is 5, FormulaEnd is 6 and
-            ' the formula is Mid(s, 5, 1) = "x".
+            ' Text between the markers becomes the formula; for "ab$$x$$c", FormulaStart is 5,
+            ' FormulaEnd is 6 and the formula is Mid(s, 5, 1) = "x".
             FormulaText = Mid(StringToAnalyze, FormulaStart, FormulaEnd - FormulaStart)
             Call CreateFormula(FormulaText, objCoreReflection, myDoc, objText, objCursor, dummyArray)
             Rest = Mid(StringToAnalyze, FormulaEnd + 2, Len(StringToAnalyze) - FormulaEnd)
